@@ -2,7 +2,7 @@
 # Builds every project in the repository and runs every test project under Mono.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=en_US.UTF-8
 projects=$(find . -name '*.vbproj' -o -name '*.csproj' | grep -v '/obj/' | sort)
 for p in $projects; do
   dotnet build "$p" -nologo -v quiet -clp:ErrorsOnly
@@ -12,5 +12,5 @@ run=(mono "$runner")
 [ -n "${DISPLAY:-}" ] || run=(xvfb-run -a "${run[@]}")
 for p in $(echo "$projects" | grep '/tests/'); do
   name=$(basename "${p%.*}")
-  "${run[@]}" "$(dirname "$p")/bin/Debug/net48/$name.dll" -noshadow -parallel none
+  timeout 1200 "${run[@]}" "$(dirname "$p")/bin/Debug/net48/$name.dll" -noshadow -parallel none
 done

@@ -11,5 +11,5 @@ mkdir -p "$docs/DB"
 for db in blank2013 working2013; do
   [ -f "$docs/DB/$db.mdb" ] || sqlite3 "$docs/DB/$db.mdb" < "$bin/DB/blank2013.sql"
 done
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=en_US.UTF-8
 if [ -n "${DISPLAY:-}" ]; then exec mono "$bin/CCT2013.exe"; else exec xvfb-run -a mono "$bin/CCT2013.exe"; fi

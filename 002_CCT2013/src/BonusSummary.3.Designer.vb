@@ -15,7 +15,7 @@ Partial Class BonusSummary
         Me.lblProjSponsor = New System.Windows.Forms.Label
         Me.lblProjName = New System.Windows.Forms.Label
         Me.lblFormTitle = New System.Windows.Forms.Label
-        Me.ScaleLayout1 = New VELTEZA_LayoutEngine.ScaleLayout(Me.components)
+        Me.ScaleLayout1 = New AESC_LayoutEngine.ScaleLayout(Me.components)
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label13 = New System.Windows.Forms.Label
         Me.Label14 = New System.Windows.Forms.Label
@@ -235,7 +235,7 @@ Partial Class BonusSummary
         '
         'ScaleLayout1
         '
-        Me.ScaleLayout1.DefaultScaleMode = VELTEZA_LayoutEngine.ItemScaleMode.MoveAndScale
+        Me.ScaleLayout1.DefaultScaleMode = AESC_LayoutEngine.ItemScaleMode.MoveAndScale
         Me.ScaleLayout1.IsSPCForm = True
         '
         'Label4
@@ -247,7 +247,7 @@ Partial Class BonusSummary
         Me.Label4.Location = New System.Drawing.Point(8, 45)
         Me.Label4.Name = "Label4"
         Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.ScaleLayout1.SetScaleMode(Me.Label4, VELTEZA_LayoutEngine.ItemScaleMode.MoveAndScale)
+        Me.ScaleLayout1.SetScaleMode(Me.Label4, AESC_LayoutEngine.ItemScaleMode.MoveAndScale)
         Me.Label4.Size = New System.Drawing.Size(622, 45)
         Me.Label4.TabIndex = 245
         Me.Label4.Text = resources.GetString("Label4.Text")
@@ -261,7 +261,7 @@ Partial Class BonusSummary
         Me.Label13.Location = New System.Drawing.Point(8, 134)
         Me.Label13.Name = "Label13"
         Me.Label13.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.ScaleLayout1.SetScaleMode(Me.Label13, VELTEZA_LayoutEngine.ItemScaleMode.MoveAndScale)
+        Me.ScaleLayout1.SetScaleMode(Me.Label13, AESC_LayoutEngine.ItemScaleMode.MoveAndScale)
         Me.Label13.Size = New System.Drawing.Size(609, 14)
         Me.Label13.TabIndex = 244
         Me.Label13.Text = "Part A - Technologies/programs included in your project application. Must check 3" & _
@@ -276,7 +276,7 @@ Partial Class BonusSummary
         Me.Label14.Location = New System.Drawing.Point(8, 148)
         Me.Label14.Name = "Label14"
         Me.Label14.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.ScaleLayout1.SetScaleMode(Me.Label14, VELTEZA_LayoutEngine.ItemScaleMode.MoveAndScale)
+        Me.ScaleLayout1.SetScaleMode(Me.Label14, AESC_LayoutEngine.ItemScaleMode.MoveAndScale)
         Me.Label14.Size = New System.Drawing.Size(609, 14)
         Me.Label14.TabIndex = 245
         Me.Label14.Text = "Part B - Technologies with estimated incentives >=10% of the project’s total esti" & _

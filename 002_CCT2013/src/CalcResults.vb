@@ -342,7 +342,7 @@ Public Module CalcResults
             Get
                 ' Under this condition the incentive reads as zero whatever is stored.
                 ' SaveMeasureResults writes zero under the same condition.
-                If bBELRAVELSuper And iDefaultUtility = Utility.BELRAVEL Then
+                If bSCESuper And iDefaultUtility = Utility.SCE Then
                     Return 0
                 Else
                     Return m_Incentive
@@ -668,14 +668,14 @@ Public Module CalcResults
                     MeasRS.Fields("SavedTherm").Value = Math.Max(0.0, SavedTherms + m_EarlyRetirementTherms)
 
                     'ensure that if this is a FR measure we reset incentive back to zero
-                    MeasRS.Fields("Incentive").Value = IIf(bBELRAVELSuper And iDefaultUtility = Utility.BELRAVEL, 0, Math.Max(0.0, m_Incentive + m_EarlyRetirementBonus))
+                    MeasRS.Fields("Incentive").Value = IIf(bSCESuper And iDefaultUtility = Utility.SCE, 0, Math.Max(0.0, m_Incentive + m_EarlyRetirementBonus))
                     MeasRS.Fields("EarlyRetirementKWh").Value = m_EarlyRetirementKWH
                     MeasRS.Fields("EarlyRetirementTherm").Value = m_EarlyRetirementTherms
                     MeasRS.Fields("EarlyRetirementBonus").Value = m_EarlyRetirementBonus
                 Else
                     MeasRS.Fields("SavedKWh").Value = Math.Max(0.0, SavedKWH)
                     MeasRS.Fields("SavedTherm").Value = Math.Max(0.0, SavedTherms)
-                    MeasRS.Fields("Incentive").Value = IIf(bBELRAVELSuper And iDefaultUtility = Utility.BELRAVEL, 0, Math.Max(0.0, m_Incentive))
+                    MeasRS.Fields("Incentive").Value = IIf(bSCESuper And iDefaultUtility = Utility.SCE, 0, Math.Max(0.0, m_Incentive))
 
                     ' The early-retirement columns are zeroed so that a measure without the flag
                     ' keeps no old amounts.

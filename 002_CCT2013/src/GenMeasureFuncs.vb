@@ -99,7 +99,7 @@ Module GenMeasureFuncs
         '- use this function when changing a globally used value on the Utility Rate form (BOTH FORMS)
         Dim Rs As ADODB.Recordset
         Dim sSql As String
-        Dim frmSavings As Form
+        Dim frmSavings As MeasureSavingsCalc
         Dim iMeasureCounter As Short
         Dim eMeasType As GlobalVars.MeasureType
         Dim eCalcMeth As GlobalVars.CalcMethod
@@ -161,103 +161,102 @@ Module GenMeasureFuncs
             ElseIf eCalcMeth = GlobalVars.CalcMethod.METHOD_CALC_SAVINGS Then
                 '- special case for AC2
                 If eMeasType = GlobalVars.MeasureType.TYPE_AIR_COMP Then
-                    frmSavings = frmCSAirComp2.DefInstance
+                    frmSavings = New MeasureSavingsCalc
                 Else
-                    frmSavings = frmCalcSavings2.DefInstance
+                    frmSavings = New MeasureSavingsCalc
                 End If
             ElseIf eCalcMeth = GlobalVars.CalcMethod.METHOD_MEASURED_SAVINGS Then
                 ' A measured-savings type not listed here leaves frmSavings as Nothing. The
                 ' measure then falls through to the payback branch.
                 Select Case eMeasType
                     Case GlobalVars.MeasureType.TYPE_LIGHTING
-                        frmSavings = frmLighting3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_LIGHTING_CONTROL
-                        frmSavings = frmLightingControl3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_HVAC
-                        frmSavings = frmHVACClgUnit2a.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_VSD
-                        frmSavings = frmHvacVSD2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_BOILER
-                        frmSavings = frmNewBoiler3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_PVSD
-                        frmSavings = frmCMPVSD2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_INJ_MOLD
-                        frmSavings = frmInjMolder2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_MOTOR
                         ' For motors and air compressors, the form depends on whether the project
                         ' year is before 2004.
                         If GlobalVars.iProjectYear < 2004 Then
-                            frmSavings = frmCMMotors2.DefInstance
+                            frmSavings = New MeasureSavingsCalc
                         Else
-                            frmSavings = frmCMMotors2a.DefInstance
+                            frmSavings = New MeasureSavingsCalc
                         End If
                     Case GlobalVars.MeasureType.TYPE_AIR_COMP
                         If GlobalVars.iProjectYear < 2004 Then
-                            frmSavings = frmCMAirComp3.DefInstance
+                            frmSavings = New MeasureSavingsCalc
                         Else
-                            frmSavings = frmAirComp04_res.DefInstance
+                            frmSavings = New MeasureSavingsCalc
                         End If
                     Case GlobalVars.MeasureType.TYPE_ECONO_CYCLE
-                        frmSavings = frmHVACClgUnit2a.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_DAIRY_PUMP
-                        frmSavings = frmCSDairyPumps2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_COOLROOF
-                        frmSavings = frmCoolRoof2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_CHILLER_VSD
-                        frmSavings = frmHVACClgUnit2a.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_DEMAND_CONTROL_VENT
-                        frmSavings = frmDCV2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_GARAGE_CO_SENSOR
-                        frmSavings = frmCOSensor2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_WET_CLEANING
-                        frmSavings = frmWetCleaning2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_PULSE_COOLING
-                        frmSavings = frmPCD3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_DRIP_IRRIGATION
-                        frmSavings = frmDripIrrigation3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_PUMP_OFF_CONTROL
-                        frmSavings = frmPumpOffController2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_WASTEWATER_RETRO
-                        frmSavings = frmWasteWater3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_THERMAL_OXIDIZER
-                        frmSavings = frmThermalOxidizers4.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_PROCESS_CHILLER
-                        frmSavings = frmProcessChiller2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_REFRIGERATED_TANK
-                        frmSavings = Tankins4.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_COOLING_TOWER_VSD 'VSD added for Cooling Towers
-                        frmSavings = frmHVACClgUnit2a.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_RAPID_CLOSE_DOORS
-                        frmSavings = RCDoors4.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_SCE_PEAK_LIGHTING
-                        frmSavings = frmPeakLighting3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_STEAM_TRAP
-                        frmSavings = SteamTrap3.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_LOW_SHGC_WINDOWS
-                        frmSavings = LowSHGCWindows2.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_PUMPING_SYSTEM
-                        frmSavings = PumpSystem7.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                     Case GlobalVars.MeasureType.TYPE_FAN_SYSTEM
-                        frmSavings = FanSystem7.DefInstance
+                        frmSavings = New MeasureSavingsCalc
                 End Select
             ElseIf eCalcMeth = GlobalVars.CalcMethod.METHOD_PRESCRIBED Then
-                frmSavings = frmPrescribedMeasures2.DefInstance
+                frmSavings = New MeasureSavingsCalc
             ElseIf eCalcMeth = GlobalVars.CalcMethod.METHOD_NEW_CONSTR Or _
             eCalcMeth = GlobalVars.CalcMethod.METHOD_NEW_CONSTR_AService2 Or _
             eCalcMeth = GlobalVars.CalcMethod.METHOD_SBD Or _
             eCalcMeth = GlobalVars.CalcMethod.METHOD_ZNE Or _
             eCalcMeth = GlobalVars.CalcMethod.METHOD_DOE Then
-                frmSavings = frmMarketTransformation.DefInstance
+                frmSavings = New MeasureSavingsCalc
             Else
                 ' Any calculation method not named above uses the general measure form.
-                frmSavings = frmGeneral3.DefInstance
+                frmSavings = New MeasureSavingsCalc
             End If
 
             If Not frmSavings Is Nothing Then
                 NewArgs = New Object() {iProjID, iSponsorID, iSiteNum, iMeasID, True}
-                ' The form is typed as Form, so RecalcSavings is called late-bound. Every form
-                ' chosen above must expose a public instance RecalcSavings that accepts these five
-                ' arguments. If it does not, InvokeMember throws.
+                ' Every measure chosen above is recalculated by MeasureSavingsCalc, by its method
+                ' and type.
                 frmSavings.GetType.InvokeMember("RecalcSavings", _
                     Reflection.BindingFlags.Instance Or _
                     Reflection.BindingFlags.Public Or _

@@ -113,6 +113,19 @@ Public Module GlobalVars
         TYPE_HVAC_SPLIT_AC_ENGAGE
         TYPE_HVAC_SPLIT_HP_ENGAGE
         TYPE_FAN_SYSTEM
+
+        'measures whose stored results are only re-saved
+        MEASURE_TYPE_SHADES
+        MEASURE_TYPE_ES_CDA_SYSTEM
+        MEASURE_TYPE_CHILLER_TOWER_ENH
+        MEASURE_TYPE_ES_VFD
+        MEASURE_TYPE_ES_CIP_SYSTEM
+        MEASURE_TYPE_WATER_HEATER
+        MEASURE_TYPE_CUSTOM2CUSTOM
+        MEASURE_TYPE_CUSTOM_IE
+        MEASURE_TYPE_WORKPLACE_SEQUENCING
+        ELECSYS_HVAC_AIRCON
+        ELECSYS_HVAC_LGCOMPAIRCONROOMAC
     End Enum
 
     ''' <summary>
@@ -163,6 +176,11 @@ Public Module GlobalVars
         METHOD_MEASURED_SAVINGS = 2
         METHOD_GENERAL = 3
         METHOD_PRESCRIBED = 4
+        METHOD_NEW_CONSTR = 5
+        METHOD_NEW_CONSTR_AService2 = 6
+        METHOD_SBD = 7
+        METHOD_ZNE = 8
+        METHOD_DOE = 9
     End Enum
 
     Public Enum BoilerApplication

@@ -32,7 +32,7 @@ Public Class MeasureSavingsCalc
                     Me.SavingsRes2 = SavingsRes2
                     SaveResults2()
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_CO_SENSOR
+                Case GlobalVars.MeasureType.TYPE_GARAGE_CO_SENSOR
                     Dim COSensorMsr As New COSensorMeasure
                     If Not COSensorMsr Is Nothing Then
                         COSensorMsr.LoadFromDatabase(iCurMeasureID, WorkingDatabase)
@@ -44,7 +44,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_AIR_COMPRESSOR
+                Case GlobalVars.MeasureType.TYPE_AIR_COMP
                     Dim AirCompFuncs As New AirCompressorMeasure
                     If Not AirCompFuncs Is Nothing Then
                         AirCompFuncs.LoadFromDB(iCurMeasureID, WorkingDatabase)
@@ -54,7 +54,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_DAIRY_PUMPS
+                Case GlobalVars.MeasureType.TYPE_DAIRY_PUMP
                     Dim PumpInfo As modCSDairyPumps.tDairyPumpInfo
                     Call LoadDairyPumpDetail(iCurMeasureID, PumpInfo)
                     Call CalDairyPumpSavings(PumpInfo, Me.SavingsRes)
@@ -62,7 +62,7 @@ Public Class MeasureSavingsCalc
                     Call Me.SaveResults()
 
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_DCV
+                Case GlobalVars.MeasureType.TYPE_DEMAND_CONTROL_VENT
                     Dim DCVFuncs As New DCVMeasure
                     If Not DCVFuncs Is Nothing Then
                         DCVFuncs.LoadFromDatabase(iCurMeasureID, WorkingDatabase)
@@ -72,7 +72,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_ES_FAN_SYSTEMS
+                Case GlobalVars.MeasureType.TYPE_FAN_SYSTEM
                     Dim ESFanFuncs As New FanSystemMeasure
                     If Not ESFanFuncs Is Nothing Then
                         ESFanFuncs.LoadFromDB(iCurMeasureID, Working2013)
@@ -106,7 +106,7 @@ Public Class MeasureSavingsCalc
                     Me.SavingsRes2 = SavingsRes2
                     SaveResults2()
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_CM_INJECTION
+                Case GlobalVars.MeasureType.TYPE_INJ_MOLD
                     Dim CMInjMsr As New modCMInjMolder.InjectionMolderMeasure
                     If Not CMInjMsr Is Nothing Then
                         CMInjMsr.LoadFromDB(iCurMeasureID, Working2013)
@@ -116,7 +116,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_CM_MOTORS
+                Case GlobalVars.MeasureType.TYPE_MOTOR
                     Dim CMMotorMsr As New CMMotorMeasure
                     If Not CMMotorMsr Is Nothing Then
                         CMMotorMsr.LoadData(iCurMeasureID)
@@ -128,7 +128,7 @@ Public Class MeasureSavingsCalc
                         SaveResults2()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_INT_LIGHTING_RETROFIT
+                Case GlobalVars.MeasureType.TYPE_LIGHTING
                     Dim LightMsr As New LightingMeasure
                     LightMsr.LoadFromDatabase(iCurMeasureID, Working2013)
                     LightMsr.CalcSavings()
@@ -139,7 +139,7 @@ Public Class MeasureSavingsCalc
                     SaveResultsIE()
 
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_INT_LIGHTING_CONTROLS
+                Case GlobalVars.MeasureType.TYPE_LIGHTING_CONTROL
                     Dim LightMsr As New LightingControlsMeasure
                     LightMsr.LoadFromDatabase(iCurMeasureID, Working2013)
                     LightMsr.CalcSavings()
@@ -153,7 +153,7 @@ Public Class MeasureSavingsCalc
                     Me.SavingsRes2 = SavingsRes2
                     SaveResults2()
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_BOILERS
+                Case GlobalVars.MeasureType.TYPE_BOILER
                     Dim BoilerMsr As New BoilerMeasure
                     If Not BoilerMsr Is Nothing Then
                         BoilerMsr.LoadFromDatabase(iCurMeasureID, Working2013)
@@ -162,7 +162,7 @@ Public Class MeasureSavingsCalc
                         Me.SaveResults2()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_WET_CLEANING
+                Case GlobalVars.MeasureType.TYPE_WET_CLEANING
                     Dim WetCleaningMsr As New WetCleaningMeasure
                     If Not WetCleaningMsr Is Nothing Then
                         WetCleaningMsr.LoadFromDatabase(iCurMeasureID, WorkingDatabase)
@@ -171,7 +171,7 @@ Public Class MeasureSavingsCalc
                         Me.SaveResults2()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_PLASTIC_DRYER
+                Case GlobalVars.MeasureType.TYPE_PULSE_COOLING
                     Dim PCDFuncs As New PCDMeasure
                     If Not PCDFuncs Is Nothing Then
                         PCDFuncs.LoadFromDatabase(iCurMeasureID, Working2013)
@@ -181,7 +181,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_PUMP_SYSTEM
+                Case GlobalVars.MeasureType.TYPE_PUMPING_SYSTEM
                     Dim PumpFuncs As New PumpSystemMeasure
                     If Not PumpFuncs Is Nothing Then
                         PumpFuncs.LoadFromDB(Me.iCurMeasureID, Working2013)
@@ -191,7 +191,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_POC
+                Case GlobalVars.MeasureType.TYPE_PUMP_OFF_CONTROL
                     Dim POCFuncs As New PumpOffControllerFuncs.POCMeasure
                     If Not POCFuncs Is Nothing Then
                         POCFuncs.LoadFromDatabase(iCurMeasureID, Working2013)
@@ -201,7 +201,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_RCDOOR
+                Case GlobalVars.MeasureType.TYPE_RAPID_CLOSE_DOORS
                     Dim RCDoorFuncs As New RCDoorsMeasure.RapidCloseDoorMeasure
                     If Not RCDoorFuncs Is Nothing Then
                         RCDoorFuncs.LoadFromDB(iCurMeasureID, Working2013)
@@ -211,7 +211,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_TANKIN
+                Case GlobalVars.MeasureType.TYPE_REFRIGERATED_TANK
                     Dim TankinMsr As New TankinsMeasureFuncs.TankinsMeasure
                     If Not TankinMsr Is Nothing Then
                         TankinMsr.LoadFromDatabase(iCurMeasureID)
@@ -221,7 +221,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_STEAM_TRAPS
+                Case GlobalVars.MeasureType.TYPE_STEAM_TRAP
                     Dim SteamTrapFuncs As New SteamTrapMeasureFuncs.SteamTrapMeasure
                     If Not SteamTrapFuncs Is Nothing Then
                         SteamTrapFuncs.LoadFromDatabase(iCurMeasureID)
@@ -231,7 +231,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_DRIP_IRRIG
+                Case GlobalVars.MeasureType.TYPE_DRIP_IRRIGATION
                     Dim DripFuncs As New DripIrrigationMeasure
                     If Not DripFuncs Is Nothing Then
                         DripFuncs.LoadDripMeasureInfo(iCurMeasureID, Working2013)
@@ -241,7 +241,7 @@ Public Class MeasureSavingsCalc
                         SaveResults()
                     End If
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_THERMAL_OXIDIZER
+                Case GlobalVars.MeasureType.TYPE_THERMAL_OXIDIZER
                     Dim toFuncs As New ThermalOxidizerMeasure
                     If Not toFuncs Is Nothing Then
                         toFuncs.LoadFromDatabase(iCurMeasureID, Working2013)
@@ -263,7 +263,7 @@ Public Class MeasureSavingsCalc
                     Me.SavingsRes2 = SavingsRes2
                     SaveResults2()
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_PVSD
+                Case GlobalVars.MeasureType.TYPE_PVSD
                     Dim PVSDFuncs As New PVSDMeasure
                     If Not PVSDFuncs Is Nothing Then
                         PVSDFuncs.LoadFromDatabase(iCurMeasureID, Working2013)
@@ -279,7 +279,7 @@ Public Class MeasureSavingsCalc
                     Me.SavingsRes2 = SavingsRes2
                     SaveResults2()
 
-                Case GlobalVars.MeasureType.MEASURE_TYPE_WASTE_WATER
+                Case GlobalVars.MeasureType.TYPE_WASTEWATER_RETRO
                     Dim WasteWaterFuncs As New WasteWaterMeasure
                     If Not WasteWaterFuncs Is Nothing Then
                         WasteWaterFuncs.LoadFromDatabase(iCurMeasureID, New WasteWaterMeasure.WasteWaterInfo)

@@ -43,6 +43,7 @@ Public Class PVSDMeasure
 
         Dim Rs As ADODB.Recordset
         Dim strSQL As String
+        iCurMeasureID = iID
         strSQL = "SELECT * FROM PVSDMeasure WHERE ID =" & iID
         Rs = WorkingDatabase.Execute(strSQL)
 
@@ -105,7 +106,7 @@ Public Class PVSDMeasure
         LoadPVSDEffcy(fEfficiency, iStrategy)
         LoadPVSDEffcy(fEfficiencyP, iStrategyP)
 
-        'Get total operating hours (daily) for base and propose
+        'Get total operating hours (yearly) for base and propose
         'Assume total operating hours will not change.
         SavingsRes.dBaselineHourMod = CurMotOpHrs.fTotalsHrs
         SavingsRes.dProposedHourMod = CurMotOpHrs.fTotalsHrs
@@ -115,8 +116,8 @@ Public Class PVSDMeasure
 
             'get power & usage for each stage of baseline
             fPower = (CurMotRes.fKW * fEfficiency(iCnt))
-            ' Stage hours are a share of the daily total. For example, 24 hours at 25 % gives 6
-            ' hours.
+            ' Stage hours are a share of the yearly total. For example, 8760 hours at 25 % gives
+            ' 2190 hours.
             fHours = CurMotOpHrs.fTotalsHrs * (fCurPctE(iCnt) / 100)
 
             'accumulate baseline totals based on each operating stage

@@ -221,7 +221,7 @@ Friend Class PumpSystem1
 
         ' The pumping application is mandatory only for the JALNORIA utility. Checks run in this
         ' order and only the first failure is reported, with focus moved to that control.
-        If cmbPumpingApplication.SelectedIndex = -1 And iDefaultUtility = Utility.JALNORIA Then
+        If cmbPumpingApplication.SelectedIndex = -1 And iDefaultUtility = Utility.PGE Then
             msg1 = "You must select a Pumping Application before continuing."
             MsgBox(msg1, MsgBoxStyle.Critical, "CCT2013")
             cmbPumpingApplication.Focus()

@@ -229,7 +229,7 @@ Friend Class frmGeneral1
         ' Empty text leaves the previous BaseHourValue in CurInfo.
         If Not txtBaseHour.Text = "" Then
             ' An out-of-range value is not stored, and focus stays on the box.
-            If SafeMaxDateTime(DateTimeType.HOUR, txtBaseHour.Text) Then
+            If SafeMaxDateTime(DateTimeType.DATETIME_HOUR, txtBaseHour.Text) Then
                 CurInfo.BaseHourValue = SafeCDbl((txtBaseHour.Text))
             Else
                 txtBaseHour.Focus()

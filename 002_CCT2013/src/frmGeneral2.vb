@@ -90,7 +90,7 @@ Friend Class frmGeneral2
         iCurSiteID = iSiteID
         iCurMeasureID = iMeasID
 
-        iMeasureType = MeasureType.MEASURETYPE_CUSTOM
+        iMeasureType = MeasureType.TYPE_GENERAL
         CalcMethod = CalcMethod.METHOD_MEASURED_SAVINGS
         iNumSheets = SheetsPerMeasure(iMeasureType, CalcMethod)
 
@@ -319,10 +319,10 @@ Friend Class frmGeneral2
         'select the zeroeth entry
         Me.cmbBonusCategory.SelectedIndex = 0
 
-        ' Only show bonus categories for Utility.ALMELOR.
-        Me.lblBonusCategory.Visible = (iDefaultUtility = Utility.ALMELOR)
+        ' Only show bonus categories for Utility.SDGE.
+        Me.lblBonusCategory.Visible = (iDefaultUtility = Utility.SDGE)
         ' This decides final visibility and overrides the earlier Visible = True.
-        Me.cmbBonusCategory.Visible = (iDefaultUtility = Utility.ALMELOR)
+        Me.cmbBonusCategory.Visible = (iDefaultUtility = Utility.SDGE)
     End Sub
 
 

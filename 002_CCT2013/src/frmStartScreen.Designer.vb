@@ -18,11 +18,21 @@ Partial Class frmStartScreen
     Public WithEvents lvwMeasures As System.Windows.Forms.ListView
     Public WithEvents colMeasureName As System.Windows.Forms.ColumnHeader
     Public WithEvents colMeasureType As System.Windows.Forms.ColumnHeader
+    Public WithEvents cmbMeasureType As System.Windows.Forms.ComboBox
+    Public WithEvents cmdAddMeasure As System.Windows.Forms.Button
+    Public WithEvents cmdOpenMeasure As System.Windows.Forms.Button
+    Public WithEvents cmdRecalcAll As System.Windows.Forms.Button
+    Public WithEvents cmdBonusSummary As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblProjName = New System.Windows.Forms.Label()
         Me.lvwMeasures = New System.Windows.Forms.ListView()
         Me.colMeasureName = New System.Windows.Forms.ColumnHeader()
         Me.colMeasureType = New System.Windows.Forms.ColumnHeader()
+        Me.cmbMeasureType = New System.Windows.Forms.ComboBox()
+        Me.cmdAddMeasure = New System.Windows.Forms.Button()
+        Me.cmdOpenMeasure = New System.Windows.Forms.Button()
+        Me.cmdRecalcAll = New System.Windows.Forms.Button()
+        Me.cmdBonusSummary = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblProjName
@@ -55,11 +65,56 @@ Partial Class frmStartScreen
         Me.colMeasureType.Text = "Type"
         Me.colMeasureType.Width = 270
         '
+        'cmbMeasureType
+        '
+        Me.cmbMeasureType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbMeasureType.Location = New System.Drawing.Point(12, 356)
+        Me.cmbMeasureType.Name = "cmbMeasureType"
+        Me.cmbMeasureType.Size = New System.Drawing.Size(300, 21)
+        Me.cmbMeasureType.TabIndex = 2
+        '
+        'cmdAddMeasure
+        '
+        Me.cmdAddMeasure.Location = New System.Drawing.Point(320, 354)
+        Me.cmdAddMeasure.Name = "cmdAddMeasure"
+        Me.cmdAddMeasure.Size = New System.Drawing.Size(120, 26)
+        Me.cmdAddMeasure.TabIndex = 3
+        Me.cmdAddMeasure.Text = "Add Measure"
+        '
+        'cmdOpenMeasure
+        '
+        Me.cmdOpenMeasure.Location = New System.Drawing.Point(452, 354)
+        Me.cmdOpenMeasure.Name = "cmdOpenMeasure"
+        Me.cmdOpenMeasure.Size = New System.Drawing.Size(120, 26)
+        Me.cmdOpenMeasure.TabIndex = 4
+        Me.cmdOpenMeasure.Text = "Open Measure"
+        '
+        'cmdRecalcAll
+        '
+        Me.cmdRecalcAll.Location = New System.Drawing.Point(12, 392)
+        Me.cmdRecalcAll.Name = "cmdRecalcAll"
+        Me.cmdRecalcAll.Size = New System.Drawing.Size(180, 26)
+        Me.cmdRecalcAll.TabIndex = 5
+        Me.cmdRecalcAll.Text = "Recalculate All Savings"
+        '
+        'cmdBonusSummary
+        '
+        Me.cmdBonusSummary.Location = New System.Drawing.Point(204, 392)
+        Me.cmdBonusSummary.Name = "cmdBonusSummary"
+        Me.cmdBonusSummary.Size = New System.Drawing.Size(180, 26)
+        Me.cmdBonusSummary.TabIndex = 6
+        Me.cmdBonusSummary.Text = "Bonus Summary"
+        '
         'frmStartScreen
         '
-        Me.ClientSize = New System.Drawing.Size(584, 400)
+        Me.ClientSize = New System.Drawing.Size(584, 432)
         Me.Controls.Add(Me.lblProjName)
         Me.Controls.Add(Me.lvwMeasures)
+        Me.Controls.Add(Me.cmbMeasureType)
+        Me.Controls.Add(Me.cmdAddMeasure)
+        Me.Controls.Add(Me.cmdOpenMeasure)
+        Me.Controls.Add(Me.cmdRecalcAll)
+        Me.Controls.Add(Me.cmdBonusSummary)
         Me.Icon = New System.Drawing.Icon(GetType(frmStartScreen).Assembly.GetManifestResourceStream("CCT2013.CCT2013.ico"))
         Me.Name = "frmStartScreen"
         Me.Text = "CCT2013"

@@ -31,10 +31,17 @@ Public Module TestDocs
         Return Conn
     End Function
 
-    ''' <summary>Starts the program's globals on the test folder, as the program's start does.</summary>
+    ''' <summary>
+    ''' Starts the program's globals on the test folder, as the program's start does, with no
+    ''' sheet of an earlier test left open.
+    ''' </summary>
     Public Sub Start()
         CloseDatabases()
         GlobalVars.InitGlobalVars()
+        FormStack.GotoMainPage(frmStartScreen.DefInstance)
+        For Each Sheet As System.Windows.Forms.Form In New List(Of System.Windows.Forms.Form)(System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form))
+            Sheet.Hide()
+        Next
     End Sub
 
     Private Sub CloseDatabases()

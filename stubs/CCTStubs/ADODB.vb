@@ -58,8 +58,42 @@ Namespace ADODB
         Friend Function CreateCommand(ByVal sql As String) As SqliteCommand
             If m_Conn Is Nothing Then Throw New InvalidOperationException("The connection is closed.")
             Dim cmd As SqliteCommand = m_Conn.CreateCommand()
-            cmd.CommandText = Regex.Replace(sql, "^\s*DELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
+            ' Jet takes "DELETE * FROM" and a number run into a following And or Or ("5And").
+            sql = Regex.Replace(sql, "^\s*DELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "(?<=\b\d+)(?=(And|Or)\b)", " ", RegexOptions.IgnoreCase)
+            cmd.CommandText = ExpandSelectAliases(sql)
             Return cmd
+        End Function
+
+        ''' <summary>
+        ''' Jet lets a select list use the aliases it names earlier ("Max(x) AS Hi, Hi * 2 AS y");
+        ''' SQLite does not, so each such use is replaced by the aliased expression.
+        ''' </summary>
+        Private Shared Function ExpandSelectAliases(ByVal sql As String) As String
+            Dim m As Match = Regex.Match(sql, "^\s*SELECT\s+(.*?)\s+FROM\s", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not m.Success Then Return sql
+            Dim list As String = m.Groups(1).Value
+            Dim items As New List(Of String)
+            Dim depth As Integer = 0, start As Integer = 0, quoted As Boolean = False
+            For i As Integer = 0 To list.Length - 1
+                Select Case list(i)
+                    Case "'"c : quoted = Not quoted
+                    Case "("c : If Not quoted Then depth += 1
+                    Case ")"c : If Not quoted Then depth -= 1
+                    Case ","c
+                        If depth = 0 AndAlso Not quoted Then items.Add(list.Substring(start, i - start)) : start = i + 1
+                End Select
+            Next
+            items.Add(list.Substring(start))
+            Dim aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            For i As Integer = 0 To items.Count - 1
+                For Each kv As KeyValuePair(Of String, String) In aliases
+                    items(i) = Regex.Replace(items(i), "(?<![\w.])" & Regex.Escape(kv.Key) & "(?!\w)", "(" & kv.Value & ")", RegexOptions.IgnoreCase)
+                Next
+                Dim a As Match = Regex.Match(items(i), "^(.*)\s+AS\s+(\w+)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+                If a.Success Then aliases(a.Groups(2).Value) = a.Groups(1).Value
+            Next
+            Return sql.Substring(0, m.Groups(1).Index) & String.Join(",", items) & sql.Substring(m.Groups(1).Index + m.Groups(1).Length)
         End Function
 
         ''' <summary>
@@ -219,6 +253,10 @@ Namespace ADODB
                 While reader.Read()
                     Dim row(reader.FieldCount - 1) As Object
                     reader.GetValues(row)
+                    For i As Integer = 0 To row.Length - 1
+                        ' Jet's Long Integer is 32 bits.
+                        If TypeOf row(i) Is Long AndAlso CLng(row(i)) >= Integer.MinValue AndAlso CLng(row(i)) <= Integer.MaxValue Then row(i) = CInt(row(i))
+                    Next
                     m_Rows.Add(row)
                     m_Dirty.Add(Nothing)
                 End While
