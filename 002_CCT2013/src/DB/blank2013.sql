@@ -668,3 +668,30 @@ CREATE TABLE PumpOffControllerDetail (
     StrokesPerMinute DOUBLE NOT NULL DEFAULT 0,
     MotorHP DOUBLE NOT NULL DEFAULT 0
 );
+
+-- The simulation wizard's lookups: which building types, vintages and HVAC prototypes each
+-- Engage measure (ID) can be simulated for.
+CREATE TABLE EngageLookupMeasureCompatibility (
+    ID INTEGER NOT NULL,
+    BuildingTypeID INTEGER NOT NULL,
+    VintageID INTEGER NOT NULL,
+    HVACPrototypeID INTEGER NOT NULL
+);
+CREATE TABLE EngageLookupBuildingType (
+    ID INTEGER PRIMARY KEY,
+    BuildingType TEXT NOT NULL
+);
+CREATE TABLE EngageLookupVintage (
+    ID INTEGER PRIMARY KEY,
+    Vintage TEXT NOT NULL
+);
+CREATE TABLE EngageLookupHVACPrototype (
+    ID INTEGER PRIMARY KEY,
+    HVACPrototype TEXT NOT NULL
+);
+INSERT INTO EngageLookupBuildingType (ID, BuildingType) VALUES (1, 'Office'), (2, 'Retail'), (3, 'School'), (4, 'Warehouse');
+INSERT INTO EngageLookupVintage (ID, Vintage) VALUES (1, 'Before 1978'), (2, '1978-1992'), (3, '1993-2001'), (4, '2002-2005'), (5, 'After 2005');
+INSERT INTO EngageLookupHVACPrototype (ID, HVACPrototype) VALUES (1, 'Packaged Single Zone'), (2, 'Packaged VAV'), (3, 'Built-up VAV'), (4, 'Split System');
+INSERT INTO EngageLookupMeasureCompatibility (ID, BuildingTypeID, VintageID, HVACPrototypeID) VALUES
+    (1, 1, 1, 1), (1, 1, 2, 1), (1, 2, 1, 1), (1, 2, 2, 4),
+    (2, 1, 3, 2), (2, 1, 4, 3), (2, 3, 3, 3), (2, 3, 5, 3);
