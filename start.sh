@@ -12,4 +12,5 @@ for db in blank2013 working2013; do
   [ -f "$docs/DB/$db.mdb" ] || sqlite3 "$docs/DB/$db.mdb" < "$bin/DB/blank2013.sql"
 done
 export MONO_IOMAP=all LANG=en_US.UTF-8
-if [ -n "${DISPLAY:-}" ]; then exec mono "$bin/CCT2013.exe"; else exec xvfb-run -a mono "$bin/CCT2013.exe"; fi
+# Without a display it runs in Xvfb, with a window manager (the sheets rely on activation).
+if [ -n "${DISPLAY:-}" ]; then exec mono "$bin/CCT2013.exe"; else exec xvfb-run -a sh -c "openbox & exec mono '$bin/CCT2013.exe'"; fi

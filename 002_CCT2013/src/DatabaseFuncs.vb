@@ -255,4 +255,20 @@ Public Module DatabaseFuncs
         Return Utils.SafeCInt(QueryValue("SELECT ControlType FROM LightingControlDetail WHERE ID = ? AND LineItem = ?", 0, iMeasID, iLineItem))
     End Function
 
+    ''' <summary>
+    ''' The weather ID of a site's city (its place in sheet 1's list, counted from 1, which is its
+    ''' WeatherZone ID): that ID less 1, so the first city is 0; -1 for no city.
+    ''' </summary>
+    Public Function LookupWeatherIDZone(ByVal iCity As Integer) As Integer
+        Return Utils.SafeCInt(QueryValue("SELECT ID - 1 FROM WeatherZone WHERE ID = ?", -1, iCity))
+    End Function
+
+    ''' <summary>
+    ''' The peak demand period of a weather zone (counted from 1, the WeatherZone ID): its first
+    ''' day as month/day, a space, and its hours, e.g. "8/15 14:00-17:00"; "" for no zone.
+    ''' </summary>
+    Public Function GetDemandHours(ByVal iZone As Short) As String
+        Return Utils.SafeCStr(QueryValue("SELECT DemandHours FROM WeatherZone WHERE ID = ?", "", iZone))
+    End Function
+
 End Module

@@ -44,7 +44,7 @@ Public Class PSProfileTable
 
             ' Only three pump columns exist, so Site.NumPumps must not exceed 3.
             For cPump = 0 To m_MeasureInfo.Site.NumPumps - 1
-                OpRow(3 + cPump) = OpMode.UsePump(cPump)
+                OpRow(3 + cPump) = OpMode.IsActive(cPump)
             Next
             OpMode = Nothing
             Rows.Add(OpRow)
@@ -81,11 +81,11 @@ Public Class PSProfileTable
                 ' mode without it.
                 MyBase.OnColumnChanged(e)
             Case 3  'first operation pump
-                OpMode.UsePump(0) = Utils.SafeCInt(e.ProposedValue)
+                OpMode.IsActive(0) = Utils.SafeCInt(e.ProposedValue)
             Case 4  'second operation pump
-                OpMode.UsePump(1) = Utils.SafeCInt(e.ProposedValue)
+                OpMode.IsActive(1) = Utils.SafeCInt(e.ProposedValue)
             Case 5  'third operaton pump
-                OpMode.UsePump(2) = Utils.SafeCInt(e.ProposedValue)
+                OpMode.IsActive(2) = Utils.SafeCInt(e.ProposedValue)
         End Select
 
         OpMode = Nothing

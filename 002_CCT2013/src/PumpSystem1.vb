@@ -219,7 +219,7 @@ Friend Class PumpSystem1
 
         Dim msg1 As String
 
-        ' The pumping application is mandatory only for the JALNORIA utility. Checks run in this
+        ' The pumping application is mandatory only for the PGE utility. Checks run in this
         ' order and only the first failure is reported, with focus moved to that control.
         If cmbPumpingApplication.SelectedIndex = -1 And iDefaultUtility = Utility.PGE Then
             msg1 = "You must select a Pumping Application before continuing."

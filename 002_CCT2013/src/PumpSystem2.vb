@@ -47,7 +47,7 @@ Public Class PumpSystem2
                 If m_IsExisting Then
                     ' EnableInputs runs only here. It reads ReplacementInfo for the current pump,
                     ' so m_PumpNum and m_IsExisting must already be set.
-                    m_PumpInfo = m_MeasureInfo.Pumps(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
                     EnableInputs()
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
@@ -71,7 +71,7 @@ Public Class PumpSystem2
             If Not m_MeasureInfo Is Nothing Then
                 UnbindControls()
                 If m_IsExisting Then
-                    m_PumpInfo = m_MeasureInfo.Pumps(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
                 End If
@@ -106,7 +106,7 @@ Public Class PumpSystem2
             If Not m_MeasureInfo Is Nothing Then
                 UnbindControls()
                 If m_IsExisting Then
-                    m_PumpInfo = m_MeasureInfo.Pumps(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
                 End If

@@ -113,7 +113,7 @@ Partial Public Class PumpSystem2a
                 m_SiteInfo = m_MeasureInfo.Site
 
                 If (m_IsExisting) Then
-                    m_PumpInfo = m_MeasureInfo.Pump(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
                     EnableInputs()
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
@@ -147,7 +147,7 @@ Partial Public Class PumpSystem2a
                 UnbindControls()
 
                 If (m_IsExisting) Then
-                    m_PumpInfo = m_MeasureInfo.Pump(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
                 End If
@@ -183,7 +183,7 @@ Partial Public Class PumpSystem2a
                 UnbindControls()
 
                 If (m_IsExisting) Then
-                    m_PumpInfo = m_MeasureInfo.Pump(m_PumpNum)
+                    m_PumpInfo = m_MeasureInfo.BaselinePumps(m_PumpNum)
 
                 Else
                     m_PumpInfo = m_MeasureInfo.ProposedPumps(m_PumpNum)
@@ -221,9 +221,9 @@ Partial Public Class PumpSystem2a
         iInstType = LookupMeasureInstallType(iCurMeasureID)
 
         If (m_IsExisting) Then
-            Utils.SetFormHeader(Me, MeasureTypeIDToStr(MeasureTypeID.PUMP_SYSTEM), "Sheet " & "2A")
+            Utils.SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet " & "2A")
         Else
-            Utils.SetFormHeader(Me, MeasureTypeIDToStr(MeasureTypeID.PUMP_SYSTEM), "Sheet " & "7A")
+            Utils.SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet " & "7A")
         End If
 
         lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & CStr(iCurSiteID), "", Nothing)
@@ -304,11 +304,11 @@ Partial Public Class PumpSystem2a
     Private Sub cmdMotorDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SaveData()
         SavePosition(Me, False)
-        PumpSystem3.DefInstance.IsExisting = m_IsExisting
-        PumpSystem3.DefInstance.PumpNum = m_PumpNum + 1
+        PumpSystem2.DefInstance.IsExisting = m_IsExisting
+        PumpSystem2.DefInstance.PumpNum = m_PumpNum + 1
         PushForm(Me)
         Me.Visible = False
-        PumpSystem3.DefInstance.DoFormDisplay(iCurProjID, iCurSponID, iCurSiteID, iCurMeasureID)
+        PumpSystem2.DefInstance.DoFormDisplay(iCurProjID, iCurSponID, iCurSiteID, iCurMeasureID)
     End Sub
 
     Private Sub LoadData()
@@ -496,7 +496,7 @@ Partial Public Class PumpSystem2a
                 If txtFlow.Enabled Then
                     ' Vertical turbine pumps skip the range test, although the limits are still
                     ' queried.
-                    If iType <> PumpTypes.VERTICAL_TURBINE Then
+                    If iType <> PumpTypes.CENTRIF_VERTICAL_TURBINE Then
                         If m_PumpInfo.Flow < iMin OrElse m_PumpInfo.Flow > iMax Then
                             sMsg = "Invalid Flow value for Pump type. Must be between " _
                                 & iMin & " and " & iMax & " (inclusive)."
@@ -566,7 +566,7 @@ Partial Public Class PumpSystem2a
         End If
 
 
-        ' This runs whatever fields are enabled. The motor data is entered on the PumpSystem3
+        ' This runs whatever fields are enabled. The motor data is entered on the PumpSystem2
         ' sheet.
         If m_PumpInfo.DriveMotor.HP = 0 Then
             sMsg = "You must enter Pump Drive Motor information before continuing."
@@ -886,13 +886,13 @@ Partial Public Class PumpSystem2a
 
                 'add the series
                 .AddSeries(0)
-                .Series(0) = "Pump Curve"
+                .SeriesName(0) = "Pump Curve"
                 .AxisXType(0) = AxisType.Primary
                 .AxisYType(0) = AxisType.Primary
                 .SeriesChartType(0) = SeriesChartType.Spline
 
                 .AddSeries(1)
-                .Series(1) = "Eff. Curve"
+                .SeriesName(1) = "Eff. Curve"
                 .AxisXType(1) = AxisType.Primary
                 .AxisYType(1) = AxisType.Secondary
                 .SeriesChartType(1) = SeriesChartType.Spline

@@ -205,7 +205,7 @@ Friend Class PumpSystem4
     ''' Edit does nothing, so a cell never enters edit mode even if the grid's ReadOnly setting
     ''' changes.
     ''' </summary>
-    Private Class ReadonlyColumn
+    Friend Class ReadonlyColumn
         Inherits DataGridTextBoxColumn
 
         Protected Overrides Sub Edit(ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal bounds As System.Drawing.Rectangle, ByVal [readOnly] As Boolean, ByVal instantText As String, ByVal cellIsVisible As Boolean)
@@ -822,10 +822,10 @@ Friend Class PumpSystem4
                 End If
 
                 For j = 0 To m_MeasureInfo.Site.NumPumps - 1
-                    If Opers(i).IsPumpActive(j) Then
+                    If Opers(i).IsActive(j) Then
                         If IsExisting Then
-                            XB = Math.Min(XB, m_MeasureInfo.PumpSystemPumps(j).HeadShutoff)
-                            XA = Math.Max(XA, m_MeasureInfo.PumpSystemPumps(j).HeadShutoff)
+                            XB = Math.Min(XB, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
+                            XA = Math.Max(XA, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
                         Else
                             XB = Math.Min(XB, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
                             XA = Math.Max(XA, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
@@ -850,9 +850,9 @@ Friend Class PumpSystem4
                     Dim Sum As Double = 0.0#
                     Dim k As Integer
                     For k = 0 To m_MeasureInfo.Site.NumPumps - 1
-                        If Opers(i).IsPumpActive(k) Then
+                        If Opers(i).IsActive(k) Then
                             If IsExisting Then
-                                Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.PumpSystemPumps(k), XYData(j).y)
+                                Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(k), XYData(j).y)
                             Else
                                 Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(k), XYData(j).y)
                             End If
@@ -867,9 +867,9 @@ Friend Class PumpSystem4
                     Dim Sum As Double = 0.0#
                     Dim k As Integer
                     For k = 0 To m_MeasureInfo.Site.NumPumps - 1
-                        If Opers(i).IsPumpActive(k) Then
+                        If Opers(i).IsActive(k) Then
                             If IsExisting Then
-                                Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.PumpSystemPumps(k), XYData(j).y)
+                                Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(k), XYData(j).y)
                             Else
                                 Sum = Sum + m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(k), XYData(j).y)
                             End If
@@ -902,10 +902,10 @@ Friend Class PumpSystem4
                 For j = 0 To m_MeasureInfo.Site.NumPumps - 1
                     ReDim Preserve XMax(j)
                     ReDim Preserve XDat(j)
-                    If Opers(i).IsPumpActive(j) Then
+                    If Opers(i).IsActive(j) Then
                         If IsExisting Then
-                            XMax(j) = m_MeasureInfo.PumpSystemPumps(j).Flow
-                            XDat(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.PumpSystemPumps(j), 0.0#)
+                            XMax(j) = m_MeasureInfo.BaselinePumps(j).Flow
+                            XDat(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(j), 0.0#)
                         Else
                             XMax(j) = m_MeasureInfo.ProposedPumps(j).Flow
                             XDat(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(j), 0.0#)
@@ -915,10 +915,10 @@ Friend Class PumpSystem4
                 ' Only pumps 0 and 1 are mirrored, so the series branch indexes XMax(1) and
                 ' XDat(1) and needs at least two pumps. An inactive pump's entry stays 0 until it
                 ' is copied from the other pump here.
-                If Not Opers(i).IsPumpActive(0) Then
+                If Not Opers(i).IsActive(0) Then
                     XMax(0) = XMax(1)
                     XDat(0) = XDat(1)
-                ElseIf Not Opers(i).IsPumpActive(1) Then
+                ElseIf Not Opers(i).IsActive(1) Then
                     XMax(1) = XMax(0)
                     XDat(1) = XDat(0)
                 End If
@@ -941,9 +941,9 @@ Friend Class PumpSystem4
                     Dim Sum As Double = 0.0#
                     Dim k As Integer
                     For k = 0 To m_MeasureInfo.Site.NumPumps - 1
-                        If Opers(i).IsPumpActive(k) Then
+                        If Opers(i).IsActive(k) Then
                             If IsExisting Then
-                                Sum = Sum + m_MeasureInfo.HeadForCombined(m_MeasureInfo.PumpSystemPumps(k), XYData(j).x)
+                                Sum = Sum + m_MeasureInfo.HeadForCombined(m_MeasureInfo.BaselinePumps(k), XYData(j).x)
                             Else
                                 Sum = Sum + m_MeasureInfo.HeadForCombined(m_MeasureInfo.ProposedPumps(k), XYData(j).x)
                             End If
@@ -982,7 +982,7 @@ Friend Class PumpSystem4
             .AxisXMinimum(0) = 0
             .AxisYMinimum(0) = 0
             .AddSeries(0)
-            .Item(0) = "Combined Pump Curve @ " & name
+            .SeriesName(0) = "Combined Pump Curve @ " & name
             .AxisXType(0) = DataVisualization.Charting.AxisType.Primary
             .AxisYType(0) = DataVisualization.Charting.AxisType.Primary
             .SeriesChartType(0) = DataVisualization.Charting.SeriesChartType.Spline

@@ -281,7 +281,7 @@ Friend Class PumpSystem5
         tsYearly.HeaderForeColor = dg.HeaderForeColor
 
         'Set first column style
-        txtCol = New ReadonlyColumn
+        txtCol = New PumpSystem4.ReadonlyColumn
         txtCol.MappingName = "Pump"
         txtCol.HeaderText = "Operating Mode (flow rate)"
         txtCol.Width = 200
@@ -291,7 +291,7 @@ Friend Class PumpSystem5
         'Format annual operating hours field
 		'-----------------------------------
 		If (Not m_IsExisting) Or IsDaily Then
-			txtCol = New ReadonlyColumn
+			txtCol = New PumpSystem4.ReadonlyColumn
 		Else
 			txtCol = New DataGridColoredTextBoxColumn
 		End If
@@ -343,7 +343,7 @@ Friend Class PumpSystem5
         tsDaily.HeaderForeColor = dg.HeaderForeColor
 
         '1st column style
-        txtCol = New ReadonlyColumn
+        txtCol = New PumpSystem4.ReadonlyColumn
         txtCol.MappingName = "Pump"
         txtCol.HeaderText = "Operating Mode (flow rate)"
         txtCol.Width = 200
@@ -358,7 +358,7 @@ Friend Class PumpSystem5
 			' Month cells are editable only for the existing case. The total-column type also
 			' locks the last two total rows.
 			If Not m_IsExisting Then
-				txtCol = New ReadonlyColumn
+				txtCol = New PumpSystem4.ReadonlyColumn
 			Else
 				txtCol = New DataGridColoredTextTotalBoxColumn
 			End If
@@ -389,7 +389,7 @@ Friend Class PumpSystem5
         tsMonthly.HeaderForeColor = dg.HeaderForeColor
 
         '1st column style
-        txtCol = New ReadonlyColumn
+        txtCol = New PumpSystem4.ReadonlyColumn
         txtCol.MappingName = "Pump"
         txtCol.HeaderText = "Month"
         txtCol.Width = 200
@@ -404,7 +404,7 @@ Friend Class PumpSystem5
 			txtCol = New DataGridColoredTextBoxColumn
 
 			If Not m_IsExisting Then
-				txtCol = New ReadonlyColumn
+				txtCol = New PumpSystem4.ReadonlyColumn
 			Else
 				txtCol = New DataGridColoredTextBoxColumn
 			End If
@@ -665,9 +665,10 @@ Friend Class PumpSystem5
 			Exit Sub
 		End If
 
-		' If the cell at row 0, column 1 of the daily grid holds a String, every month column is
-		' shifted one to the right, and iOfs adds that shift to column indexes.
-		iOfs = IIf(Me.DataGrid2.Item(0, 1).GetType.Name = "String", 1, 0)
+		' If the cell at row 0, column 1 of the yearly grid holds a String (the mode label, before
+		' its table style is set), the hours column is shifted one to the right, and iOfs adds that
+		' shift to the column index written below.
+		iOfs = IIf(Me.DataGrid1.Item(0, 1).GetType.Name = "String", 1, 0)
 
 		For i = 0 To m_MeasureInfo.NumOperModes - 1
 			iHoursPerDay = 0
@@ -767,11 +768,11 @@ Friend Class PumpSystem5
 				For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
 
 					' Only pumps switched on in this mode add to the combined curve.
-					If Not OperMode(iOM).Pump(iPump) Then Continue For
+					If Not OperMode(iOM).IsActive(iPump) Then Continue For
 
 					If m_IsExisting Then
-						MinHead = Math.Min(MinHead, m_MeasureInfo.Pump(iPump).HeadShutoff)
-						MaxHead = Math.Max(MaxHead, m_MeasureInfo.Pump(iPump).HeadShutoff)
+						MinHead = Math.Min(MinHead, m_MeasureInfo.BaselinePumps(iPump).HeadShutoff)
+						MaxHead = Math.Max(MaxHead, m_MeasureInfo.BaselinePumps(iPump).HeadShutoff)
 					Else
 						MinHead = Math.Min(MinHead, m_MeasureInfo.ProposedPumps(iPump).HeadShutoff)
 						MaxHead = Math.Max(MaxHead, m_MeasureInfo.ProposedPumps(iPump).HeadShutoff)
@@ -794,9 +795,9 @@ Friend Class PumpSystem5
 				For i = 0 To 5
 					TotalFlow = 0
 					For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
-						If Not OperMode(iOM).Pump(iPump) Then Continue For
+						If Not OperMode(iOM).IsActive(iPump) Then Continue For
 						If m_IsExisting Then
-							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(m_MeasureInfo.Pump(iPump), udtCurvePoint(i).y)
+							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), udtCurvePoint(i).y)
 						Else
 							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(
 							m_MeasureInfo.ProposedPumps(iPump), udtCurvePoint(i).y)
@@ -812,9 +813,9 @@ Friend Class PumpSystem5
 				For i = 5 To 5
 					TotalFlow = 0
 					For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
-						If Not OperMode(iOM).Pump(iPump) Then Continue For
+						If Not OperMode(iOM).IsActive(iPump) Then Continue For
 						If m_IsExisting Then
-							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(m_MeasureInfo.Pump(iPump), udtCurvePoint(i).y)
+							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), udtCurvePoint(i).y)
 						Else
 							TotalFlow = TotalFlow + m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(iPump), udtCurvePoint(i).y)
 						End If
@@ -850,14 +851,14 @@ Friend Class PumpSystem5
 					OperMode(iOM) = CType(m_MeasureInfo.ProposedOperModes(iOM).Clone, PumpSystemOperMode)
 				End If
 				For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
-					If Not OperMode(iOM).Pump(iPump) Then Continue For
+					If Not OperMode(iOM).IsActive(iPump) Then Continue For
 					' The arrays grow to the highest selected pump index. Unselected pumps below
 					' that index stay at 0.
 					ReDim Preserve dblFlow(iPump)
 					ReDim Preserve dblCombinedFlow(iPump)
 					If m_IsExisting Then
-						dblFlow(iPump) = m_MeasureInfo.Pump(iPump).Flow
-						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.Pump(iPump), 0)
+						dblFlow(iPump) = m_MeasureInfo.BaselinePumps(iPump).Flow
+						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), 0)
 					Else
 						dblFlow(iPump) = m_MeasureInfo.ProposedPumps(iPump).Flow
 						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(iPump), 0)
@@ -887,9 +888,9 @@ Friend Class PumpSystem5
 				For i = 0 To 5
 					dblCombinedHead = 0
 					For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
-						If Not OperMode(iOM).Pump(iPump) Then Continue For
+						If Not OperMode(iOM).IsActive(iPump) Then Continue For
 						If m_IsExisting Then
-							dblCombinedHead = dblCombinedHead + m_MeasureInfo.HeadForCombined(m_MeasureInfo.Pump(iPump), udtCurvePoint(i).x)
+							dblCombinedHead = dblCombinedHead + m_MeasureInfo.HeadForCombined(m_MeasureInfo.BaselinePumps(iPump), udtCurvePoint(i).x)
 						Else
 							dblCombinedHead = dblCombinedHead + m_MeasureInfo.HeadForCombined(m_MeasureInfo.ProposedPumps(iPump), udtCurvePoint(i).x)
 						End If
@@ -926,7 +927,7 @@ Friend Class PumpSystem5
 
 			.AddSeries(0)
 
-			.Series(0) = "Combined Pump Curve @ " & name
+			.SeriesName(0) = "Combined Pump Curve @ " & name
 
 			.AxisXType(0) = DataVisualization.Charting.AxisType.Primary
 			.AxisYType(0) = DataVisualization.Charting.AxisType.Primary

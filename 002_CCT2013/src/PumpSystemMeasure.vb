@@ -243,6 +243,17 @@ Public Class PumpSystemMeasure
     YEARLY = 1
   End Enum
 
+  ''' <summary>
+  ''' The pumps of an operating mode by their place in a series system, as the mode's default
+  ''' indexer (PumpSystemOperMode.IsActive) takes them: the first pump, and the second stage.
+  ''' </summary>
+  Public Class PumpOperModes
+    Public Enum OperStatus
+      [ON] = 0
+      STAGE2_STATUS = 1
+    End Enum
+  End Class
+
   ' Calculated results
   <NonSerialized()> Public Results As CalcResults.CALC_RESULTS
 

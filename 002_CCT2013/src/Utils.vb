@@ -258,4 +258,27 @@ Public Module Utils
             0, iApplication, iOutputType, dInputBtu, dInputBtu))
     End Function
 
+    ''' <summary>
+    ''' Fills a list with a field of every row of a table, in the order given (e.g. "ORDER BY ID").
+    ''' </summary>
+    Public Sub LoadComboBoxItems(ByVal cmb As ComboBox, ByVal sField As String, ByVal sTable As String, ByVal sOrder As String)
+        Dim Rs As ADODB.Recordset = GlobalVars.WorkingDatabase.Execute("SELECT " & sField & " FROM " & sTable & " " & sOrder)
+        cmb.Items.Clear()
+        Do While Not Rs.EOF
+            cmb.Items.Add(SafeCStr(Rs.Fields(0)))
+            Rs.MoveNext()
+        Loop
+        Rs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The EPACT (1992) minimum nominal full-load efficiency (percent) of a motor of the HP, enclosure
+    ''' (0 ODP, 1 TEFC) and speed (rpm). Where EPACT sets none (a size or speed it does not cover,
+    ''' or a motor made before 1997, when it took effect; iYear 0 when unknown) dNone is given.
+    ''' </summary>
+    Public Function GetEpactEff(ByVal dHP As Double, ByVal iEnclosure As Integer, ByVal dSpeed As Double, ByVal dNone As Double, ByVal iYear As Integer) As Double
+        If iYear > 0 AndAlso iYear < 1997 Then Return dNone
+        Return SafeCDbl(DatabaseFuncs.QueryValue("SELECT Efficiency FROM MotorEfficiency WHERE HP = ? AND Enclosure = ? AND Speed = ?", dNone, dHP, iEnclosure, dSpeed))
+    End Function
+
 End Module

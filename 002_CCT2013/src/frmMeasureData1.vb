@@ -89,6 +89,11 @@ Friend Class frmMeasureData1
             PushForm(Me)
             Me.Visible = False
             frmGeneral1.DefInstance.DoFormDisplay(iProjID, iSponID, iSiteID, iCurMeasureID)
+        ElseIf LookupMeasureType(iCurMeasureID) = MeasureType.TYPE_PUMPING_SYSTEM Then
+            PushForm(Me)
+            Me.Visible = False
+            PumpSystem1.DefInstance.Show()
+            PumpSystem1.DefInstance.DoFormDisplay(iProjID, iSponID, iSiteID, iCurMeasureID)
         Else
             EndMeasure(Me, iCurMeasureID, True)
         End If

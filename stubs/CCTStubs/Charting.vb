@@ -667,7 +667,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Dim mp As New Z.MasterPane("", New RectangleF(0, 0, w, h))
                 BuildPanes(mp, g)
                 mp.Draw(g)
-                bmp.Save(imageFileName, Global.System.Drawing.Imaging.ImageFormat.Png)
+                ' Written through a stream, so the path is taken as System.IO takes it.
+                Using fs As New IO.FileStream(imageFileName, IO.FileMode.Create)
+                    bmp.Save(fs, Global.System.Drawing.Imaging.ImageFormat.Png)
+                End Using
             End Using
         End Sub
 
