@@ -40,7 +40,7 @@ Public Module Utils
 
     ''' <summary>
     ''' Fills the sheet's header: its title and sheet number, the submittal level and the project
-    ''' and its sponsor. The window's caption carries the title too.
+    ''' (the calculator project, which has no sponsor). The window's caption carries the title too.
     ''' </summary>
     Public Sub SetFormHeader(ByVal frm As Form, ByVal sTitle As String, ByVal sSheet As String)
         Dim sSubmitLevel() As String = {"", "Preliminary Application", "Application", "Installation Report", "One Year Report"}
@@ -48,6 +48,7 @@ Public Module Utils
         SetHeaderLabel(frm, "lblSheetID", sSheet)
         SetHeaderLabel(frm, "lblSubmitLevel", sSubmitLevel(GlobalVars.iSubmitLevel))
         SetHeaderLabel(frm, "lblProjName", DatabaseFuncs.QueryValue("SELECT Name FROM Project WHERE ID = ?", "", GlobalVars.CALC_PROJECT_ID))
+        SetHeaderLabel(frm, "lblProjSponsor", "")
         frm.Text = GlobalVars.DEFAULT_FORM_CAPTION & " - " & sTitle
     End Sub
 
