@@ -23,11 +23,16 @@ Public Module FormStack
         End If
     End Sub
 
-    ''' <summary>Hides the sheet, forgets the trail and shows the main page.</summary>
+    ''' <summary>
+    ''' Shows the main page, forgets the trail and closes every other open sheet, so that the next
+    ''' measure opens on new ones.
+    ''' </summary>
     Public Sub GotoMainPage(ByVal frm As Form)
-        frm.Visible = False
-        m_Forms.Clear()
         frmStartScreen.DefInstance.Show()
+        m_Forms.Clear()
+        For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+            If Application.OpenForms(i) IsNot frmStartScreen.DefInstance Then Application.OpenForms(i).Close()
+        Next
     End Sub
 
     ''' <summary>

@@ -448,7 +448,13 @@ Friend Class PumpSystem4
             End If
 
             ' Old bindings are cleared first, because binding the same property twice on a control
-            ' throws.
+            ' throws. Mono leaves a cleared binding wired to its control, so each old one is first
+            ' told to write no more into the mode it was bound to.
+            For Each Ctl As Control In New Control() {txtModeName, chkHasWeekdayOps, txtAvgFlowRate}
+                For Each Old As Binding In Ctl.DataBindings
+                    Old.DataSourceUpdateMode = DataSourceUpdateMode.Never
+                Next
+            Next
             txtModeName.DataBindings.Clear()
             chkHasWeekdayOps.DataBindings.Clear()
             txtAvgFlowRate.DataBindings.Clear()

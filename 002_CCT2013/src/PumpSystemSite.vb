@@ -121,7 +121,8 @@ Public Class PumpSystemSite
   ''' <summary>
   ''' Sets SuctionLiftCoefficient to the least-squares slope of lift over flow. Rows with neither
   ''' a flow nor a lift are empty and left out; with fewer than two rows the slope is 0. Lifts of
-  ''' 5, 10 and 15 ft at 100, 200 and 300 gpm give 0.05 ft per gpm.
+  ''' 5, 10 and 15 ft at 100, 200 and 300 gpm give 0.05 ft per gpm. k is then set anew, so the
+  ''' curve keeps passing through the design point.
   ''' </summary>
   Public Sub SetSuctionLiftCoefficient(ByVal flows() As Double, ByVal lifts() As Double)
     Dim X As New List(Of Double)
@@ -134,6 +135,7 @@ Public Class PumpSystemSite
       End If
     Next
     SuctionLiftCoefficient = New GoalSeek().LeastSquaresLine(X.ToArray(), Y.ToArray()).slope
+    SetSystemFrictionalLossCoefficient()
   End Sub
 
   ''' <summary>Reads the site from the measure's PumpSystemMeasure row.</summary>

@@ -25,6 +25,14 @@ Public Class GeneralMeasureTests
         S1.txtBaseHour.Text = sHours
     End Sub
 
+    Private Sub FillSheet2(ByVal S2 As frmGeneral2)
+        S2.txtPropLoadDescription.Text = "VSD compressor"
+        S2.txtPropLoad.Text = "30"
+        S2.txtPropHourDescription.Text = "Same"
+        S2.txtPropHour.Text = "4000"
+        S2.cmbIncentiveRate.SelectedIndex = 1
+    End Sub
+
     <Fact>
     Public Sub GeneralMeasureGoesFromMainPageThroughItsSheetsToItsSavings()
         Dim iMeasID As Short = AddGeneralMeasure("Compressor")
@@ -37,11 +45,7 @@ Public Class GeneralMeasureTests
         Click(frmGeneral1.DefInstance, "Next")
         Dim S2 As frmGeneral2 = frmGeneral2.DefInstance
         Assert.True(S2.Visible)
-        S2.txtPropLoadDescription.Text = "VSD compressor"
-        S2.txtPropLoad.Text = "30"
-        S2.txtPropHourDescription.Text = "Same"
-        S2.txtPropHour.Text = "4000"
-        S2.cmbIncentiveRate.SelectedIndex = 1
+        FillSheet2(S2)
         Click(S2, "Next")
 
         Dim Life As MeasureBaseline = MeasureBaseline.DefInstance
@@ -65,6 +69,52 @@ Public Class GeneralMeasureTests
         Assert.True(frmStartScreen.DefInstance.Visible)
         Assert.Equal(ApplicationState.APP_NEW, iAppState)
         Assert.Equal("Compressor", frmStartScreen.DefInstance.lvwMeasures.Items(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Leaving a measure for the main page closes its sheets: the next measure's useful-life sheet
+    ''' starts empty, and a Lighting measure's savings sheet after a General one shows its second
+    ''' baseline and savings rows, which the General measure's sheet hid.
+    ''' </summary>
+    <Fact>
+    Public Sub EachMeasureOpensOnFreshSheets()
+        AddGeneralMeasure("First")
+        Click(frmMeasureData1.DefInstance, "Next")
+        FillSheet1(frmGeneral1.DefInstance, "50", "4000")
+        Click(frmGeneral1.DefInstance, "Next")
+        FillSheet2(frmGeneral2.DefInstance)
+        Click(frmGeneral2.DefInstance, "Next")
+        MeasureBaseline.DefInstance.ckDefineEUL.Checked = True
+        MeasureBaseline.DefInstance.txtDefEUL.Text = "15"
+        MeasureBaseline.DefInstance.txtNotes.Text = "Vendor data"
+        Click(MeasureBaseline.DefInstance, "Next")
+        Assert.False(MeasureSavings.DefInstance.lblBaseKWh2.Visible)
+        Click(MeasureSavings.DefInstance, "Finish")
+
+        Dim Main As frmStartScreen = frmStartScreen.DefInstance
+        Main.cmdAddMeasure.PerformClick()
+        Click(frmMeasureData1.DefInstance, "Next")
+        FillSheet1(frmGeneral1.DefInstance, "50", "4000")
+        Click(frmGeneral1.DefInstance, "Next")
+        FillSheet2(frmGeneral2.DefInstance)
+        Click(frmGeneral2.DefInstance, "Next")
+        Assert.True(MeasureBaseline.DefInstance.Visible)
+        Assert.False(MeasureBaseline.DefInstance.ckDefineEUL.Checked)
+        Assert.Equal("", MeasureBaseline.DefInstance.txtDefEUL.Text)
+        Assert.Equal("", MeasureBaseline.DefInstance.txtNotes.Text)
+        Click(MeasureBaseline.DefInstance, "Home")
+
+        DatabaseFuncs.RunSQL("INSERT INTO Measure (Name, MeasureTypeID, CalcMethodID, ProgramTypeID) VALUES ('Lamps', ?, ?, 1)", MeasureType.TYPE_LIGHTING, CalcMethod.METHOD_MEASURED_SAVINGS)
+        Dim iLighting As Short = Value("SELECT MAX(ID) FROM Measure")
+        DatabaseFuncs.RunSQL("INSERT INTO ProjectMeasure (ProjectID, MeasureID) VALUES (0, ?)", iLighting)
+        DatabaseFuncs.RunSQL("INSERT INTO LightingDetail (ID, LineItem, MeasureType, NumFixturesE, WattsPerFixE, OpHoursE, NumFixturesP, WattsPerFixP, OpHoursP, LampTypeIDP) VALUES (?, 1, 1, 10, 100, 3000, 10, 60, 3000, 1)", iLighting)
+        Main.Hide()
+        Main.Show()
+        Main.lvwMeasures.Items(Main.lvwMeasures.Items.Count - 1).Selected = True
+        Main.cmdOpenMeasure.PerformClick()
+        Click(frmMeasureData1.DefInstance, "Next")
+        Assert.True(MeasureSavings.DefInstance.lblBaseKWh2.Visible)
+        Assert.True(MeasureSavings.DefInstance.lblSaveKWh2.Visible)
     End Sub
 
     <Fact>

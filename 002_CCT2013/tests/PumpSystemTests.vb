@@ -245,6 +245,61 @@ Public Class PumpSystemTests
     End Sub
 
     ''' <summary>
+    ''' Sheet 4: mode 1 typed, mode 2 chosen and typed; each keeps its own name, flow and on-peak
+    ''' flag (the fields are read back as when the user leaves them).
+    ''' </summary>
+    <Fact>
+    Public Sub TwoModesEnteredInTurnKeepTheirOwnValues()
+        Dim iMeasID As Short = EnterExistingSystem()
+        Dim Sheet4 As PumpSystem4 = PumpSystem4.DefInstance
+        Sheet4.IsExisting = True
+        Sheet4.DoFormDisplay(GlobalVars.CALC_PROJECT_ID, GlobalVars.CALC_SPONSOR_ID, GlobalVars.CALC_SITE_ID, iMeasID)
+        Sheet4.cmbNumDayTypes.Text = "2"
+        Sheet4.cmbCurDay.SelectedIndex = 0
+        Sheet4.txtModeName.Text = "Day"
+        Sheet4.txtAvgFlowRate.Text = "550"
+        Sheet4.chkHasWeekdayOps.Checked = True
+        Sheet4.ValidateChildren()
+        Sheet4.cmbCurDay.SelectedIndex = 1
+        Sheet4.txtModeName.Text = "Night"
+        Sheet4.txtAvgFlowRate.Text = "350"
+        Sheet4.chkHasWeekdayOps.Checked = False
+        Sheet4.ValidateChildren()
+
+        Dim M As PumpSystemMeasure = GetType(PumpSystem4).GetField("m_MeasureInfo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Sheet4)
+        Assert.Equal({"Day", "Night"}, {M.BaselineOperModes(0).ModeName, M.BaselineOperModes(1).ModeName})
+        Assert.Equal({550.0, 350.0}, {M.BaselineOperModes(0).AvgFlowRate, M.BaselineOperModes(1).AvgFlowRate})
+        Assert.Equal({True, False}, {M.BaselineOperModes(0).IsOnPeak, M.BaselineOperModes(1).IsOnPeak})
+        Sheet4.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Sheet 1A with lifts of 5, 10 and 15 ft at 100, 200 and 300 gpm, Next pressed without
+    ''' viewing the plot: the stored curve k·Q² + 0.05·Q + 20 gives 80 ft at the design 500 gpm.
+    ''' </summary>
+    <Fact>
+    Public Sub StoredSystemCurvePassesThroughDesignPointWithVaryingLift()
+        Dim iMeasID As Short = EnterExistingSystem()
+        Dim M As PumpSystemMeasure = Sheet(iMeasID)
+        M.Site.IsVariableSuctionLift = True
+        For i As Integer = 0 To 2
+            M.Site(i) = 100 * (i + 1)
+            M.Site.VariableSuctionLift(i) = 5 * (i + 1)
+        Next
+        M.SaveToDB(iMeasID, GlobalVars.WorkingDatabase)
+
+        Dim Sheet1a As New PumpSystem1a
+        Sheet1a.DoFormDisplay(GlobalVars.CALC_PROJECT_ID, GlobalVars.CALC_SPONSOR_ID, GlobalVars.CALC_SITE_ID, iMeasID)
+        Answering(Windows.Forms.DialogResult.Yes, Sub() Click(Sheet1a, "Next"))
+        With Sheet(iMeasID).Site
+            Assert.Equal(0.05, .SuctionLiftCoefficient, 6)
+            Assert.Equal(80.0, .SystemFrictionalLossCoefficient * 500 ^ 2 + .SuctionLiftCoefficient * 500 + .StaticHead, 6)
+        End With
+        Sheet1a.Close()
+        PumpSystem2.DefInstance.Close()
+    End Sub
+
+    ''' <summary>
     ''' Runs a check, closing the message boxes it shows; sMessage gets their text.
     ''' </summary>
     Private Function Answered(ByVal Check As Func(Of Boolean), ByRef sMessage As String) As Boolean

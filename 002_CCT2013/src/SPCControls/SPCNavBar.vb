@@ -5,10 +5,12 @@ Namespace Global.SPCControls
 
     ''' <summary>
     ''' The row of navigation buttons at the foot of every sheet. Each button raises its event;
-    ''' the sheet decides what it does.
+    ''' the sheet decides what it does. A panel, not a user control, so that the sheet alone keeps
+    ''' track of the focus: under Mono a user control takes a field that refused to let the focus go
+    ''' as its own active control, and fails when it is next focused.
     ''' </summary>
     Public Class SPCNavBar
-        Inherits System.Windows.Forms.UserControl
+        Inherits System.Windows.Forms.Panel
 
         Public Event BackClicked(ByVal sender As Object, ByVal e As EventArgs)
         Public Event HomeClicked(ByVal sender As Object, ByVal e As EventArgs)

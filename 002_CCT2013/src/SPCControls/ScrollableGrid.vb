@@ -16,7 +16,8 @@ Namespace Global.SPCControls
                 Return HorizScrollBar.Value
             End Get
             Set(ByVal Value As Integer)
-                If Value = HorizScrollBar.Value Then Exit Property
+                ' Told even when the bar already stands there: Mono puts the cells back at the left
+                ' on each relayout while the bar keeps its place.
                 GridHScrolled(Me, New ScrollEventArgs(ScrollEventType.ThumbPosition, Value))
             End Set
         End Property
