@@ -24,12 +24,18 @@ Public Module FormStack
     End Sub
 
     ''' <summary>
-    ''' Shows the main page, forgets the trail and closes every other open sheet, so that the next
-    ''' measure opens on new ones.
+    ''' Hides the sheet, forgets the trail and shows the main page; then every other open sheet is
+    ''' closed, so that the next measure opens on new ones. The closing waits for the current
+    ''' message to end, since a sheet left by its close box is still inside its own WndProc here.
     ''' </summary>
     Public Sub GotoMainPage(ByVal frm As Form)
-        frmStartScreen.DefInstance.Show()
+        frm.Visible = False
         m_Forms.Clear()
+        frmStartScreen.DefInstance.Show()
+        frmStartScreen.DefInstance.BeginInvoke(New MethodInvoker(AddressOf CloseSheets))
+    End Sub
+
+    Private Sub CloseSheets()
         For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
             If Application.OpenForms(i) IsNot frmStartScreen.DefInstance Then Application.OpenForms(i).Close()
         Next

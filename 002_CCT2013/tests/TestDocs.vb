@@ -39,6 +39,7 @@ Public Module TestDocs
         CloseDatabases()
         GlobalVars.InitGlobalVars()
         FormStack.GotoMainPage(frmStartScreen.DefInstance)
+        System.Windows.Forms.Application.DoEvents()
         For Each Sheet As System.Windows.Forms.Form In New List(Of System.Windows.Forms.Form)(System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form))
             Sheet.Hide()
         Next
