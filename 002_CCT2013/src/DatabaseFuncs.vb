@@ -12,12 +12,15 @@ Public Module DatabaseFuncs
     ''' the value is empty.
     ''' </summary>
     Private Function LookupField(ByVal sField As String, ByVal sTable As String, ByVal sCriteria As String, ByVal vDefault As Object, ByVal Conn As ADODB.Connection) As Object
-        Dim Rs As ADODB.Recordset
         If Conn Is Nothing Then Conn = GlobalVars.WorkingDatabase
-        Rs = Conn.Execute("SELECT " & sField & " FROM " & sTable & " WHERE " & sCriteria)
-        LookupField = vDefault
+        Return FirstValue(Conn.Execute("SELECT " & sField & " FROM " & sTable & " WHERE " & sCriteria), vDefault)
+    End Function
+
+    ''' <summary>The first row's first value, or the default when there is none or it is empty; the recordset is closed.</summary>
+    Private Function FirstValue(ByVal Rs As ADODB.Recordset, ByVal vDefault As Object) As Object
+        FirstValue = vDefault
         If Not Rs.EOF Then
-            If Not IsDBNull(Rs.Fields(0).Value) Then LookupField = Rs.Fields(0).Value
+            If Not IsDBNull(Rs.Fields(0).Value) Then FirstValue = Rs.Fields(0).Value
         End If
         Rs.Close()
     End Function
@@ -87,12 +90,7 @@ Public Module DatabaseFuncs
     ''' The first value a query gives, or the default when it gives no row or an empty value.
     ''' </summary>
     Public Function QueryValue(ByVal sSQL As String, ByVal vDefault As Object, ByVal ParamArray vValues() As Object) As Object
-        Dim Rs As ADODB.Recordset = RunSQL(sSQL, vValues)
-        QueryValue = vDefault
-        If Not Rs.EOF Then
-            If Not IsDBNull(Rs.Fields(0).Value) Then QueryValue = Rs.Fields(0).Value
-        End If
-        Rs.Close()
+        Return FirstValue(RunSQL(sSQL, vValues), vDefault)
     End Function
 
     Public Function LookupMeasureType(ByVal iMeasID As Integer) As Integer

@@ -210,13 +210,17 @@ Public Class PumpSystem
   ''' (x flow, y head) by least squares; a degree-3 fit leaves c4 at 0.
   ''' </summary>
   Public Sub SetPumpCoefficients(ByVal Points() As GoalSeek.POINT, ByVal Degree As Short)
-    Dim c() As Double
-    Dim i As Integer
-    c = New GoalSeek().PolynomialCoefficients(Points, Degree)
-    Array.Clear(m_Coefficients, 0, 5)
-    For i = 0 To Degree
-      m_Coefficients(i) = c(i)
-    Next
+    FitHeadCurve(m_Coefficients, Points, Degree)
+  End Sub
+
+  ''' <summary>
+  ''' Puts the least-squares head polynomial of the given degree through the points (x flow, y
+  ''' head) into the first five places of Target; the places above the degree are 0.
+  ''' </summary>
+  Friend Shared Sub FitHeadCurve(ByVal Target() As Double, ByVal Points() As GoalSeek.POINT, ByVal Degree As Integer)
+    Dim c() As Double = New GoalSeek().PolynomialCoefficients(Points, Degree)
+    Array.Clear(Target, 0, 5)
+    Array.Copy(c, Target, Degree + 1)
   End Sub
 
   ''' <summary>

@@ -108,13 +108,7 @@ Public Class PumpSystemOperMode
   ''' coefficients above the degree are 0.
   ''' </summary>
   Public Sub SetCombinedCoefficients(ByVal Points() As GoalSeek.POINT, ByVal Degree As Integer)
-    Dim c() As Double
-    Dim i As Integer
-    c = New GoalSeek().PolynomialCoefficients(Points, Degree)
-    Array.Clear(m_CombinedCoefficients, 0, 5)
-    For i = 0 To Degree
-      m_CombinedCoefficients(i) = c(i)
-    Next
+    PumpSystem.FitHeadCurve(m_CombinedCoefficients, Points, Degree)
   End Sub
 
   ''' <summary>

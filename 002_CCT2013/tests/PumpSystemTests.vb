@@ -303,21 +303,9 @@ Public Class PumpSystemTests
     ''' Runs a check, closing the message boxes it shows; sMessage gets their text.
     ''' </summary>
     Private Function Answered(ByVal Check As Func(Of Boolean), ByRef sMessage As String) As Boolean
-        Dim sShown As String = ""
-        Dim Closer As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Closer.Tick, Sub()
-                                    For Each frm As Windows.Forms.Form In Windows.Forms.Application.OpenForms
-                                        If frm.GetType().Name = "MessageBoxForm" Then
-                                            sShown &= frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
-                                            frm.DialogResult = Windows.Forms.DialogResult.OK
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-        Closer.Start()
-        Answered = Check()
-        Closer.Stop()
-        sMessage = sShown
+        Dim bPassed As Boolean
+        sMessage = String.Join("", Answering(Windows.Forms.DialogResult.OK, Sub() bPassed = Check()))
+        Return bPassed
     End Function
 
     ''' <summary>
