@@ -4,7 +4,11 @@
 ' Without a database file it uses a new one made from the program's schema.
 Module Program
     Sub Main(ByVal Args() As String)
-        Dim sFile As String = IIf(Args.Length > 1, Args(Args.Length - 1), IO.Path.GetTempFileName())
+        If Args.Length = 0 Then
+            MsgBox("Usage: EngageStepsExample.exe <Engage measure ID> [<working database file>]", MsgBoxStyle.Information, "EngageStepsExample")
+            Return
+        End If
+        Dim sFile As String = If(Args.Length > 1, Args(Args.Length - 1), IO.Path.GetTempFileName())
         If Args.Length < 2 Then
             IO.File.WriteAllBytes(sFile, New Byte() {})
         End If
@@ -27,5 +31,9 @@ Module Program
         Wizard.Controls.Add(Specifications)
         Wizard.Controls.Add(NextStep)
         Application.Run(Wizard)
+        CCT2013.GlobalVars.WorkingDatabase.Close()
+        If Args.Length < 2 Then
+            IO.File.Delete(sFile)
+        End If
     End Sub
 End Module

@@ -5,6 +5,19 @@ Imports Microsoft.VisualBasic.Compatibility
 Partial Friend Class BonusSummary
 	Inherits System.Windows.Forms.Form
 
+#Region "Windows Form Designer generated code "
+	Friend WithEvents pnlSDGE As System.Windows.Forms.Panel
+	Friend WithEvents pnlPGE As System.Windows.Forms.Panel
+	Public WithEvents lblPGEProcessOther As System.Windows.Forms.Label
+	Friend WithEvents chkPGEYes As System.Windows.Forms.CheckBox
+	Public WithEvents lblPGEControls As System.Windows.Forms.Label
+	Public WithEvents lblPGEProcessPumping As System.Windows.Forms.Label
+	Public WithEvents lblPGEProcessHeatRecovery As System.Windows.Forms.Label
+	Public WithEvents lblPGEProcessedCompAir As System.Windows.Forms.Label
+	Public WithEvents lblPGEBuildingEnvelope As System.Windows.Forms.Label
+	Public WithEvents lblPGERefrigeration As System.Windows.Forms.Label
+	Public WithEvents lblPGELighting As System.Windows.Forms.Label
+#End Region
 
 	Public Shared Property DefInstance() As BonusSummary
 		Get

@@ -57,18 +57,14 @@ Public Module DatabaseFuncs
     ''' and in the working database that the sheets edit, where it is not there yet.
     ''' </summary>
     Public Sub CreateESCProject()
-        Dim Rs As ADODB.Recordset
         For Each Conn As ADODB.Connection In New ADODB.Connection() {GlobalVars.FinalDatabase, GlobalVars.WorkingDatabase}
-            Rs = New ADODB.Recordset
-            Rs.Open("SELECT * FROM Project WHERE ID=" & GlobalVars.CALC_PROJECT_ID, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-            If Rs.EOF Then
-                Rs.AddNew()
-                Rs.Fields("ID").Value = GlobalVars.CALC_PROJECT_ID
-                Rs.Fields("Name").Value = GlobalVars.CALC_PROJECT_NAME
-                Rs.Fields("SponsorID").Value = GlobalVars.CALC_SPONSOR_ID
-                Rs.Update()
+            Dim Cmd As New ADODB.Command
+            Cmd.ActiveConnection = Conn
+            Cmd.CommandText = "SELECT ID FROM Project WHERE ID = ?"
+            If Cmd.Execute(, New Object() {GlobalVars.CALC_PROJECT_ID}).EOF Then
+                Cmd.CommandText = "INSERT INTO Project (ID, Name, SponsorID) VALUES (?, ?, ?)"
+                Cmd.Execute(, New Object() {GlobalVars.CALC_PROJECT_ID, GlobalVars.CALC_PROJECT_NAME, GlobalVars.CALC_SPONSOR_ID})
             End If
-            Rs.Close()
         Next
     End Sub
 

@@ -84,6 +84,7 @@ Public Class LightingMeasure
         Dim tKWb_dbl As Double
         Dim tkwp_dbl As Double
         Dim tKWh_dbl As Double
+        Dim dLineKWh As Double
 
 
         ReDim tKWb(2)
@@ -126,13 +127,17 @@ Public Class LightingMeasure
             ' Needs at least three elements, indexed 0 to 2.
             InteractiveEffects = IncentiveFuncs.GetInteractiveEffects(iCurMeasureID, CurInfo(iLineNum).LampType(2))
 
+            ' The factors apply to this line's own saved kWh.
+            dLineKWh = (CurInfo(iLineNum).NumFixtures(1) * CurInfo(iLineNum).WattsPerFix(1) * CurInfo(iLineNum).OpHours(1) -
+                        CurInfo(iLineNum).NumFixtures(2) * CurInfo(iLineNum).WattsPerFix(2) * CurInfo(iLineNum).OpHours(2)) / 1000
+
             ' A line with zero existing hours adds no kW effect instead of dividing by zero.
             tKWh_dbl = tKWh_dbl +
                        IIf(CurInfo(iLineNum).OpHours(1) = 0, 0,
-                           ((tKWh(1) - tKWh(2)) / CurInfo(iLineNum).OpHours(1)) * InteractiveEffects(0))
+                           (dLineKWh / CurInfo(iLineNum).OpHours(1)) * InteractiveEffects(0))
 
-            tkwp_dbl = tkwp_dbl + ((tKWh(1) - tKWh(2)) * InteractiveEffects(1))
-            tKWb_dbl = tKWb_dbl + ((tKWh(1) - tKWh(2)) * InteractiveEffects(2))
+            tkwp_dbl = tkwp_dbl + (dLineKWh * InteractiveEffects(1))
+            tKWb_dbl = tKWb_dbl + (dLineKWh * InteractiveEffects(2))
 
         Next
         Results.dBaselineHourFL = 0

@@ -25,15 +25,18 @@ Public Class CalculatorTests
     End Function
 
     ''' <summary>
-    ''' Two lines: 10 × 100 W → 10 × 60 W at 3000 h and 5 × 200 W → 5 × 120 W at 2000 h.
-    ''' kWh 5000 → 3000. Interactive kWh, from the running totals: 1200 × 0.10 + 2000 × 0.08 = 280.
-    ''' Payment: 0.05 × (5000 − 3000 + min(3000, 280)) = 114.
+    ''' Two lines, in either order: 10 × 100 W → 10 × 60 W at 3000 h (lamp type 1) and
+    ''' 5 × 200 W → 5 × 120 W at 2000 h (lamp type 2). kWh 5000 → 3000. Interactive kWh, each
+    ''' line's factor on its own savings: 1200 × 0.10 + 800 × 0.08 = 184.
+    ''' Payment: 0.05 × (5000 − 3000 + min(3000, 184)) = 109.2.
     ''' </summary>
-    <Fact>
-    Public Sub LightingMeasureOpenedFromMainPageShowsItsSavings()
+    <Theory>
+    <InlineData(1, 2)>
+    <InlineData(2, 1)>
+    Public Sub LightingMeasureOpenedFromMainPageShowsItsSavings(ByVal iFirst As Integer, ByVal iSecond As Integer)
         Dim iMeasID As Short = AddMeasure(MeasureType.TYPE_LIGHTING)
         DatabaseFuncs.RunSQL("INSERT INTO LightingDetail (ID, LineItem, MeasureType, NumFixturesE, WattsPerFixE, OpHoursE, NumFixturesP, WattsPerFixP, OpHoursP, LampTypeIDP) VALUES " & _
-            "(?, 1, 1, 10, 100, 3000, 10, 60, 3000, 1), (?, 2, 1, 5, 200, 2000, 5, 120, 2000, 2)", iMeasID, iMeasID)
+            "(?, ?, 1, 10, 100, 3000, 10, 60, 3000, 1), (?, ?, 1, 5, 200, 2000, 5, 120, 2000, 2)", iMeasID, iFirst, iMeasID, iSecond)
         frmStartScreen.DefInstance.Show()
         frmStartScreen.DefInstance.lvwMeasures.Items(0).Selected = True
         frmStartScreen.DefInstance.cmdOpenMeasure.PerformClick()
@@ -41,9 +44,9 @@ Public Class CalculatorTests
         Assert.True(MeasureSavings.DefInstance.Visible)
         Assert.Equal("5,000", MeasureSavings.DefInstance.lblBaseKWh.Text)
         Assert.Equal("3,000", MeasureSavings.DefInstance.lblPropKWh.Text)
-        Assert.Equal(280.0, Column(iMeasID, "InteractiveKwh"))
+        Assert.Equal(184.0, Column(iMeasID, "InteractiveKwh"))
         Assert.Equal(2000.0, Column(iMeasID, "SavedKWh"))
-        Assert.Equal(114.0, Column(iMeasID, "Incentive"), 6)
+        Assert.Equal(109.2, Column(iMeasID, "Incentive"), 6)
     End Sub
 
     ''' <summary>

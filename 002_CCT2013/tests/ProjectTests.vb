@@ -3,11 +3,11 @@ Imports System.Windows.Forms
 ''' <summary>The project-wide jobs of the main page: recalculating every measure, and the bonus summary.</summary>
 Public Class ProjectTests
 
-    Private Function AddMeasure(ByVal eType As MeasureType, ByVal eMethod As CalcMethod, ByVal sSet As String) As Short
+    Private Function AddMeasure(ByVal eType As MeasureType, ByVal eMethod As CalcMethod, ByVal sSet As String, ByVal ParamArray vValues() As Object) As Short
         DatabaseFuncs.RunSQL("INSERT INTO Measure (Name, MeasureTypeID, CalcMethodID, ProgramTypeID) VALUES ('M', ?, ?, 1)", eType, eMethod)
         Dim iMeasID As Short = Value("SELECT MAX(ID) FROM Measure")
         DatabaseFuncs.RunSQL("INSERT INTO ProjectMeasure (ProjectID, MeasureID) VALUES (0, ?)", iMeasID)
-        If sSet <> "" Then DatabaseFuncs.RunSQL("UPDATE Measure SET " & sSet & " WHERE ID = ?", iMeasID)
+        If sSet <> "" Then DatabaseFuncs.RunSQL("UPDATE Measure SET " & sSet & " WHERE ID = ?", vValues.Concat(New Object() {iMeasID}).ToArray())
         Return iMeasID
     End Function
 
@@ -91,10 +91,10 @@ Public Class ProjectTests
     Public Sub BonusRules(ByVal iYear As Short, ByVal iScale As Integer, ByVal dPumping As Double, ByVal dBonus As Double, ByVal bEligible As Boolean)
         TestDocs.Fresh()
         TestDocs.Start()
-        AddMeasure(MeasureType.TYPE_LIGHTING, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = 6000 * " & iScale & ", MeasureBonusCategoryID = 1")
-        AddMeasure(MeasureType.TYPE_HVAC, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = 3000 * " & iScale & ", MeasureBonusCategoryID = 14")
-        AddMeasure(MeasureType.TYPE_PUMPING_SYSTEM, CalcMethod.METHOD_MEASURED_SAVINGS, "DEERIncentive = " & dPumping * iScale & ", MeasureBonusCategoryID = 18")
-        AddMeasure(MeasureType.TYPE_OTHER_OTHER, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = 500 * " & iScale & ", MeasureBonusCategoryID = 19")
+        AddMeasure(MeasureType.TYPE_LIGHTING, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = ?, MeasureBonusCategoryID = 1", 6000 * iScale)
+        AddMeasure(MeasureType.TYPE_HVAC, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = ?, MeasureBonusCategoryID = 14", 3000 * iScale)
+        AddMeasure(MeasureType.TYPE_PUMPING_SYSTEM, CalcMethod.METHOD_MEASURED_SAVINGS, "DEERIncentive = ?, MeasureBonusCategoryID = 18", dPumping * iScale)
+        AddMeasure(MeasureType.TYPE_OTHER_OTHER, CalcMethod.METHOD_MEASURED_SAVINGS, "Incentive = ?, MeasureBonusCategoryID = 19", 500 * iScale)
         iProjectYear = iYear
         BonusSummary.DefInstance.RecalcSavings(0, 0, 0, 0, False)
         Assert.Equal(dBonus, Value("SELECT ComprehensiveBonus FROM Project WHERE ID = 0"), 6)
