@@ -9,9 +9,6 @@ Module Program
             Return
         End If
         Dim sFile As String = If(Args.Length > 1, Args(Args.Length - 1), IO.Path.GetTempFileName())
-        If Args.Length < 2 Then
-            IO.File.WriteAllBytes(sFile, New Byte() {})
-        End If
         CCT2013.GlobalVars.WorkingDatabase = New ADODB.Connection
         CCT2013.GlobalVars.WorkingDatabase.Open("Data Source=" & sFile)
         If Args.Length < 2 Then
