@@ -113,15 +113,24 @@ Public Module Utils
 
     ''' <summary>
     ''' The close box of a sheet: once confirmed, the sheet closes and the main page shows.
-    ''' Entries not yet saved by Next or Save stay unsaved.
+    ''' Entries not yet saved by Next or Save stay unsaved. Answered No, the sheet also refuses
+    ''' the one close that Mono sends after the system command; where none follows (Windows), that
+    ''' refusal lapses once the current message is done.
     ''' </summary>
     Public Function HandleQueryUnload(ByVal frm As Form) As Boolean
         If MsgBox("Close this sheet and return to the main page?" & vbNewLine & "Entries not saved with Next or Save are lost.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, GlobalVars.DEFAULT_FORM_CAPTION) <> MsgBoxResult.Yes Then
+            AddHandler frm.FormClosing, AddressOf RefuseClose
+            frm.BeginInvoke(New MethodInvoker(Sub() RemoveHandler frm.FormClosing, AddressOf RefuseClose))
             Return False
         End If
         FormStack.GotoMainPage(frm)
         Return True
     End Function
+
+    Private Sub RefuseClose(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        e.Cancel = True
+        RemoveHandler CType(sender, Form).FormClosing, AddressOf RefuseClose
+    End Sub
 
     ''' <summary>
     ''' An entry field with nothing in it: blank text, or a list with nothing chosen or only its

@@ -131,6 +131,29 @@ Public Class GeneralMeasureTests
         Assert.Equal(CInt(iMeasID), DatabaseFuncs.LookupIntegerField("MeasureID", "ProjectMeasure", "ProjectID=0", 0, FinalDatabase))
     End Sub
 
+    ''' <summary>
+    ''' The close box as Mono drives it: the sheet's system command, then its close. No keeps the
+    ''' sheet; Yes afterwards leaves it for the main page.
+    ''' </summary>
+    <Fact>
+    Public Sub CloseBoxKeepsTheSheetOnNoAndLeavesItOnYes()
+        AddGeneralMeasure("Chiller")
+        Click(frmMeasureData1.DefInstance, "Next")
+        Dim S1 As frmGeneral1 = frmGeneral1.DefInstance
+        Dim CloseBox As Action = Sub()
+                                     GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S1, New Object() {Message.Create(S1.Handle, &H112, New IntPtr(&HF060), IntPtr.Zero)})
+                                     S1.Close()
+                                 End Sub
+        Assert.Single(Answering(DialogResult.No, CloseBox))
+        Assert.True(S1.Visible)
+
+        Application.DoEvents()
+        Answering(DialogResult.Yes, CloseBox)
+        Application.DoEvents()
+        Assert.True(S1.IsDisposed)
+        Assert.True(frmStartScreen.DefInstance.Visible)
+    End Sub
+
     <Fact>
     Public Sub BlankRequiredFieldIsRefused()
         AddGeneralMeasure("Pumps")
