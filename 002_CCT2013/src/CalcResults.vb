@@ -127,11 +127,11 @@ Public Module CalcResults
             m_BaseResults.dInteractiveTherms = 0.0
 
             'NOTE: THESE TWO ARE NOT INITIALIZED...IF THIS IS A PROBLEM, FIX IT
-            m_DefaultUsefulLife = Nothing
-            m_HasDualBaseline = Nothing
+            m_BaseResults.iDefaultUsefulLife = Nothing
+            m_BaseResults.hasDualBaseline = Nothing
 
             ' these are newer, so need to check for nulls on load for database compatibility
-            m_IsDEEREligible = Nothing
+            m_BaseResults.bIsDeerEligible = Nothing
             m_BaseResults.dDEERKWSavings = Nothing
 
             ' new for bonus calculations
