@@ -268,6 +268,8 @@ Module GenMeasureFuncs
             End If
             Rs.MoveNext()
         Loop
+        Rs.Close()
+        Rs = Nothing
         NewArgs = New Object() {iProjID, iSponsorID, iSiteNum, iMeasID, True}
         ' The bonus summary is recalculated once, after every measure. It receives the site and
         ' measure of the last row read, or zeros when the project has no measures.
