@@ -756,7 +756,7 @@ Public Module GlobalVars
         'check for local relative path
         If Left(sDocDir, 2) = ".\" Then
             ' For example, ".\Docs" with CurDir "C:\App" becomes "C:\App\Docs".
-            sDocDir = Replace(sDocDir, ".", CurDir())
+            sDocDir = CurDir() & Mid(sDocDir, 2)
         End If
 
         If Right(sDocDir, 1) <> "\" Then
