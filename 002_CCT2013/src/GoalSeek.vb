@@ -121,14 +121,15 @@ Public Class GoalSeek
 		' The mode flags are tested in this fixed order and the first match wins. The Set* methods
 		' only ever set a flag to True, so a flag stays set for the life of this instance.
 		If isFanVSD Then
-			dPreviousResult = FanVSDGoalCalc(dChangeVal)
+			dPreviousResult = FanVSDGoalCalc(dChangePrev)
 		ElseIf isEstFlow Then 
-			dPreviousResult = EstFanFlowGoalCalc(oChangeCell, dChangeVal, oResultCell)
+			dPreviousResult = EstFanFlowGoalCalc(oChangeCell, dChangePrev, oResultCell)
 		ElseIf isFanMeasure Then 
-			dPreviousResult = FanFlowGoalCalc(oChangeCell, dChangeVal, oResultCell)
+			dPreviousResult = FanFlowGoalCalc(oChangeCell, dChangePrev, oResultCell)
 		ElseIf bIsVSD = True Then 
 			dPreviousResult = vsdGoalCalc(oChangeCell, dChangePrev, oResultCell)
 		ElseIf isCombined = True Then 
+			dChangePrev = dInitialGuess
 			dPreviousResult = CombinedFlowGoalCalc(oChangeCell, dInitialGuess, oResultCell)
 		Else 
 			dPreviousResult = flowGoalCalc(oChangeCell, dChangePrev, oResultCell)
