@@ -132,6 +132,7 @@ Public Class LightingControlsMeasure
             CurInfo(iLineNum).Initialize()
 
             RS = GlobalVars.WorkingDatabase.Execute("SELECT * FROM LightingControlDetail WHERE ID=" & iCurMeasureID & " AND LineItem=" & iLineNum)
+            Try
             If RS.EOF Then
                 CurInfo(iLineNum).ControlType = -1
                 CurInfo(iLineNum).AreaDesc = ""
@@ -203,13 +204,13 @@ Public Class LightingControlsMeasure
                             ' CInt rounds the running total after every line and throws
                             ' OverflowException past the Int32 range.
                             tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixWatts * CurInfo(iLineNum).OpHours(1) * UsagePerc)
-                            tKWp = tKWp + (FixWatts * UsagePerc * CurInfo(iLineNum).OpHours(1)) / CurInfo(iLineNum).OpHours(1)
+                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixWatts * UsagePerc * CurInfo(iLineNum).OpHours(1)) / CurInfo(iLineNum).OpHours(1))
                         Else
                             OPHSum(iCol) = OPHSum(iCol) + CurInfo(iLineNum).NewOpHours
                             tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixWatts * CurInfo(iLineNum).NewOpHours)
                             ' Scales the connected load by the ratio of new hours to existing
                             ' hours. Example: 0.6 kW with 2000 of 3000 hours gives 0.4 kW.
-                            tKWp = tKWp + (FixWatts * CurInfo(iLineNum).NewOpHours) / CurInfo(iLineNum).OpHours(1)
+                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixWatts * CurInfo(iLineNum).NewOpHours) / CurInfo(iLineNum).OpHours(1))
                         End If
                     Else
                         OPHSum(iCol) = OPHSum(iCol) + CurInfo(iLineNum).OpHours(iCol)
@@ -218,7 +219,9 @@ Public Class LightingControlsMeasure
                     tKWhSum(iCol) = CInt(tKWhSum(iCol) + CurInfo(iLineNum).NumFixtures(iCol) * CurInfo(iLineNum).WattsPerFix(iCol) * CurInfo(iLineNum).OpHours(iCol) / 1000)
                 Next iCol
             End If
-            RS.Close()
+            Finally
+                RS.Close()
+            End Try
         Next
 
         'SAVE RESULTS
