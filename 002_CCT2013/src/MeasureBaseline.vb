@@ -160,7 +160,7 @@ Friend Class MeasureBaseline
                 txtDefEUL.Text = IIf(iEUL = 0, String.Empty, iEUL)
                 ' For example, an EUL of 15 and equipment 10 years old gives 5 years. Equipment 20
                 ' years old gives 0, never a negative number.
-                lblDefRUL.Text = Math.Max(0, iEUL - (iCurYear - iYearMade)) & " years"
+                If (iYearMade > 0 And iYearMade <= iCurYear) Then lblDefRUL.Text = Math.Max(0, iEUL - (iCurYear - iYearMade)) & " years"
                 txtDefActualRUL.Text = IIf((iYearMade = 0) Or (iEUL = 0), String.Empty, iRemLife)
                 txtNotes.Text = SafeCStr(iTempAdo.Fields("QualEvidence").Value)
             Else
@@ -189,6 +189,7 @@ Friend Class MeasureBaseline
         End If
 		
 		' *** Release recordset now that were are done with it
+		iTempAdo.Close()
 		iTempAdo = Nothing
 		
 	End Sub
