@@ -304,7 +304,7 @@ Public Class MeasureSavings
 
         ' The second-baseline total adds kWh and therm incentives only; no peak-demand term is
         ' included.
-        fTotalIncentive2 = fKWHIncentive2 + fThermIncentive2
+        fTotalIncentive2 = fKWHIncentive2 + fThermIncentive
 
 
         'Display on form all units on single number formats no currency
@@ -362,12 +362,14 @@ Public Class MeasureSavings
 
         lblPropHours.Text = VB6.Format(SavingsRes2.ProposedHourMod, "#,##0")
 
-        ' measureHasIE is only ever set to True, never cleared, so it stays True on a reused
-        ' instance.
+        ' measureHasIE is set for each measure shown, so a reused instance does not carry it
+        ' over.
         If MeasType = GlobalVars.MeasureType.ELECSYS_HVAC_AIRCON _
             Or MeasType = GlobalVars.MeasureType.ELECSYS_HVAC_LGCOMPAIRCONROOMAC _
         Then
             measureHasIE = True
+        Else
+            measureHasIE = False
         End If
 
         HasDualBaseline = SavingsRes2.BaseResults.hasDualBaseline
