@@ -432,7 +432,7 @@ Public Class MeasureSavingsCalc
             SavingsRes.dBaselineTherms = GenMsr.BaseUsage
             SavingsRes.dBaselineHourMod = GenMsr.BaseHourValue
             SavingsRes.dProposedTherms = GenMsr.PropUsage
-            SavingsRes.dBaselineHourMod = GenMsr.BaseHourValue
+            SavingsRes.dProposedHourMod = GenMsr.PropHourValue
             SavingsRes.iMeasureBonusCategoryID = GenMsr.MeasureBonusCategoryID
         End If
 
