@@ -94,7 +94,7 @@ Public Class PCDMeasure
         Dim mRs As New ADODB.Recordset, strSQL As String
 
         strSQL = "SELECT * FROM PCDMeasure WHERE ID =" & iID
-        mRs.Open(strSQL, WorkingDatabase, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockPessimistic)
+        mRs.Open(strSQL, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockPessimistic)
         ' No row for this ID means a new one is added. Otherwise the existing row is overwritten
         ' in place.
         If mRs.EOF Then
@@ -135,10 +135,11 @@ Public Class PCDMeasure
     Sub LoadFromDatabase(ByVal iID As Integer, ByVal Conn As ADODB.Connection)
         Dim mRs As New ADODB.Recordset, strSQL As String
         strSQL = "SELECT * FROM PCDMeasure WHERE ID =" & iID
-        mRs.Open(strSQL, WorkingDatabase, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockPessimistic)
+        mRs.Open(strSQL, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockPessimistic)
         ' With no matching row, Site and the enum properties keep whatever values they already
         ' had.
         If mRs.EOF Then
+            mRs.Close()
             Exit Sub
         End If
         With m_Site
