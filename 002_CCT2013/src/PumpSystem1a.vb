@@ -415,7 +415,9 @@ Public Class PumpSystem1a
 
     BuildChart()
 
+    SaveData()
     UnbindControls()
+    m_MeasureInfo = Nothing
     My.Forms.PumpSystemCharting.Show()
     FormStack.PushForm(Me)
 
@@ -583,9 +585,9 @@ Public Class PumpSystem1a
       iIndex = CInt(e.Row(0))
 
       If e.Column.Ordinal = 1 Then
-        m_SiteInfo(iIndex - 1) = CDbl(e.ProposedValue)
+        m_SiteInfo(iIndex - 1) = If(IsDBNull(e.ProposedValue), 0, CDbl(e.ProposedValue))
       ElseIf e.Column.Ordinal = 2 Then
-        m_SiteInfo.VariableSuctionLift(iIndex - 1) = CDbl(e.ProposedValue)
+        m_SiteInfo.VariableSuctionLift(iIndex - 1) = If(IsDBNull(e.ProposedValue), 0, CDbl(e.ProposedValue))
       End If
 
       MyBase.OnColumnChanged(e)
@@ -601,13 +603,18 @@ Public Class PumpSystem1a
     ''' grid's own brushes. Finally ensures the cell is still drawn if creating the brushes fails.
     ''' </summary>
     Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
+      Dim newBack As Drawing.Brush = Nothing, newFore As Drawing.Brush = Nothing
       Try
         If Not Me.ReadOnly Then
-          backBrush = New Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
-          foreBrush = New SolidBrush(Color.White)
+          newBack = New Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
+          backBrush = newBack
+          newFore = New SolidBrush(Color.White)
+          foreBrush = newFore
         End If
       Finally
         MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
+        If newBack IsNot Nothing Then newBack.Dispose()
+        If newFore IsNot Nothing Then newFore.Dispose()
       End Try
     End Sub
   End Class
