@@ -48,13 +48,13 @@ Partial Public Class PumpSystem2a
         Protected Overrides Sub OnColumnChanged(ByVal e As System.Data.DataColumnChangeEventArgs)
             Dim Row As Int32 = CType(e.Row(0), Int32)
             If e.Column.Ordinal = 1 Then
-                m_Pumpinfo(Row - 1) = CType(e.ProposedValue, Double)
+                m_Pumpinfo(Row - 1) = Utils.SafeCDbl(e.ProposedValue)
             ElseIf e.Column.Ordinal = 2 Then
-                m_Pumpinfo.UDTotalDevelopedHead(Row - 1) = CType(e.ProposedValue, Double)
+                m_Pumpinfo.UDTotalDevelopedHead(Row - 1) = Utils.SafeCDbl(e.ProposedValue)
             ElseIf e.Column.Ordinal = 3 Then
-                m_Pumpinfo.UDEfficiency(Row - 1) = CType(e.ProposedValue, Double)
+                m_Pumpinfo.UDEfficiency(Row - 1) = Utils.SafeCDbl(e.ProposedValue)
             ElseIf e.Column.Ordinal = 4 Then
-                m_Pumpinfo.UDUse(Row - 1) = CType(e.ProposedValue, Boolean)
+                m_Pumpinfo.UDUse(Row - 1) = Not IsDBNull(e.ProposedValue) AndAlso CType(e.ProposedValue, Boolean)
             End If
             MyBase.OnColumnChanged(e)
         End Sub
@@ -69,13 +69,19 @@ Partial Public Class PumpSystem2a
         Inherits DataGridTextBoxColumn
 
         Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
+            Dim ownBrushes As Boolean = False
             Try
                 If Not Me.ReadOnly Then
                     backBrush = New System.Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
                     foreBrush = New System.Drawing.SolidBrush(System.Drawing.Color.White)
+                    ownBrushes = True
                 End If
             Finally
                 MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
+                If ownBrushes Then
+                    backBrush.Dispose()
+                    foreBrush.Dispose()
+                End If
             End Try
         End Sub
 
@@ -486,12 +492,14 @@ Partial Public Class PumpSystem2a
                 If rsFlow.EOF = False Then
                     iMin = Utils.SafeCInt(rsFlow.Fields(0))
                 End If
+                rsFlow.Close()
 
                 strSearch = "SELECT MAX(FlowRate) FROM PumpSystemEfficiency WHERE Type" & iType & "_Avg > 0"
                 rsFlow = WorkingDatabase.Execute(strSearch)
                 If rsFlow.EOF = False Then
                     iMax = Utils.SafeCInt(rsFlow.Fields(0))
                 End If
+                rsFlow.Close()
 
                 If txtFlow.Enabled Then
                     ' Vertical turbine pumps skip the range test, although the limits are still
@@ -910,8 +918,8 @@ Partial Public Class PumpSystem2a
                     ' Only slots marked Use are plotted and passed to the solver.
                     If (m_PumpInfo.UDUse(Index)) Then
                         'get the observed inputs into the arrays to solve for
-                        ReDim Preserve HeadPoints(Index)
-                        ReDim Preserve EffPoints(Index)
+                        ReDim Preserve HeadPoints(iNumValidPoints)
+                        ReDim Preserve EffPoints(iNumValidPoints)
 
                         dFlow = m_PumpInfo.UDFlow(Index)
                         dDevelopedHead = m_PumpInfo.UDTotalDevelopedHead(Index)
@@ -924,10 +932,10 @@ Partial Public Class PumpSystem2a
                         m_PumpInfo.PSChrt.AddDataPoint(1, dFlow, dEfficiency)
 
                         'Populate the solver arrays with index point coordinates
-                        HeadPoints(Index).x = dFlow
-                        HeadPoints(Index).y = dDevelopedHead
-                        EffPoints(Index).x = dFlow
-                        EffPoints(Index).y = dEfficiency
+                        HeadPoints(iNumValidPoints).x = dFlow
+                        HeadPoints(iNumValidPoints).y = dDevelopedHead
+                        EffPoints(iNumValidPoints).x = dFlow
+                        EffPoints(iNumValidPoints).y = dEfficiency
 
                         iNumValidPoints = iNumValidPoints + 1
 
