@@ -475,9 +475,17 @@ Friend Class PumpSystem4
     End Sub
 
 
+    Private Function CurOperMode(ByVal i As Integer) As PumpSystemOperMode
+        If IsExisting Then
+            Return m_MeasureInfo.BaselineOperModes(i)
+        Else
+            Return m_MeasureInfo.ProposedOperModes(i)
+        End If
+    End Function
+
     ''' <summary>
     ''' Only warns. The user may answer Yes and continue with blank descriptions. Descriptions are
-    ''' read from BaselineOperModes.
+    ''' read from the baseline or proposed modes this sheet shows.
     ''' </summary>
     Private Function CheckFields() As Boolean
 
@@ -485,7 +493,7 @@ Friend Class PumpSystem4
         Dim i As Integer
 
         For i = 1 To m_MeasureInfo.NumOperModes
-            If Trim(m_MeasureInfo.BaselineOperModes(i - 1).ModeName) = "" Then
+            If Trim(CurOperMode(i - 1).ModeName) = "" Then
                 s = ",Description; Blank Field for 1 or more Operating Modes"
                 Exit For
             End If
@@ -541,7 +549,7 @@ Friend Class PumpSystem4
         End If
 
         For i = 1 To m_MeasureInfo.NumOperModes
-            If m_MeasureInfo.BaselineOperModes(i - 1).AvgFlowRate <= 0.0# Then
+            If CurOperMode(i - 1).AvgFlowRate <= 0.0# Then
                 s = ",Average Flow Rate must be greater than zero"
                 Exit For
             End If
@@ -551,7 +559,7 @@ Friend Class PumpSystem4
         ' check runs when no non-positive flow was found.
         If s = "" Then
             For i = 1 To m_MeasureInfo.NumOperModes
-                If m_MeasureInfo.BaselineOperModes(i - 1).AvgFlowRate > m_MeasureInfo.Site.Flow Then
+                If CurOperMode(i - 1).AvgFlowRate > m_MeasureInfo.Site.Flow Then
                     s = ",Average Flow Rate must be less than or equal to System Design Flow (" _
                         & m_MeasureInfo.Site.Flow & ")"
                     Exit For
@@ -560,7 +568,7 @@ Friend Class PumpSystem4
         End If
 
         For i = 0 To m_MeasureInfo.NumOperModes - 1
-            If m_MeasureInfo.BaselineOperModes(i).HoursPerYear = 0 Then
+            If CurOperMode(i).HoursPerYear = 0 Then
                 s = s & ",Missing Hours/Year for one or more operating modes (Click on 'Edit. Oper. Modes' button)"
                 Exit For
             End If
@@ -821,6 +829,8 @@ Friend Class PumpSystem4
 
                 Dim j As Integer
                 XYData = New GoalSeek.POINT(5) {}
+                XA = Double.MinValue
+                XB = Double.MaxValue
                 If IsExisting Then
                     Opers(i) = CType(m_MeasureInfo.BaselineOperModes(i).Clone(), PumpSystemOperMode)
                 Else
