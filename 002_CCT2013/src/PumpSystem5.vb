@@ -738,9 +738,8 @@ Friend Class PumpSystem5
 	Private Sub UpdateCombinedCurves()
 
 		Dim udtCurvePoint(5) As GoalSeek.POINT
-		' These start at the extremes once for the whole routine and are never reset inside the
-		' mode loop. Each mode's head range therefore also includes pumps checked in earlier
-		' modes.
+		' These start at the extremes and are reset at the start of each parallel mode, so each
+		' mode's head range covers only the pumps checked in that mode.
 		Dim MaxHead As Double = Double.MinValue
 		Dim MinHead As Double = Double.MaxValue
 		' Holds at most nine operating modes; a higher NumOperModes would index past the end.
@@ -759,6 +758,8 @@ Friend Class PumpSystem5
 				' Resizes back to six points, because the previous mode may have trimmed the array
 				' to five.
 				ReDim udtCurvePoint(5)
+				MaxHead = Double.MinValue
+				MinHead = Double.MaxValue
 
 				If m_IsExisting Then
 					OperMode(iOM) = CType(m_MeasureInfo.BaselineOperModes(iOM).Clone, PumpSystemOperMode)
@@ -845,6 +846,8 @@ Friend Class PumpSystem5
 			'------------------------------------------------------
 
 			For iOM = 0 To m_MeasureInfo.NumOperModes - 1
+				ReDim dblFlow(1)
+				ReDim dblCombinedFlow(1)
 				If m_IsExisting Then
 					OperMode(iOM) = CType(m_MeasureInfo.BaselineOperModes(iOM).Clone, PumpSystemOperMode)
 				Else
@@ -852,10 +855,10 @@ Friend Class PumpSystem5
 				End If
 				For iPump = 0 To m_MeasureInfo.Site.NumPumps - 1
 					If Not OperMode(iOM).IsActive(iPump) Then Continue For
-					' The arrays grow to the highest selected pump index. Unselected pumps below
-					' that index stay at 0.
-					ReDim Preserve dblFlow(iPump)
-					ReDim Preserve dblCombinedFlow(iPump)
+					' The arrays are cleared for each mode and grow to the highest selected pump
+					' index, at least 1. Unselected pumps stay at 0.
+					ReDim Preserve dblFlow(Math.Max(iPump, 1))
+					ReDim Preserve dblCombinedFlow(Math.Max(iPump, 1))
 					If m_IsExisting Then
 						dblFlow(iPump) = m_MeasureInfo.BaselinePumps(iPump).Flow
 						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), 0)
@@ -865,8 +868,7 @@ Friend Class PumpSystem5
 					End If
 				Next iPump
 
-				' Reads indexes 0 and 1, so a pump with index 1 or higher must be selected in
-				' every mode for dblFlow(1) to exist.
+				' Reads indexes 0 and 1, which always exist; an unselected pump there reads as 0.
 				dblBestHead = (dblFlow(0) + dblFlow(1)) / 2.0#
 
 				' Holds the larger of the first two pumps' flows at zero head, and is used as the
@@ -897,13 +899,13 @@ Friend Class PumpSystem5
 					Next iPump
 					udtCurvePoint(i).y = dblCombinedHead
 				Next i
-			Next iOM
 			If m_IsExisting Then
 				m_MeasureInfo.BaselineOperModes(iOM).SetCombinedCoefficients(udtCurvePoint, 4)
 			Else
                 m_MeasureInfo.ProposedOperModes(iOM).SetCombinedCoefficients(udtCurvePoint, 4)
             End If
             BuildCombinedPumpChart(udtCurvePoint, OperMode(iOM).ModeName)
+			Next iOM
         Else
 
         End If
@@ -967,6 +969,8 @@ Partial Friend Class PumpSystem5
 
 			' The Finally makes sure the base Paint always draws the cell, even if building the
 			' gradient brushes throws.
+			Dim origBack As System.Drawing.Brush = backBrush
+			Dim origFore As System.Drawing.Brush = foreBrush
 			Try
 
 				Dim bReadOnly As Boolean
@@ -983,6 +987,8 @@ Partial Friend Class PumpSystem5
 			Finally
 
 				MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
+				If backBrush IsNot origBack Then backBrush.Dispose()
+				If foreBrush IsNot origFore Then foreBrush.Dispose()
 
 			End Try
 
@@ -1008,6 +1014,8 @@ Partial Friend Class PumpSystem5
 		 ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush,
 		 ByVal alignToRight As Boolean)
 
+			Dim origBack As System.Drawing.Brush = backBrush
+			Dim origFore As System.Drawing.Brush = foreBrush
 			Try
 
 				If Not Me.ReadOnly Then
@@ -1018,6 +1026,8 @@ Partial Friend Class PumpSystem5
 			Finally
 
 				MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
+				If backBrush IsNot origBack Then backBrush.Dispose()
+				If foreBrush IsNot origFore Then foreBrush.Dispose()
 
 			End Try
 
