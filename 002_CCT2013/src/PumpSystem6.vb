@@ -459,7 +459,7 @@ Friend Class PumpSystem6
 
                 strText = "You must select a Control Parameter before continuing."
                 MsgBox(strText, MsgBoxStyle.Critical, "CCT2013")
-                txtSetpoint.Focus()
+                cmbControlParameter.Focus()
                 Return False
 
                 'fix bugzilla process #391
@@ -471,7 +471,7 @@ Friend Class PumpSystem6
                 Return False
 
                 'Removed the illogical requirement that Design Setpoint too be less than setpoint.
-            ElseIf txtSetpointCorrection.Enabled AndAlso txtSetpointCorrection.Visible AndAlso (CDbl(txtSetpointCorrection.Text) <= 0.0 Or CDbl(txtSetpointCorrection.Text) >= CDbl(txtSetpoint.Text)) Then
+            ElseIf txtSetpointCorrection.Enabled AndAlso txtSetpointCorrection.Visible AndAlso (Not IsNumeric(txtSetpointCorrection.Text) OrElse CDbl(txtSetpointCorrection.Text) <= 0.0 OrElse CDbl(txtSetpointCorrection.Text) >= CDbl(txtSetpoint.Text)) Then
                 strText = "Setpoint Correction must be greater than zero and less than Setpoint before continuing."
                 MsgBox(strText, MsgBoxStyle.Critical, "CCT2013")
                 txtSetpointCorrection.Focus()
@@ -618,6 +618,9 @@ Friend Class PumpSystem6
                 bModifyMotor = False
 
                 For i = 0 To m_MeasureInfo.Site.NumPumps - 1
+
+                    bModifyPump = False
+                    bModifyMotor = False
 
                     'Cache replacement types
                     Dim compReplacement As PumpSystemReplacement.ReplacementTypes = m_MeasureInfo.ReplacementInfo(i).Replacement
