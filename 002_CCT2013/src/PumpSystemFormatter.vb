@@ -33,6 +33,8 @@ Public Class PumpSystemFormatter
         If formatStr Is Nothing OrElse Not formatStr.Trim.StartsWith("Enum") Then
             If TypeOf arg Is IFormattable Then
                 Return (DirectCast(arg, IFormattable)).ToString(formatStr, formatProvider)
+            ElseIf arg Is Nothing Then
+                Return String.Empty
             Else
                 Return arg.ToString
             End If
