@@ -275,6 +275,7 @@ Public Class PumpSystemMeasure
         vsdEff = SafeCDbl(rs.Fields("VSDEfficiency"))
         rs.MoveNext()
       End If
+      rs.Close()
       VSDEfficiency = vsdEff
     End Get
   End Property
@@ -295,6 +296,7 @@ Public Class PumpSystemMeasure
         vsdEff = SafeCDbl(rs.Fields("NormalizedEfficiency"))
         rs.MoveNext()
       End If
+      rs.Close()
       VSDNormalizedEfficiency = vsdEff
     End Get
   End Property
@@ -518,8 +520,8 @@ Public Class PumpSystemMeasure
     dtFrom = Me.getStartDate(WeatherZone)
 
     ' this is based on shift by 2 days
-    sMonth = DatePart("m", dtFrom)
-    sMonth1 = DatePart("m", DateAdd("d", 2, dtFrom))
+    sMonth = DatePart("m", dtFrom) - 1
+    sMonth1 = DatePart("m", DateAdd("d", 2, dtFrom)) - 1
 
     'KWhr and HRs
     HoursBin = 0 : KWHBin = 0
@@ -674,8 +676,8 @@ Public Class PumpSystemMeasure
     Dim sMonth As Integer
     Dim sMonth1 As Integer
 
-    sMonth = DatePart("m", dtFrom)
-    sMonth1 = DatePart("m", DateAdd("d", 2, dtFrom))
+    sMonth = DatePart("m", dtFrom) - 1
+    sMonth1 = DatePart("m", DateAdd("d", 2, dtFrom)) - 1
 
     'KWhr and HRs
     Dim Month1Hrs, Month1Hrs1 As Double
@@ -789,7 +791,7 @@ Public Class PumpSystemMeasure
       ' value is divided back to a fraction.
       vsdNormalizedEfficiency = Me.VSDNormalizedEfficiency(fraction * 100) / 100
       DebugMessages = "PositiveDisplacementKWBin - VSD Normalized Efficiency=" & vsdNormalizedEfficiency
-      vsdEfficiency = Me.VSDInfo.FullLoadEfficiency * vsdNormalizedEfficiency
+      vsdEfficiency = (Me.VSDInfo.FullLoadEfficiency / 100) * vsdNormalizedEfficiency
 
       ' - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -
       ' Check to see if we can make the flow
@@ -825,7 +827,7 @@ Public Class PumpSystemMeasure
     ' modes differ only in hours.
     fluidFlowRate = CType(IIf(pump.ControlType = PumpSystem.ControlTypes.RECIRC, pump.Flow, m_Site.Flow), Double)
 
-    If fluidFlowRate > curOperMode.AvgFlowRate Then
+    If curOperMode.AvgFlowRate > fluidFlowRate Then
       Me.ReportMessages = "The operating mode flow for operating mode " & curOperMode.ModeName & " exceeds pump design flow."
     End If
 
@@ -1016,9 +1018,9 @@ Public Class PumpSystemMeasure
   End Function
 
   ''' <summary>
-  ''' Checks the baseline total and then the proposed total against every mode's average flow. A
-  ''' failure sets ABORT_GOALSEEK and adds a report message. baselineFlow is reset and reused for
-  ''' the proposed total.
+  ''' Checks every mode's average flow against the baseline and then the proposed pumps' flow at
+  ''' that mode's head. A failure sets ABORT_GOALSEEK and adds a report message. baselineFlow is
+  ''' reset and reused for the proposed total.
   ''' </summary>
   Sub RecirculatingFlowValidation()
 
@@ -1034,6 +1036,8 @@ Public Class PumpSystemMeasure
     Dim pmp As Integer
     Dim mode As Integer
     Dim par As Integer
+    Dim modeFlow(8) As Double
+    Dim pumpFlow As Double
 
 
     'Calculate the total flow for the baseline system
@@ -1065,7 +1069,9 @@ Public Class PumpSystemMeasure
           tempPump.Coefficient(par) = pumpCoefficients(par)
         Next
 
-        baselineFlow = baselineFlow + FlowForCombined(tempPump, HeadSys)
+        pumpFlow = FlowForCombined(tempPump, HeadSys)
+        modeFlow(mode) = modeFlow(mode) + pumpFlow
+        baselineFlow = baselineFlow + pumpFlow
 
       Next
 
@@ -1074,9 +1080,9 @@ Public Class PumpSystemMeasure
     DebugMessages = "Recirculating Flow Validation - Total Baseline Flow=" & SafeCStr(baselineFlow)
 
     For mode = 0 To Me.NumOperModes - 1
-      If Me.BaselineOperModes(mode).AvgFlowRate > baselineFlow Then
+      If Me.BaselineOperModes(mode).AvgFlowRate > modeFlow(mode) Then
         ABORT_GOALSEEK = True
-        DebugMessages = "Recirculating Flow Validation Failed - Baseline Operating Mode='" & Me.BaselineOperModes(mode).ModeName & "' average flow rate exceeds total pump flow, Average Flow='" & SafeCStr(Me.BaselineOperModes(mode).AvgFlowRate) & "', Total Pump Flow='" & SafeCStr(baselineFlow) & "'"
+        DebugMessages = "Recirculating Flow Validation Failed - Baseline Operating Mode='" & Me.BaselineOperModes(mode).ModeName & "' average flow rate exceeds total pump flow, Average Flow='" & SafeCStr(Me.BaselineOperModes(mode).AvgFlowRate) & "', Total Pump Flow='" & SafeCStr(modeFlow(mode)) & "'"
         ReportMessages = "Baseline Operating Mode '" & Me.BaselineOperModes(mode).ModeName & "' exceeds combined pump flow"
       End If
     Next
@@ -1084,6 +1090,7 @@ Public Class PumpSystemMeasure
     'Determine whether the proposed design flow limits are valid
     '---------------------------------------------------------------
     baselineFlow = 0
+    ReDim modeFlow(8)
 
     For pmp = 0 To Me.Site.NumPumps - 1
       tempPump = CType(Me.ProposedPumps(pmp).Clone, PumpSystem)
@@ -1107,7 +1114,9 @@ Public Class PumpSystemMeasure
           tempPump.Coefficient(par) = pumpCoefficients(par)
         Next
 
-        baselineFlow = baselineFlow + FlowForCombined(tempPump, HeadSys)
+        pumpFlow = FlowForCombined(tempPump, HeadSys)
+        modeFlow(mode) = modeFlow(mode) + pumpFlow
+        baselineFlow = baselineFlow + pumpFlow
 
       Next
 
@@ -1116,9 +1125,9 @@ Public Class PumpSystemMeasure
     DebugMessages = "Recirculating Flow Validation - Total Proposed Flow=" & SafeCStr(baselineFlow)
 
     For mode = 0 To Me.NumOperModes - 1
-      If Me.ProposedOperModes(mode).AvgFlowRate > baselineFlow Then
+      If Me.ProposedOperModes(mode).AvgFlowRate > modeFlow(mode) Then
         ABORT_GOALSEEK = True
-        DebugMessages = "Recirculating Flow Validation Failed - Proposed Operating Mode='" & Me.ProposedOperModes(mode).ModeName & "' average flow rate exceeds total pump flow, Average Flow='" & SafeCStr(Me.ProposedOperModes(mode).AvgFlowRate) & "', Total Pump Flow='" & SafeCStr(baselineFlow) & "'"
+        DebugMessages = "Recirculating Flow Validation Failed - Proposed Operating Mode='" & Me.ProposedOperModes(mode).ModeName & "' average flow rate exceeds total pump flow, Average Flow='" & SafeCStr(Me.ProposedOperModes(mode).AvgFlowRate) & "', Total Pump Flow='" & SafeCStr(modeFlow(mode)) & "'"
         ReportMessages = "Proposed Operating Mode '" & Me.ProposedOperModes(mode).ModeName & "' exceeds combined pump flow"
       End If
     Next
@@ -2132,7 +2141,7 @@ Public Class PumpSystemMeasure
         Continue For
       End If
       If curOperMode.IsActive(isysPump) = True Then
-        nonVSDHead = nonVSDHead + FlowForCombined(psProp, headSys)
+        nonVSDHead = nonVSDHead + HeadForCombined(psProp, curOperMode.AvgFlowRate)
       End If
     Next
 
@@ -2457,7 +2466,10 @@ Public Class PumpSystemMeasure
     InitializeFields()
 
     rs = Conn.Execute("SELECT * FROM PumpSystemMeasure WHERE ID=" & ID)
-    If rs.EOF Then Exit Sub
+    If rs.EOF Then
+      rs.Close()
+      Exit Sub
+    End If
 
     ' Fields are set directly, so no change events fire, except the OperDaysPerMonth ones below.
     ' ReportMessages is restored verbatim without the "- " prefixing.
