@@ -98,6 +98,7 @@ Public Class SPCBuildingSpecifications
                     " WHERE  mb.BuildingTypeID = bt.ID AND mb.ID =" & m_EngageMeasureID
 
         rs = GlobalVars.WorkingDatabase.Execute(CmdString)
+        Try
         ' The placeholder with ID 0 is always first. If the measure has no compatible rows, it is
         ' the only entry.
         oDataValuesList.Add(New EngageAPI.Data.DataValues(0, "--- Select Building Type ---"))
@@ -106,6 +107,9 @@ Public Class SPCBuildingSpecifications
             oDataValuesList.Add(New EngageAPI.Data.DataValues(CInt(rs.Fields("ID").Value), CStr(rs.Fields("BuildingType").Value)))
             rs.MoveNext()
         End While
+        Finally
+            rs.Close()
+        End Try
 
         Me.AllowedBuildingTypes = oDataValuesList
     End Sub
@@ -130,6 +134,7 @@ Public Class SPCBuildingSpecifications
             oDataValuesList.Add(New EngageAPI.Data.DataValues(CInt(rs.Fields("ID").Value), CStr(rs.Fields("Vintage").Value)))
             rs.MoveNext()
         End While
+        rs.Close()
 
         Me.AllowedVintages = oDataValuesList
     End Sub
@@ -154,6 +159,7 @@ Public Class SPCBuildingSpecifications
             oDataValuesList.Add(New EngageAPI.Data.DataValues(CInt(rs.Fields("ID").Value), CStr(rs.Fields("HVACPrototype").Value)))
             rs.MoveNext()
         End While
+        rs.Close()
 
         Me.AllowedHVACSystems = oDataValuesList
     End Sub
