@@ -153,6 +153,7 @@ Friend Class frmGeneral1
         Else
             SetFormHeader(Me, CalcMethodID2Name(CalcMethod.METHOD_GENERAL) & " - " & RS.Fields("Name").Value, "Sheet 1 of " & nNumSheets)
         End If
+        RS.Close()
 
         LoadData()
 
