@@ -209,10 +209,10 @@ Friend Class frmGeneral2
 		bModified = True
 		If txtPropHour.Text <> "" Then
 			' Empty text leaves the last stored hours unchanged. Text that fails SafeMaxDateTime
-			' stores 0 and returns focus to the box. Hours go through SafeCInt, while load goes
-			' through SafeCDbl.
+			' stores 0 and returns focus to the box. Hours and load both go through
+			' SafeCDbl.
 			If SafeMaxDateTime(DateTimeType.DATETIME_HOUR, txtPropHour.Text) Then
-				CurInfo.PropHourValue = SafeCInt((txtPropHour.Text))
+				CurInfo.PropHourValue = SafeCDbl((txtPropHour.Text))
 			Else
 				CurInfo.PropHourValue = 0
 				txtPropHour.Focus()
