@@ -76,7 +76,7 @@ Public Class PSProfileTable
 
         Select Case e.Column.Ordinal
             Case 2  'HoursPerYear
-                OpMode.HoursPerYear = e.ProposedValue
+                OpMode.HoursPerYear = Utils.SafeCDbl(e.ProposedValue)
                 ' Only hours edits raise the ColumnChanged event; pump-column edits update the
                 ' mode without it.
                 MyBase.OnColumnChanged(e)
@@ -184,7 +184,7 @@ Public Class PSDailyTable
         ' the totals written below from re-entering this handler as profile edits.
         If modeNum < 0 OrElse modeNum >= m_MeasureInfo.NumOperModes Then Exit Sub
         ' The profile is updated before summing, so the new total includes this edit.
-        m_MeasureInfo.BaselineOperModes(modeNum).Profile(hour) = CInt(e.ProposedValue)
+        m_MeasureInfo.BaselineOperModes(modeNum).Profile(hour) = Utils.SafeCInt(e.ProposedValue)
         MyBase.OnColumnChanged(e)
 
         ' The last two rows are the totals rows only when the table holds one row per mode plus
@@ -266,7 +266,7 @@ Public Class PSMonthlyTable
         Dim modeNum As Integer = CInt(e.Row(0))
         ' Only row 0 carries operating days.
         If modeNum <> 0 Then Exit Sub
-        m_MeasureInfo.OperDaysPerMonth(month) = CInt(e.ProposedValue)
+        m_MeasureInfo.OperDaysPerMonth(month) = Utils.SafeCInt(e.ProposedValue)
         MyBase.OnColumnChanged(e)
 
         If Not Rows.Count = m_MeasureInfo.NumOperModes + 2 Then Exit Sub
