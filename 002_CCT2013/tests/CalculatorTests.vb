@@ -68,6 +68,19 @@ Public Class CalculatorTests
     End Sub
 
     ''' <summary>
+    ''' An occupancy sensor on a line whose existing hours were left at 0 adds no proposed kW, as
+    ''' the interactive kW skips such a line, and the results are saved.
+    ''' </summary>
+    <Fact>
+    Public Sub LightingControlsLineWithoutExistingHours()
+        Dim iMeasID As Short = AddMeasure(MeasureType.TYPE_LIGHTING_CONTROL)
+        DatabaseFuncs.RunSQL("INSERT INTO LightingControlDetail (ID, LineItem, ControlType, NumFixtures, WattsPerFix, OpHoursE, OpHoursP, SpaceTypeID, LampTypeID) VALUES " & _
+            "(?, 1, 3, 10, 100, 0, 0, 1, 1)", iMeasID)
+        Recalc(iMeasID, "Incentive")
+        Assert.Equal(0.0, Column(iMeasID, "ProposedKW"))
+    End Sub
+
+    ''' <summary>
     ''' Replacing a process boiler: 1,000,000 Btu/h × 2000 h × 50 % at 80 % and 90 %:
     ''' 12,500 and 11,111 therms. Adding an economizer that cuts the flue gas rise from 400 to 250
     ''' degrees: combustion efficiency 80 % → 83 %, 12,500 and 12,048 therms. Both paid $1/therm.

@@ -177,6 +177,7 @@ Public Class GeneralMeasureTests
         Calc.RecalcSavings(0, 0, 0, iMeasID, False)
         Assert.Equal(dBaseKWh, Value("SELECT BaselineKWh FROM Measure WHERE ID = ?", iMeasID))
         Assert.Equal(dBaseTherm, Value("SELECT BaselineTherm FROM Measure WHERE ID = ?", iMeasID))
+        Assert.Equal(4000.0, Value("SELECT ProposedHours FROM Measure WHERE ID = ?", iMeasID))
         ' 0.05 × (200,000 − 120,000) whatever the units and load type.
         Assert.Equal(4000.0, Value("SELECT Incentive FROM Measure WHERE ID = ?", iMeasID))
     End Sub

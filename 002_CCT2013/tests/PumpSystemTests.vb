@@ -108,6 +108,30 @@ Public Class PumpSystemTests
     End Sub
 
     ''' <summary>
+    ''' The same pump as a positive displacement pump at 30 psi, with the VSD run at the design
+    ''' flow (500 gpm, full speed): only the drive's 97% differs, so the proposed kW is the
+    ''' existing kW / 0.97.
+    ''' </summary>
+    <Fact>
+    Public Sub PositiveDisplacementVSDAtDesignFlowAddsOnlyTheDriveLosses()
+        Dim iMeasID As Short = EnterExistingSystem()
+        Dim M As PumpSystemMeasure = Sheet(iMeasID)
+        M.Site.PumpSystemType = PumpingSystemTypes.POSITIVE_DISPLACEMENT
+        M(0).PumpDischargePressure = 30
+        M.BaselineOperModes(0).AvgFlowRate = 500
+        M.HasVSD = True
+        M.VSDInfo.VSDPumpID = "P1"
+        M.VSDInfo.FullLoadEfficiency = 97
+        M.VSDInfo.MinOperatingSpeed = 50
+        M.ProposedPumps(0) = M(0).Clone
+        M.ProposedOperModes(0) = M.BaselineOperModes(0).Clone
+        M.SaveToDB(iMeasID, GlobalVars.WorkingDatabase)
+
+        Dim Rs As ADODB.Recordset = SavingsSheet(iMeasID)
+        Assert.Equal(Rs.Fields("BaselineKW").Value / 0.97, Rs.Fields("ProposedKW").Value, 6)
+    End Sub
+
+    ''' <summary>
     ''' Sheet 6 replaces the pump (pump only: the motor stays) and sheet 7 rates the new one 420
     ''' gpm at 70 ft and 82%. By hand, throttled at 400 gpm on 87.5 - 0.25·70/420²·Q²: head 87.5 -
     ''' 15.873 = 71.627 ft, efficiency 2·0.82/420·400 - 0.82/420²·400² = 0.818141, water HP
