@@ -55,11 +55,11 @@ Partial Friend Class BonusSummary
 		' Both panels are filled in LoadData, and only one is shown. If the utility is neither of
 		' these, the panels keep their designer visibility.
 		If iDefaultUtility = Utility.SDGE Then
-			pnlALMELOR.Visible = True
-			pnlJALNORIA.Visible = False
+			pnlSDGE.Visible = True
+			pnlPGE.Visible = False
 		ElseIf iDefaultUtility = Utility.PGE Then
-			pnlALMELOR.Visible = False
-			pnlJALNORIA.Visible = True
+			pnlSDGE.Visible = False
+			pnlPGE.Visible = True
 		End If
 
 		bLoading = False
@@ -143,7 +143,7 @@ Partial Friend Class BonusSummary
 
 		' The stored flag comes from the Yes box on the active utility's panel, which LoadData set
 		' from numBonusCategories.
-		rs.Fields("isMeetCriteria").Value = IIf(iDefaultUtility = Utility.PGE, chkJALNORIAYes.Checked, ckYes.Checked)
+		rs.Fields("isMeetCriteria").Value = IIf(iDefaultUtility = Utility.PGE, chkPGEYes.Checked, ckYes.Checked)
 		rs.Update()
 		rs.Close()
 
@@ -227,17 +227,17 @@ Partial Friend Class BonusSummary
 		lblHeatRecovery.Text = " " & FormatCurrency(bonusIncentives(11))
 		lblProcessHeating.Text = " " & FormatCurrency(bonusIncentives(12))
 
-		lblJALNORIALighting.Text = " " & FormatCurrency(bonusIncentives(1))
-		lblJALNORIABuildingEnvelope.Text = " " & FormatCurrency(bonusIncentives(2))
-		lblJALNORIARefrigeration.Text = " " & FormatCurrency(bonusIncentives(4))
+		lblPGELighting.Text = " " & FormatCurrency(bonusIncentives(1))
+		lblPGEBuildingEnvelope.Text = " " & FormatCurrency(bonusIncentives(2))
+		lblPGERefrigeration.Text = " " & FormatCurrency(bonusIncentives(4))
 		lblPGEHVACVentilation.Text = " " & FormatCurrency(bonusIncentives(13))
 		lblPGEHVACCooling.Text = " " & FormatCurrency(bonusIncentives(14))
 		lblPGEHVACHeating.Text = " " & FormatCurrency(bonusIncentives(15))
-		lblJALNORIAControls.Text = " " & FormatCurrency(bonusIncentives(16))
-		lblJALNORIAProcessedCompAir.Text = " " & FormatCurrency(bonusIncentives(17))
-		lblJALNORIAProcessPumping.Text = " " & FormatCurrency(bonusIncentives(18))
-		lblJALNORIAProcessOther.Text = " " & FormatCurrency(bonusIncentives(19))
-		lblJALNORIAProcessHeatRecovery.Text = " " & FormatCurrency(bonusIncentives(20))
+		lblPGEControls.Text = " " & FormatCurrency(bonusIncentives(16))
+		lblPGEProcessedCompAir.Text = " " & FormatCurrency(bonusIncentives(17))
+		lblPGEProcessPumping.Text = " " & FormatCurrency(bonusIncentives(18))
+		lblPGEProcessOther.Text = " " & FormatCurrency(bonusIncentives(19))
+		lblPGEProcessHeatRecovery.Text = " " & FormatCurrency(bonusIncentives(20))
 
 		' Counts every category at 10% or more, including exactly 10%. Both utilities' indexes
 		' (1-5 and 7-20) go into the same count. Index 6 is neither counted nor shown on this
@@ -305,7 +305,7 @@ Partial Friend Class BonusSummary
 		' Three qualifying categories are needed. Both panels' boxes are set whichever utility is
 		' active, so the count holds even if the panel switches.
 		ckYes.Checked = numBonusCategories >= 3
-		chkJALNORIAYes.Checked = numBonusCategories >= 3
+		chkPGEYes.Checked = numBonusCategories >= 3
 
 	End Sub
 

@@ -19,7 +19,7 @@ Partial Class BonusSummary
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label13 = New System.Windows.Forms.Label
         Me.Label14 = New System.Windows.Forms.Label
-        Me.pnlALMELOR = New System.Windows.Forms.Panel
+        Me.pnlSDGE = New System.Windows.Forms.Panel
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.ckYes = New System.Windows.Forms.CheckBox
         Me.lblDR = New System.Windows.Forms.Label
@@ -77,44 +77,44 @@ Partial Class BonusSummary
         Me.CheckBox1 = New System.Windows.Forms.CheckBox
         Me.CheckBox2 = New System.Windows.Forms.CheckBox
         Me.SpcNavBar1 = New SPCControls.SPCNavBar
-        Me.pnlJALNORIA = New System.Windows.Forms.Panel
-        Me.lblJALNORIAProcessOther = New System.Windows.Forms.Label
+        Me.pnlPGE = New System.Windows.Forms.Panel
+        Me.lblPGEProcessOther = New System.Windows.Forms.Label
         Me.chkPGEBProcessOther = New System.Windows.Forms.CheckBox
         Me.chkPGEAProcessOther = New System.Windows.Forms.CheckBox
-        Me.lJALNORIAProcessOther = New System.Windows.Forms.Label
+        Me.lPGEProcessOther = New System.Windows.Forms.Label
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.chkJALNORIAYes = New System.Windows.Forms.CheckBox
-        Me.lblJALNORIAControls = New System.Windows.Forms.Label
-        Me.lJALNORIAControls = New System.Windows.Forms.Label
+        Me.chkPGEYes = New System.Windows.Forms.CheckBox
+        Me.lblPGEControls = New System.Windows.Forms.Label
+        Me.lPGEControls = New System.Windows.Forms.Label
         Me.chkPGEBControls = New System.Windows.Forms.CheckBox
         Me.chkPGEAControls = New System.Windows.Forms.CheckBox
-        Me.lblJALNORIAProcessPumping = New System.Windows.Forms.Label
-        Me.lblJALNORIAProcessHeatRecovery = New System.Windows.Forms.Label
-        Me.lblJALNORIAProcessedCompAir = New System.Windows.Forms.Label
-        Me.lblJALNORIALighting = New System.Windows.Forms.Label
-        Me.lJALNORIALighting = New System.Windows.Forms.Label
+        Me.lblPGEProcessPumping = New System.Windows.Forms.Label
+        Me.lblPGEProcessHeatRecovery = New System.Windows.Forms.Label
+        Me.lblPGEProcessedCompAir = New System.Windows.Forms.Label
+        Me.lblPGELighting = New System.Windows.Forms.Label
+        Me.lPGELighting = New System.Windows.Forms.Label
         Me.lblPGEHVACHeating = New System.Windows.Forms.Label
         Me.chkPGEALighting = New System.Windows.Forms.CheckBox
         Me.chkPGEBProcessPumping = New System.Windows.Forms.CheckBox
         Me.chkPGEBLighting = New System.Windows.Forms.CheckBox
         Me.chkPGEAProcessPumping = New System.Windows.Forms.CheckBox
-        Me.lJALNORIAProcessPumping = New System.Windows.Forms.Label
-        Me.lJALNORIAProcessHeatRecovery = New System.Windows.Forms.Label
+        Me.lPGEProcessPumping = New System.Windows.Forms.Label
+        Me.lPGEProcessHeatRecovery = New System.Windows.Forms.Label
         Me.chkPGEBProcessHeatRecov = New System.Windows.Forms.CheckBox
         Me.chkPGEBProcessCompAir = New System.Windows.Forms.CheckBox
         Me.chkPGEAProcessHeatRecov = New System.Windows.Forms.CheckBox
         Me.chkPGEAProcessCompAir = New System.Windows.Forms.CheckBox
-        Me.lJALNORIAProcessedCompAir = New System.Windows.Forms.Label
+        Me.lPGEProcessedCompAir = New System.Windows.Forms.Label
         Me.lPGEHVACHeating = New System.Windows.Forms.Label
         Me.chkPGEBHVACHeating = New System.Windows.Forms.CheckBox
         Me.chkPGEAHVACHeating = New System.Windows.Forms.CheckBox
-        Me.lblJALNORIABuildingEnvelope = New System.Windows.Forms.Label
-        Me.lJALNORIABuildingEnvelope = New System.Windows.Forms.Label
+        Me.lblPGEBuildingEnvelope = New System.Windows.Forms.Label
+        Me.lPGEBuildingEnvelope = New System.Windows.Forms.Label
         Me.chkPGEBBldgEnvelope = New System.Windows.Forms.CheckBox
         Me.chkPGEABldgEnvelope = New System.Windows.Forms.CheckBox
         Me.lblPGEHVACVentilation = New System.Windows.Forms.Label
-        Me.lblJALNORIAProcessHeating = New System.Windows.Forms.Label
-        Me.lblJALNORIARefrigeration = New System.Windows.Forms.Label
+        Me.lblPGEProcessHeating = New System.Windows.Forms.Label
+        Me.lblPGERefrigeration = New System.Windows.Forms.Label
         Me.lblPGEHVACCooling = New System.Windows.Forms.Label
         Me.Label37 = New System.Windows.Forms.Label
         Me.Label38 = New System.Windows.Forms.Label
@@ -122,12 +122,12 @@ Partial Class BonusSummary
         Me.chkPGEBHVACVent = New System.Windows.Forms.CheckBox
         Me.chkPGEAHVACVent = New System.Windows.Forms.CheckBox
         Me.lPGEHVACVentilation = New System.Windows.Forms.Label
-        Me.lJALNORIAProcessHeating = New System.Windows.Forms.Label
+        Me.lPGEProcessHeating = New System.Windows.Forms.Label
         Me.chkPGEBProcHeating = New System.Windows.Forms.CheckBox
         Me.chkPGEBRefrigeration = New System.Windows.Forms.CheckBox
         Me.chkPGEAProcHeating = New System.Windows.Forms.CheckBox
         Me.chkPGEARefrigeration = New System.Windows.Forms.CheckBox
-        Me.lJALNORIARefrigeration = New System.Windows.Forms.Label
+        Me.lPGERefrigeration = New System.Windows.Forms.Label
         Me.lPGEHVACCooling = New System.Windows.Forms.Label
         Me.chkPGEBHVACCooling = New System.Windows.Forms.CheckBox
         Me.chkPGEAHVACCooling = New System.Windows.Forms.CheckBox
@@ -135,9 +135,9 @@ Partial Class BonusSummary
         Me.Label45 = New System.Windows.Forms.Label
         Me.fraHeader.SuspendLayout()
         CType(Me.ScaleLayout1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.pnlALMELOR.SuspendLayout()
+        Me.pnlSDGE.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
-        Me.pnlJALNORIA.SuspendLayout()
+        Me.pnlPGE.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -282,63 +282,63 @@ Partial Class BonusSummary
         Me.Label14.Text = "Part B - Technologies with estimated incentives >=10% of the project’s total esti" & _
             "mated incentives . "
         '
-        'pnlALMELOR
+        'pnlSDGE
         '
-        Me.pnlALMELOR.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pnlALMELOR.Controls.Add(Me.GroupBox1)
-        Me.pnlALMELOR.Controls.Add(Me.lblDR)
-        Me.pnlALMELOR.Controls.Add(Me.Label9)
-        Me.pnlALMELOR.Controls.Add(Me.ckBDR)
-        Me.pnlALMELOR.Controls.Add(Me.ckADR)
-        Me.pnlALMELOR.Controls.Add(Me.lblProcessHeating)
-        Me.pnlALMELOR.Controls.Add(Me.lblHeatRecovery)
-        Me.pnlALMELOR.Controls.Add(Me.lblHotWater)
-        Me.pnlALMELOR.Controls.Add(Me.lblRCx)
-        Me.pnlALMELOR.Controls.Add(Me.ckBProcessHeating)
-        Me.pnlALMELOR.Controls.Add(Me.ckAProcessHeating)
-        Me.pnlALMELOR.Controls.Add(Me.Label21)
-        Me.pnlALMELOR.Controls.Add(Me.Label22)
-        Me.pnlALMELOR.Controls.Add(Me.ckBHeatRecovery)
-        Me.pnlALMELOR.Controls.Add(Me.ckBHotWater)
-        Me.pnlALMELOR.Controls.Add(Me.ckAHeatRecovery)
-        Me.pnlALMELOR.Controls.Add(Me.ckAHotWater)
-        Me.pnlALMELOR.Controls.Add(Me.Label23)
-        Me.pnlALMELOR.Controls.Add(Me.Label24)
-        Me.pnlALMELOR.Controls.Add(Me.ckBRCx)
-        Me.pnlALMELOR.Controls.Add(Me.ckARCx)
-        Me.pnlALMELOR.Controls.Add(Me.lblBldgEnvelope)
-        Me.pnlALMELOR.Controls.Add(Me.Label11)
-        Me.pnlALMELOR.Controls.Add(Me.ckBBldgEnvelope)
-        Me.pnlALMELOR.Controls.Add(Me.ckABldgEnvelope)
-        Me.pnlALMELOR.Controls.Add(Me.lblSmartControls)
-        Me.pnlALMELOR.Controls.Add(Me.lblRefrigeration)
-        Me.pnlALMELOR.Controls.Add(Me.lblProcess)
-        Me.pnlALMELOR.Controls.Add(Me.lblHVAC)
-        Me.pnlALMELOR.Controls.Add(Me.lblLighting)
-        Me.pnlALMELOR.Controls.Add(Me.Label15)
-        Me.pnlALMELOR.Controls.Add(Me.Label16)
-        Me.pnlALMELOR.Controls.Add(Me.Label6)
-        Me.pnlALMELOR.Controls.Add(Me.ckBSmartControls)
-        Me.pnlALMELOR.Controls.Add(Me.ckASmartControls)
-        Me.pnlALMELOR.Controls.Add(Me.Label10)
-        Me.pnlALMELOR.Controls.Add(Me.Label2)
-        Me.pnlALMELOR.Controls.Add(Me.ckBRefrigeration)
-        Me.pnlALMELOR.Controls.Add(Me.ckBProcess)
-        Me.pnlALMELOR.Controls.Add(Me.ckARefrigeration)
-        Me.pnlALMELOR.Controls.Add(Me.ckAProcess)
-        Me.pnlALMELOR.Controls.Add(Me.Label5)
-        Me.pnlALMELOR.Controls.Add(Me.Label1)
-        Me.pnlALMELOR.Controls.Add(Me.ckBHVAC)
-        Me.pnlALMELOR.Controls.Add(Me.ckBLighting)
-        Me.pnlALMELOR.Controls.Add(Me.ckAHVAC)
-        Me.pnlALMELOR.Controls.Add(Me.ckALighting)
-        Me.pnlALMELOR.Controls.Add(Me.Label3)
-        Me.pnlALMELOR.Controls.Add(Me.Label7)
-        Me.pnlALMELOR.Controls.Add(Me.Lighting)
-        Me.pnlALMELOR.Location = New System.Drawing.Point(7, 165)
-        Me.pnlALMELOR.Name = "pnlALMELOR"
-        Me.pnlALMELOR.Size = New System.Drawing.Size(616, 237)
-        Me.pnlALMELOR.TabIndex = 246
+        Me.pnlSDGE.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlSDGE.Controls.Add(Me.GroupBox1)
+        Me.pnlSDGE.Controls.Add(Me.lblDR)
+        Me.pnlSDGE.Controls.Add(Me.Label9)
+        Me.pnlSDGE.Controls.Add(Me.ckBDR)
+        Me.pnlSDGE.Controls.Add(Me.ckADR)
+        Me.pnlSDGE.Controls.Add(Me.lblProcessHeating)
+        Me.pnlSDGE.Controls.Add(Me.lblHeatRecovery)
+        Me.pnlSDGE.Controls.Add(Me.lblHotWater)
+        Me.pnlSDGE.Controls.Add(Me.lblRCx)
+        Me.pnlSDGE.Controls.Add(Me.ckBProcessHeating)
+        Me.pnlSDGE.Controls.Add(Me.ckAProcessHeating)
+        Me.pnlSDGE.Controls.Add(Me.Label21)
+        Me.pnlSDGE.Controls.Add(Me.Label22)
+        Me.pnlSDGE.Controls.Add(Me.ckBHeatRecovery)
+        Me.pnlSDGE.Controls.Add(Me.ckBHotWater)
+        Me.pnlSDGE.Controls.Add(Me.ckAHeatRecovery)
+        Me.pnlSDGE.Controls.Add(Me.ckAHotWater)
+        Me.pnlSDGE.Controls.Add(Me.Label23)
+        Me.pnlSDGE.Controls.Add(Me.Label24)
+        Me.pnlSDGE.Controls.Add(Me.ckBRCx)
+        Me.pnlSDGE.Controls.Add(Me.ckARCx)
+        Me.pnlSDGE.Controls.Add(Me.lblBldgEnvelope)
+        Me.pnlSDGE.Controls.Add(Me.Label11)
+        Me.pnlSDGE.Controls.Add(Me.ckBBldgEnvelope)
+        Me.pnlSDGE.Controls.Add(Me.ckABldgEnvelope)
+        Me.pnlSDGE.Controls.Add(Me.lblSmartControls)
+        Me.pnlSDGE.Controls.Add(Me.lblRefrigeration)
+        Me.pnlSDGE.Controls.Add(Me.lblProcess)
+        Me.pnlSDGE.Controls.Add(Me.lblHVAC)
+        Me.pnlSDGE.Controls.Add(Me.lblLighting)
+        Me.pnlSDGE.Controls.Add(Me.Label15)
+        Me.pnlSDGE.Controls.Add(Me.Label16)
+        Me.pnlSDGE.Controls.Add(Me.Label6)
+        Me.pnlSDGE.Controls.Add(Me.ckBSmartControls)
+        Me.pnlSDGE.Controls.Add(Me.ckASmartControls)
+        Me.pnlSDGE.Controls.Add(Me.Label10)
+        Me.pnlSDGE.Controls.Add(Me.Label2)
+        Me.pnlSDGE.Controls.Add(Me.ckBRefrigeration)
+        Me.pnlSDGE.Controls.Add(Me.ckBProcess)
+        Me.pnlSDGE.Controls.Add(Me.ckARefrigeration)
+        Me.pnlSDGE.Controls.Add(Me.ckAProcess)
+        Me.pnlSDGE.Controls.Add(Me.Label5)
+        Me.pnlSDGE.Controls.Add(Me.Label1)
+        Me.pnlSDGE.Controls.Add(Me.ckBHVAC)
+        Me.pnlSDGE.Controls.Add(Me.ckBLighting)
+        Me.pnlSDGE.Controls.Add(Me.ckAHVAC)
+        Me.pnlSDGE.Controls.Add(Me.ckALighting)
+        Me.pnlSDGE.Controls.Add(Me.Label3)
+        Me.pnlSDGE.Controls.Add(Me.Label7)
+        Me.pnlSDGE.Controls.Add(Me.Lighting)
+        Me.pnlSDGE.Location = New System.Drawing.Point(7, 165)
+        Me.pnlSDGE.Name = "pnlSDGE"
+        Me.pnlSDGE.Size = New System.Drawing.Size(616, 237)
+        Me.pnlSDGE.TabIndex = 246
         '
         'GroupBox1
         '
@@ -1060,83 +1060,83 @@ Partial Class BonusSummary
         Me.SpcNavBar1.Size = New System.Drawing.Size(631, 65)
         Me.SpcNavBar1.TabIndex = 142
         '
-        'pnlJALNORIA
+        'pnlPGE
         '
-        Me.pnlJALNORIA.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAProcessOther)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBProcessOther)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAProcessOther)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAProcessOther)
-        Me.pnlJALNORIA.Controls.Add(Me.GroupBox2)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAControls)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAControls)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBControls)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAControls)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAProcessPumping)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAProcessHeatRecovery)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAProcessedCompAir)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIALighting)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIALighting)
-        Me.pnlJALNORIA.Controls.Add(Me.lblPGEHVACHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEALighting)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBProcessPumping)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBLighting)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAProcessPumping)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAProcessPumping)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAProcessHeatRecovery)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBProcessHeatRecov)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBProcessCompAir)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAProcessHeatRecov)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAProcessCompAir)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAProcessedCompAir)
-        Me.pnlJALNORIA.Controls.Add(Me.lPGEHVACHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBHVACHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAHVACHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIABuildingEnvelope)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIABuildingEnvelope)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBBldgEnvelope)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEABldgEnvelope)
-        Me.pnlJALNORIA.Controls.Add(Me.lblPGEHVACVentilation)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIAProcessHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.lblJALNORIARefrigeration)
-        Me.pnlJALNORIA.Controls.Add(Me.lblPGEHVACCooling)
-        Me.pnlJALNORIA.Controls.Add(Me.Label37)
-        Me.pnlJALNORIA.Controls.Add(Me.Label38)
-        Me.pnlJALNORIA.Controls.Add(Me.Label39)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBHVACVent)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAHVACVent)
-        Me.pnlJALNORIA.Controls.Add(Me.lPGEHVACVentilation)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIAProcessHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBProcHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBRefrigeration)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAProcHeating)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEARefrigeration)
-        Me.pnlJALNORIA.Controls.Add(Me.lJALNORIARefrigeration)
-        Me.pnlJALNORIA.Controls.Add(Me.lPGEHVACCooling)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEBHVACCooling)
-        Me.pnlJALNORIA.Controls.Add(Me.chkPGEAHVACCooling)
-        Me.pnlJALNORIA.Controls.Add(Me.Label44)
-        Me.pnlJALNORIA.Controls.Add(Me.Label45)
-        Me.pnlJALNORIA.Location = New System.Drawing.Point(7, 165)
-        Me.pnlJALNORIA.Name = "pnlJALNORIA"
-        Me.pnlJALNORIA.Size = New System.Drawing.Size(616, 237)
-        Me.pnlJALNORIA.TabIndex = 251
+        Me.pnlPGE.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlPGE.Controls.Add(Me.lblPGEProcessOther)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBProcessOther)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAProcessOther)
+        Me.pnlPGE.Controls.Add(Me.lPGEProcessOther)
+        Me.pnlPGE.Controls.Add(Me.GroupBox2)
+        Me.pnlPGE.Controls.Add(Me.lblPGEControls)
+        Me.pnlPGE.Controls.Add(Me.lPGEControls)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBControls)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAControls)
+        Me.pnlPGE.Controls.Add(Me.lblPGEProcessPumping)
+        Me.pnlPGE.Controls.Add(Me.lblPGEProcessHeatRecovery)
+        Me.pnlPGE.Controls.Add(Me.lblPGEProcessedCompAir)
+        Me.pnlPGE.Controls.Add(Me.lblPGELighting)
+        Me.pnlPGE.Controls.Add(Me.lPGELighting)
+        Me.pnlPGE.Controls.Add(Me.lblPGEHVACHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEALighting)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBProcessPumping)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBLighting)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAProcessPumping)
+        Me.pnlPGE.Controls.Add(Me.lPGEProcessPumping)
+        Me.pnlPGE.Controls.Add(Me.lPGEProcessHeatRecovery)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBProcessHeatRecov)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBProcessCompAir)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAProcessHeatRecov)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAProcessCompAir)
+        Me.pnlPGE.Controls.Add(Me.lPGEProcessedCompAir)
+        Me.pnlPGE.Controls.Add(Me.lPGEHVACHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBHVACHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAHVACHeating)
+        Me.pnlPGE.Controls.Add(Me.lblPGEBuildingEnvelope)
+        Me.pnlPGE.Controls.Add(Me.lPGEBuildingEnvelope)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBBldgEnvelope)
+        Me.pnlPGE.Controls.Add(Me.chkPGEABldgEnvelope)
+        Me.pnlPGE.Controls.Add(Me.lblPGEHVACVentilation)
+        Me.pnlPGE.Controls.Add(Me.lblPGEProcessHeating)
+        Me.pnlPGE.Controls.Add(Me.lblPGERefrigeration)
+        Me.pnlPGE.Controls.Add(Me.lblPGEHVACCooling)
+        Me.pnlPGE.Controls.Add(Me.Label37)
+        Me.pnlPGE.Controls.Add(Me.Label38)
+        Me.pnlPGE.Controls.Add(Me.Label39)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBHVACVent)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAHVACVent)
+        Me.pnlPGE.Controls.Add(Me.lPGEHVACVentilation)
+        Me.pnlPGE.Controls.Add(Me.lPGEProcessHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBProcHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBRefrigeration)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAProcHeating)
+        Me.pnlPGE.Controls.Add(Me.chkPGEARefrigeration)
+        Me.pnlPGE.Controls.Add(Me.lPGERefrigeration)
+        Me.pnlPGE.Controls.Add(Me.lPGEHVACCooling)
+        Me.pnlPGE.Controls.Add(Me.chkPGEBHVACCooling)
+        Me.pnlPGE.Controls.Add(Me.chkPGEAHVACCooling)
+        Me.pnlPGE.Controls.Add(Me.Label44)
+        Me.pnlPGE.Controls.Add(Me.Label45)
+        Me.pnlPGE.Location = New System.Drawing.Point(7, 165)
+        Me.pnlPGE.Name = "pnlPGE"
+        Me.pnlPGE.Size = New System.Drawing.Size(616, 237)
+        Me.pnlPGE.TabIndex = 251
         '
-        'lblJALNORIAProcessOther
+        'lblPGEProcessOther
         '
-        Me.lblJALNORIAProcessOther.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAProcessOther.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAProcessOther.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAProcessOther.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAProcessOther.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAProcessOther.Location = New System.Drawing.Point(482, 188)
-        Me.lblJALNORIAProcessOther.Name = "lblJALNORIAProcessOther"
-        Me.lblJALNORIAProcessOther.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAProcessOther.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAProcessOther.TabIndex = 285
-        Me.lblJALNORIAProcessOther.Text = "$0.00"
-        Me.lblJALNORIAProcessOther.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAProcessOther.Visible = False
+        Me.lblPGEProcessOther.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEProcessOther.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEProcessOther.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEProcessOther.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEProcessOther.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEProcessOther.Location = New System.Drawing.Point(482, 188)
+        Me.lblPGEProcessOther.Name = "lblPGEProcessOther"
+        Me.lblPGEProcessOther.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEProcessOther.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEProcessOther.TabIndex = 285
+        Me.lblPGEProcessOther.Text = "$0.00"
+        Me.lblPGEProcessOther.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEProcessOther.Visible = False
         '
         'chkPGEBProcessOther
         '
@@ -1158,23 +1158,23 @@ Partial Class BonusSummary
         Me.chkPGEAProcessOther.TabIndex = 283
         Me.chkPGEAProcessOther.UseVisualStyleBackColor = True
         '
-        'lJALNORIAProcessOther
+        'lPGEProcessOther
         '
-        Me.lJALNORIAProcessOther.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAProcessOther.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAProcessOther.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAProcessOther.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAProcessOther.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAProcessOther.Location = New System.Drawing.Point(38, 187)
-        Me.lJALNORIAProcessOther.Name = "lJALNORIAProcessOther"
-        Me.lJALNORIAProcessOther.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAProcessOther.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAProcessOther.TabIndex = 282
-        Me.lJALNORIAProcessOther.Text = "Process Other"
+        Me.lPGEProcessOther.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEProcessOther.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEProcessOther.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEProcessOther.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEProcessOther.ForeColor = System.Drawing.Color.Black
+        Me.lPGEProcessOther.Location = New System.Drawing.Point(38, 187)
+        Me.lPGEProcessOther.Name = "lPGEProcessOther"
+        Me.lPGEProcessOther.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEProcessOther.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEProcessOther.TabIndex = 282
+        Me.lPGEProcessOther.Text = "Process Other"
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.chkJALNORIAYes)
+        Me.GroupBox2.Controls.Add(Me.chkPGEYes)
         Me.GroupBox2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.GroupBox2.Location = New System.Drawing.Point(201, 202)
         Me.GroupBox2.Name = "GroupBox2"
@@ -1182,46 +1182,46 @@ Partial Class BonusSummary
         Me.GroupBox2.TabIndex = 281
         Me.GroupBox2.TabStop = False
         '
-        'chkJALNORIAYes
+        'chkPGEYes
         '
-        Me.chkJALNORIAYes.Enabled = False
-        Me.chkJALNORIAYes.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkJALNORIAYes.Location = New System.Drawing.Point(173, 11)
-        Me.chkJALNORIAYes.Name = "chkJALNORIAYes"
-        Me.chkJALNORIAYes.Size = New System.Drawing.Size(98, 18)
-        Me.chkJALNORIAYes.TabIndex = 218
-        Me.chkJALNORIAYes.Text = "Yes"
-        Me.chkJALNORIAYes.UseVisualStyleBackColor = True
+        Me.chkPGEYes.Enabled = False
+        Me.chkPGEYes.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkPGEYes.Location = New System.Drawing.Point(173, 11)
+        Me.chkPGEYes.Name = "chkPGEYes"
+        Me.chkPGEYes.Size = New System.Drawing.Size(98, 18)
+        Me.chkPGEYes.TabIndex = 218
+        Me.chkPGEYes.Text = "Yes"
+        Me.chkPGEYes.UseVisualStyleBackColor = True
         '
-        'lblJALNORIAControls
+        'lblPGEControls
         '
-        Me.lblJALNORIAControls.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAControls.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAControls.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAControls.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAControls.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAControls.Location = New System.Drawing.Point(482, 48)
-        Me.lblJALNORIAControls.Name = "lblJALNORIAControls"
-        Me.lblJALNORIAControls.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAControls.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAControls.TabIndex = 280
-        Me.lblJALNORIAControls.Text = "$0.00"
-        Me.lblJALNORIAControls.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAControls.Visible = False
+        Me.lblPGEControls.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEControls.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEControls.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEControls.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEControls.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEControls.Location = New System.Drawing.Point(482, 48)
+        Me.lblPGEControls.Name = "lblPGEControls"
+        Me.lblPGEControls.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEControls.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEControls.TabIndex = 280
+        Me.lblPGEControls.Text = "$0.00"
+        Me.lblPGEControls.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEControls.Visible = False
         '
-        'lJALNORIAControls
+        'lPGEControls
         '
-        Me.lJALNORIAControls.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAControls.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAControls.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAControls.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAControls.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAControls.Location = New System.Drawing.Point(38, 47)
-        Me.lJALNORIAControls.Name = "lJALNORIAControls"
-        Me.lJALNORIAControls.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAControls.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAControls.TabIndex = 279
-        Me.lJALNORIAControls.Text = "Controls"
+        Me.lPGEControls.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEControls.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEControls.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEControls.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEControls.ForeColor = System.Drawing.Color.Black
+        Me.lPGEControls.Location = New System.Drawing.Point(38, 47)
+        Me.lPGEControls.Name = "lPGEControls"
+        Me.lPGEControls.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEControls.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEControls.TabIndex = 279
+        Me.lPGEControls.Text = "Controls"
         '
         'chkPGEBControls
         '
@@ -1243,83 +1243,83 @@ Partial Class BonusSummary
         Me.chkPGEAControls.TabIndex = 277
         Me.chkPGEAControls.UseVisualStyleBackColor = True
         '
-        'lblJALNORIAProcessPumping
+        'lblPGEProcessPumping
         '
-        Me.lblJALNORIAProcessPumping.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAProcessPumping.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAProcessPumping.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAProcessPumping.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAProcessPumping.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAProcessPumping.Location = New System.Drawing.Point(482, 174)
-        Me.lblJALNORIAProcessPumping.Name = "lblJALNORIAProcessPumping"
-        Me.lblJALNORIAProcessPumping.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAProcessPumping.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAProcessPumping.TabIndex = 276
-        Me.lblJALNORIAProcessPumping.Text = "$0.00"
-        Me.lblJALNORIAProcessPumping.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAProcessPumping.Visible = False
+        Me.lblPGEProcessPumping.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEProcessPumping.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEProcessPumping.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEProcessPumping.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEProcessPumping.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEProcessPumping.Location = New System.Drawing.Point(482, 174)
+        Me.lblPGEProcessPumping.Name = "lblPGEProcessPumping"
+        Me.lblPGEProcessPumping.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEProcessPumping.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEProcessPumping.TabIndex = 276
+        Me.lblPGEProcessPumping.Text = "$0.00"
+        Me.lblPGEProcessPumping.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEProcessPumping.Visible = False
         '
-        'lblJALNORIAProcessHeatRecovery
+        'lblPGEProcessHeatRecovery
         '
-        Me.lblJALNORIAProcessHeatRecovery.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAProcessHeatRecovery.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAProcessHeatRecovery.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAProcessHeatRecovery.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAProcessHeatRecovery.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAProcessHeatRecovery.Location = New System.Drawing.Point(482, 160)
-        Me.lblJALNORIAProcessHeatRecovery.Name = "lblJALNORIAProcessHeatRecovery"
-        Me.lblJALNORIAProcessHeatRecovery.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAProcessHeatRecovery.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAProcessHeatRecovery.TabIndex = 275
-        Me.lblJALNORIAProcessHeatRecovery.Text = "$0.00"
-        Me.lblJALNORIAProcessHeatRecovery.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAProcessHeatRecovery.Visible = False
+        Me.lblPGEProcessHeatRecovery.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEProcessHeatRecovery.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEProcessHeatRecovery.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEProcessHeatRecovery.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEProcessHeatRecovery.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEProcessHeatRecovery.Location = New System.Drawing.Point(482, 160)
+        Me.lblPGEProcessHeatRecovery.Name = "lblPGEProcessHeatRecovery"
+        Me.lblPGEProcessHeatRecovery.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEProcessHeatRecovery.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEProcessHeatRecovery.TabIndex = 275
+        Me.lblPGEProcessHeatRecovery.Text = "$0.00"
+        Me.lblPGEProcessHeatRecovery.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEProcessHeatRecovery.Visible = False
         '
-        'lblJALNORIAProcessedCompAir
+        'lblPGEProcessedCompAir
         '
-        Me.lblJALNORIAProcessedCompAir.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAProcessedCompAir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAProcessedCompAir.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAProcessedCompAir.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAProcessedCompAir.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAProcessedCompAir.Location = New System.Drawing.Point(482, 132)
-        Me.lblJALNORIAProcessedCompAir.Name = "lblJALNORIAProcessedCompAir"
-        Me.lblJALNORIAProcessedCompAir.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAProcessedCompAir.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAProcessedCompAir.TabIndex = 274
-        Me.lblJALNORIAProcessedCompAir.Text = "$0.00"
-        Me.lblJALNORIAProcessedCompAir.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAProcessedCompAir.Visible = False
+        Me.lblPGEProcessedCompAir.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEProcessedCompAir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEProcessedCompAir.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEProcessedCompAir.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEProcessedCompAir.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEProcessedCompAir.Location = New System.Drawing.Point(482, 132)
+        Me.lblPGEProcessedCompAir.Name = "lblPGEProcessedCompAir"
+        Me.lblPGEProcessedCompAir.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEProcessedCompAir.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEProcessedCompAir.TabIndex = 274
+        Me.lblPGEProcessedCompAir.Text = "$0.00"
+        Me.lblPGEProcessedCompAir.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEProcessedCompAir.Visible = False
         '
-        'lblJALNORIALighting
+        'lblPGELighting
         '
-        Me.lblJALNORIALighting.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIALighting.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIALighting.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIALighting.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIALighting.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIALighting.Location = New System.Drawing.Point(482, 118)
-        Me.lblJALNORIALighting.Name = "lblJALNORIALighting"
-        Me.lblJALNORIALighting.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIALighting.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIALighting.TabIndex = 248
-        Me.lblJALNORIALighting.Text = "$0.00"
-        Me.lblJALNORIALighting.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIALighting.Visible = False
+        Me.lblPGELighting.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGELighting.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGELighting.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGELighting.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGELighting.ForeColor = System.Drawing.Color.Black
+        Me.lblPGELighting.Location = New System.Drawing.Point(482, 118)
+        Me.lblPGELighting.Name = "lblPGELighting"
+        Me.lblPGELighting.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGELighting.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGELighting.TabIndex = 248
+        Me.lblPGELighting.Text = "$0.00"
+        Me.lblPGELighting.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGELighting.Visible = False
         '
-        'lJALNORIALighting
+        'lPGELighting
         '
-        Me.lJALNORIALighting.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIALighting.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIALighting.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIALighting.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIALighting.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIALighting.Location = New System.Drawing.Point(38, 117)
-        Me.lJALNORIALighting.Name = "lJALNORIALighting"
-        Me.lJALNORIALighting.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIALighting.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIALighting.TabIndex = 169
-        Me.lJALNORIALighting.Text = "Lighting"
+        Me.lPGELighting.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGELighting.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGELighting.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGELighting.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGELighting.ForeColor = System.Drawing.Color.Black
+        Me.lPGELighting.Location = New System.Drawing.Point(38, 117)
+        Me.lPGELighting.Name = "lPGELighting"
+        Me.lPGELighting.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGELighting.Size = New System.Drawing.Size(157, 13)
+        Me.lPGELighting.TabIndex = 169
+        Me.lPGELighting.Text = "Lighting"
         '
         'lblPGEHVACHeating
         '
@@ -1377,33 +1377,33 @@ Partial Class BonusSummary
         Me.chkPGEAProcessPumping.TabIndex = 270
         Me.chkPGEAProcessPumping.UseVisualStyleBackColor = True
         '
-        'lJALNORIAProcessPumping
+        'lPGEProcessPumping
         '
-        Me.lJALNORIAProcessPumping.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAProcessPumping.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAProcessPumping.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAProcessPumping.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAProcessPumping.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAProcessPumping.Location = New System.Drawing.Point(38, 173)
-        Me.lJALNORIAProcessPumping.Name = "lJALNORIAProcessPumping"
-        Me.lJALNORIAProcessPumping.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAProcessPumping.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAProcessPumping.TabIndex = 269
-        Me.lJALNORIAProcessPumping.Text = "Process Pumping"
+        Me.lPGEProcessPumping.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEProcessPumping.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEProcessPumping.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEProcessPumping.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEProcessPumping.ForeColor = System.Drawing.Color.Black
+        Me.lPGEProcessPumping.Location = New System.Drawing.Point(38, 173)
+        Me.lPGEProcessPumping.Name = "lPGEProcessPumping"
+        Me.lPGEProcessPumping.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEProcessPumping.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEProcessPumping.TabIndex = 269
+        Me.lPGEProcessPumping.Text = "Process Pumping"
         '
-        'lJALNORIAProcessHeatRecovery
+        'lPGEProcessHeatRecovery
         '
-        Me.lJALNORIAProcessHeatRecovery.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAProcessHeatRecovery.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAProcessHeatRecovery.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAProcessHeatRecovery.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAProcessHeatRecovery.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAProcessHeatRecovery.Location = New System.Drawing.Point(38, 159)
-        Me.lJALNORIAProcessHeatRecovery.Name = "lJALNORIAProcessHeatRecovery"
-        Me.lJALNORIAProcessHeatRecovery.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAProcessHeatRecovery.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAProcessHeatRecovery.TabIndex = 268
-        Me.lJALNORIAProcessHeatRecovery.Text = "Process Heat Recovery"
+        Me.lPGEProcessHeatRecovery.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEProcessHeatRecovery.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEProcessHeatRecovery.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEProcessHeatRecovery.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEProcessHeatRecovery.ForeColor = System.Drawing.Color.Black
+        Me.lPGEProcessHeatRecovery.Location = New System.Drawing.Point(38, 159)
+        Me.lPGEProcessHeatRecovery.Name = "lPGEProcessHeatRecovery"
+        Me.lPGEProcessHeatRecovery.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEProcessHeatRecovery.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEProcessHeatRecovery.TabIndex = 268
+        Me.lPGEProcessHeatRecovery.Text = "Process Heat Recovery"
         '
         'chkPGEBProcessHeatRecov
         '
@@ -1445,19 +1445,19 @@ Partial Class BonusSummary
         Me.chkPGEAProcessCompAir.TabIndex = 264
         Me.chkPGEAProcessCompAir.UseVisualStyleBackColor = True
         '
-        'lJALNORIAProcessedCompAir
+        'lPGEProcessedCompAir
         '
-        Me.lJALNORIAProcessedCompAir.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAProcessedCompAir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAProcessedCompAir.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAProcessedCompAir.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAProcessedCompAir.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAProcessedCompAir.Location = New System.Drawing.Point(38, 131)
-        Me.lJALNORIAProcessedCompAir.Name = "lJALNORIAProcessedCompAir"
-        Me.lJALNORIAProcessedCompAir.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAProcessedCompAir.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAProcessedCompAir.TabIndex = 263
-        Me.lJALNORIAProcessedCompAir.Text = "Process Compressed Air"
+        Me.lPGEProcessedCompAir.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEProcessedCompAir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEProcessedCompAir.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEProcessedCompAir.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEProcessedCompAir.ForeColor = System.Drawing.Color.Black
+        Me.lPGEProcessedCompAir.Location = New System.Drawing.Point(38, 131)
+        Me.lPGEProcessedCompAir.Name = "lPGEProcessedCompAir"
+        Me.lPGEProcessedCompAir.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEProcessedCompAir.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEProcessedCompAir.TabIndex = 263
+        Me.lPGEProcessedCompAir.Text = "Process Compressed Air"
         '
         'lPGEHVACHeating
         '
@@ -1493,35 +1493,35 @@ Partial Class BonusSummary
         Me.chkPGEAHVACHeating.TabIndex = 259
         Me.chkPGEAHVACHeating.UseVisualStyleBackColor = True
         '
-        'lblJALNORIABuildingEnvelope
+        'lblPGEBuildingEnvelope
         '
-        Me.lblJALNORIABuildingEnvelope.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIABuildingEnvelope.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIABuildingEnvelope.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIABuildingEnvelope.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIABuildingEnvelope.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIABuildingEnvelope.Location = New System.Drawing.Point(482, 34)
-        Me.lblJALNORIABuildingEnvelope.Name = "lblJALNORIABuildingEnvelope"
-        Me.lblJALNORIABuildingEnvelope.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIABuildingEnvelope.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIABuildingEnvelope.TabIndex = 256
-        Me.lblJALNORIABuildingEnvelope.Text = "$0.00"
-        Me.lblJALNORIABuildingEnvelope.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIABuildingEnvelope.Visible = False
+        Me.lblPGEBuildingEnvelope.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEBuildingEnvelope.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEBuildingEnvelope.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEBuildingEnvelope.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEBuildingEnvelope.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEBuildingEnvelope.Location = New System.Drawing.Point(482, 34)
+        Me.lblPGEBuildingEnvelope.Name = "lblPGEBuildingEnvelope"
+        Me.lblPGEBuildingEnvelope.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEBuildingEnvelope.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEBuildingEnvelope.TabIndex = 256
+        Me.lblPGEBuildingEnvelope.Text = "$0.00"
+        Me.lblPGEBuildingEnvelope.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEBuildingEnvelope.Visible = False
         '
-        'lJALNORIABuildingEnvelope
+        'lPGEBuildingEnvelope
         '
-        Me.lJALNORIABuildingEnvelope.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIABuildingEnvelope.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIABuildingEnvelope.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIABuildingEnvelope.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIABuildingEnvelope.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIABuildingEnvelope.Location = New System.Drawing.Point(38, 33)
-        Me.lJALNORIABuildingEnvelope.Name = "lJALNORIABuildingEnvelope"
-        Me.lJALNORIABuildingEnvelope.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIABuildingEnvelope.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIABuildingEnvelope.TabIndex = 255
-        Me.lJALNORIABuildingEnvelope.Text = "Building Envelope"
+        Me.lPGEBuildingEnvelope.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEBuildingEnvelope.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEBuildingEnvelope.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEBuildingEnvelope.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEBuildingEnvelope.ForeColor = System.Drawing.Color.Black
+        Me.lPGEBuildingEnvelope.Location = New System.Drawing.Point(38, 33)
+        Me.lPGEBuildingEnvelope.Name = "lPGEBuildingEnvelope"
+        Me.lPGEBuildingEnvelope.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEBuildingEnvelope.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEBuildingEnvelope.TabIndex = 255
+        Me.lPGEBuildingEnvelope.Text = "Building Envelope"
         '
         'chkPGEBBldgEnvelope
         '
@@ -1559,37 +1559,37 @@ Partial Class BonusSummary
         Me.lblPGEHVACVentilation.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblPGEHVACVentilation.Visible = False
         '
-        'lblJALNORIAProcessHeating
+        'lblPGEProcessHeating
         '
-        Me.lblJALNORIAProcessHeating.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIAProcessHeating.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIAProcessHeating.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIAProcessHeating.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIAProcessHeating.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIAProcessHeating.Location = New System.Drawing.Point(482, 146)
-        Me.lblJALNORIAProcessHeating.Name = "lblJALNORIAProcessHeating"
-        Me.lblJALNORIAProcessHeating.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIAProcessHeating.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIAProcessHeating.TabIndex = 251
-        Me.lblJALNORIAProcessHeating.Text = "$0.00"
-        Me.lblJALNORIAProcessHeating.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIAProcessHeating.Visible = False
+        Me.lblPGEProcessHeating.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGEProcessHeating.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGEProcessHeating.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGEProcessHeating.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGEProcessHeating.ForeColor = System.Drawing.Color.Black
+        Me.lblPGEProcessHeating.Location = New System.Drawing.Point(482, 146)
+        Me.lblPGEProcessHeating.Name = "lblPGEProcessHeating"
+        Me.lblPGEProcessHeating.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGEProcessHeating.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGEProcessHeating.TabIndex = 251
+        Me.lblPGEProcessHeating.Text = "$0.00"
+        Me.lblPGEProcessHeating.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGEProcessHeating.Visible = False
         '
-        'lblJALNORIARefrigeration
+        'lblPGERefrigeration
         '
-        Me.lblJALNORIARefrigeration.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lblJALNORIARefrigeration.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblJALNORIARefrigeration.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblJALNORIARefrigeration.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblJALNORIARefrigeration.ForeColor = System.Drawing.Color.Black
-        Me.lblJALNORIARefrigeration.Location = New System.Drawing.Point(482, 104)
-        Me.lblJALNORIARefrigeration.Name = "lblJALNORIARefrigeration"
-        Me.lblJALNORIARefrigeration.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblJALNORIARefrigeration.Size = New System.Drawing.Size(106, 13)
-        Me.lblJALNORIARefrigeration.TabIndex = 250
-        Me.lblJALNORIARefrigeration.Text = "$0.00"
-        Me.lblJALNORIARefrigeration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblJALNORIARefrigeration.Visible = False
+        Me.lblPGERefrigeration.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblPGERefrigeration.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPGERefrigeration.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblPGERefrigeration.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPGERefrigeration.ForeColor = System.Drawing.Color.Black
+        Me.lblPGERefrigeration.Location = New System.Drawing.Point(482, 104)
+        Me.lblPGERefrigeration.Name = "lblPGERefrigeration"
+        Me.lblPGERefrigeration.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblPGERefrigeration.Size = New System.Drawing.Size(106, 13)
+        Me.lblPGERefrigeration.TabIndex = 250
+        Me.lblPGERefrigeration.Text = "$0.00"
+        Me.lblPGERefrigeration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblPGERefrigeration.Visible = False
         '
         'lblPGEHVACCooling
         '
@@ -1683,19 +1683,19 @@ Partial Class BonusSummary
         Me.lPGEHVACVentilation.TabIndex = 207
         Me.lPGEHVACVentilation.Text = "HVAC Ventilation"
         '
-        'lJALNORIAProcessHeating
+        'lPGEProcessHeating
         '
-        Me.lJALNORIAProcessHeating.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIAProcessHeating.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIAProcessHeating.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIAProcessHeating.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIAProcessHeating.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIAProcessHeating.Location = New System.Drawing.Point(38, 145)
-        Me.lJALNORIAProcessHeating.Name = "lJALNORIAProcessHeating"
-        Me.lJALNORIAProcessHeating.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIAProcessHeating.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIAProcessHeating.TabIndex = 206
-        Me.lJALNORIAProcessHeating.Text = "Process Heating"
+        Me.lPGEProcessHeating.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGEProcessHeating.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGEProcessHeating.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGEProcessHeating.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGEProcessHeating.ForeColor = System.Drawing.Color.Black
+        Me.lPGEProcessHeating.Location = New System.Drawing.Point(38, 145)
+        Me.lPGEProcessHeating.Name = "lPGEProcessHeating"
+        Me.lPGEProcessHeating.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGEProcessHeating.Size = New System.Drawing.Size(157, 13)
+        Me.lPGEProcessHeating.TabIndex = 206
+        Me.lPGEProcessHeating.Text = "Process Heating"
         '
         'chkPGEBProcHeating
         '
@@ -1737,19 +1737,19 @@ Partial Class BonusSummary
         Me.chkPGEARefrigeration.TabIndex = 202
         Me.chkPGEARefrigeration.UseVisualStyleBackColor = True
         '
-        'lJALNORIARefrigeration
+        'lPGERefrigeration
         '
-        Me.lJALNORIARefrigeration.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.lJALNORIARefrigeration.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lJALNORIARefrigeration.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lJALNORIARefrigeration.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lJALNORIARefrigeration.ForeColor = System.Drawing.Color.Black
-        Me.lJALNORIARefrigeration.Location = New System.Drawing.Point(38, 103)
-        Me.lJALNORIARefrigeration.Name = "lJALNORIARefrigeration"
-        Me.lJALNORIARefrigeration.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lJALNORIARefrigeration.Size = New System.Drawing.Size(157, 13)
-        Me.lJALNORIARefrigeration.TabIndex = 201
-        Me.lJALNORIARefrigeration.Text = "Refrigeration"
+        Me.lPGERefrigeration.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lPGERefrigeration.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lPGERefrigeration.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lPGERefrigeration.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lPGERefrigeration.ForeColor = System.Drawing.Color.Black
+        Me.lPGERefrigeration.Location = New System.Drawing.Point(38, 103)
+        Me.lPGERefrigeration.Name = "lPGERefrigeration"
+        Me.lPGERefrigeration.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lPGERefrigeration.Size = New System.Drawing.Size(157, 13)
+        Me.lPGERefrigeration.TabIndex = 201
+        Me.lPGERefrigeration.Text = "Refrigeration"
         '
         'lPGEHVACCooling
         '
@@ -1818,12 +1818,12 @@ Partial Class BonusSummary
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(631, 472)
-        Me.Controls.Add(Me.pnlJALNORIA)
+        Me.Controls.Add(Me.pnlPGE)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.CheckBox2)
         Me.Controls.Add(Me.cmbYesNo)
         Me.Controls.Add(Me.Label35)
-        Me.Controls.Add(Me.pnlALMELOR)
+        Me.Controls.Add(Me.pnlSDGE)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.SpcNavBar1)
         Me.Controls.Add(Me.fraHeader)
@@ -1840,11 +1840,11 @@ Partial Class BonusSummary
         Me.fraHeader.ResumeLayout(False)
         Me.fraHeader.PerformLayout()
         CType(Me.ScaleLayout1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.pnlALMELOR.ResumeLayout(False)
-        Me.pnlALMELOR.PerformLayout()
+        Me.pnlSDGE.ResumeLayout(False)
+        Me.pnlSDGE.PerformLayout()
         Me.GroupBox1.ResumeLayout(False)
-        Me.pnlJALNORIA.ResumeLayout(False)
-        Me.pnlJALNORIA.PerformLayout()
+        Me.pnlPGE.ResumeLayout(False)
+        Me.pnlPGE.PerformLayout()
         Me.GroupBox2.ResumeLayout(False)
         Me.ResumeLayout(False)
 

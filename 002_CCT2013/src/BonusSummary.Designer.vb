@@ -39,54 +39,44 @@ Partial Class BonusSummary
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents ckYes As System.Windows.Forms.CheckBox
-    Friend WithEvents pnlJALNORIA As System.Windows.Forms.Panel
-    Public WithEvents lblJALNORIAProcessOther As System.Windows.Forms.Label
     Friend WithEvents chkPGEBProcessOther As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAProcessOther As System.Windows.Forms.CheckBox
-    Public WithEvents lJALNORIAProcessOther As System.Windows.Forms.Label
+    Public WithEvents lPGEProcessOther As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents chkJALNORIAYes As System.Windows.Forms.CheckBox
-    Public WithEvents lblJALNORIAControls As System.Windows.Forms.Label
-    Public WithEvents lJALNORIAControls As System.Windows.Forms.Label
+    Public WithEvents lPGEControls As System.Windows.Forms.Label
     Friend WithEvents chkPGEBControls As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAControls As System.Windows.Forms.CheckBox
-    Public WithEvents lblJALNORIAProcessPumping As System.Windows.Forms.Label
-    Public WithEvents lblJALNORIAProcessHeatRecovery As System.Windows.Forms.Label
-    Public WithEvents lblJALNORIAProcessedCompAir As System.Windows.Forms.Label
     Public WithEvents lblPGEHVACHeating As System.Windows.Forms.Label
     Friend WithEvents chkPGEBProcessPumping As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAProcessPumping As System.Windows.Forms.CheckBox
-    Public WithEvents lJALNORIAProcessPumping As System.Windows.Forms.Label
-    Public WithEvents lJALNORIAProcessHeatRecovery As System.Windows.Forms.Label
+    Public WithEvents lPGEProcessPumping As System.Windows.Forms.Label
+    Public WithEvents lPGEProcessHeatRecovery As System.Windows.Forms.Label
     Friend WithEvents chkPGEBProcessHeatRecov As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEBProcessCompAir As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAProcessHeatRecov As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAProcessCompAir As System.Windows.Forms.CheckBox
-    Public WithEvents lJALNORIAProcessedCompAir As System.Windows.Forms.Label
+    Public WithEvents lPGEProcessedCompAir As System.Windows.Forms.Label
     Public WithEvents lPGEHVACHeating As System.Windows.Forms.Label
     Friend WithEvents chkPGEBHVACHeating As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAHVACHeating As System.Windows.Forms.CheckBox
-    Public WithEvents lblJALNORIABuildingEnvelope As System.Windows.Forms.Label
-    Public WithEvents lJALNORIABuildingEnvelope As System.Windows.Forms.Label
+    Public WithEvents lPGEBuildingEnvelope As System.Windows.Forms.Label
     Friend WithEvents chkPGEBBldgEnvelope As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEABldgEnvelope As System.Windows.Forms.CheckBox
     Public WithEvents lblPGEHVACVentilation As System.Windows.Forms.Label
-    Public WithEvents lblJALNORIAProcessHeating As System.Windows.Forms.Label
-    Public WithEvents lblJALNORIARefrigeration As System.Windows.Forms.Label
+    Public WithEvents lblPGEProcessHeating As System.Windows.Forms.Label
     Public WithEvents lblPGEHVACCooling As System.Windows.Forms.Label
-    Public WithEvents lblJALNORIALighting As System.Windows.Forms.Label
     Public WithEvents Label37 As System.Windows.Forms.Label
     Public WithEvents Label38 As System.Windows.Forms.Label
     Public WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents chkPGEBHVACVent As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAHVACVent As System.Windows.Forms.CheckBox
     Public WithEvents lPGEHVACVentilation As System.Windows.Forms.Label
-    Public WithEvents lJALNORIAProcessHeating As System.Windows.Forms.Label
+    Public WithEvents lPGEProcessHeating As System.Windows.Forms.Label
     Friend WithEvents chkPGEBProcHeating As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEBRefrigeration As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEAProcHeating As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEARefrigeration As System.Windows.Forms.CheckBox
-    Public WithEvents lJALNORIARefrigeration As System.Windows.Forms.Label
+    Public WithEvents lPGERefrigeration As System.Windows.Forms.Label
     Public WithEvents lPGEHVACCooling As System.Windows.Forms.Label
     Friend WithEvents chkPGEBHVACCooling As System.Windows.Forms.CheckBox
     Friend WithEvents chkPGEBLighting As System.Windows.Forms.CheckBox

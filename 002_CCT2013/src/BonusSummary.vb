@@ -54,7 +54,6 @@ Partial Friend Class BonusSummary
     Public WithEvents fraHeader As System.Windows.Forms.GroupBox
     Friend WithEvents SpcNavBar1 As SPCControls.SPCNavBar
     Public WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents pnlALMELOR As System.Windows.Forms.Panel
     Public WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents ckBSmartControls As System.Windows.Forms.CheckBox
     Friend WithEvents ckASmartControls As System.Windows.Forms.CheckBox
