@@ -3,8 +3,8 @@
 # databases in the documents folder (the DocumentDirectory setting) when they are missing.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build 002_CCT2013/src/CCT2013.vbproj -nologo -v quiet -clp:ErrorsOnly
-bin=002_CCT2013/src/bin/Debug/net48
+dotnet build CCT2013/src/CCT2013.vbproj -nologo -v quiet -clp:ErrorsOnly
+bin=CCT2013/src/bin/Debug/net48
 docs=$(sed -n 's/.*key="DocumentDirectory" value="\([^"]*\)".*/\1/p' "$bin/CCT2013.exe.config")
 case "$docs" in .\\*) docs="$bin/${docs#.\\}" ;; esac
 mkdir -p "$docs/DB"
