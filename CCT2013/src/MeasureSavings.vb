@@ -110,11 +110,11 @@ Public Class MeasureSavings
                 Case GlobalVars.EndUseType.GAS
                     ' The measure-type rate covers the fuel this measure is not classed under, so
                     ' both incentive lines can be priced.
-                    fKWhIncentRate = IncentiveFuncs.getMeasureTypeIncentiveRate(34)
+                    fKWhIncentRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_OTHER_OTHER)
                     fThermIncentRate = IncentiveFuncs.getMeasureIncentiveRate(iCurMeasureID)
                 Case Else
                     fKWhIncentRate = IncentiveFuncs.getMeasureIncentiveRate(iCurMeasureID)
-                    fThermIncentRate = IncentiveFuncs.getMeasureTypeIncentiveRate(4)
+                    fThermIncentRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_BOILER)
             End Select
         End If
 
@@ -499,9 +499,9 @@ Public Class MeasureSavings
 
 
     Protected Overrides Sub WndProc(ByRef m As Message)
-        ' &H112 is WM_SYSCOMMAND and &HF060 is SC_CLOSE. Closing from the title bar goes through
-        ' HandleQueryUnload, and returning without calling the base swallows the close.
-        If m.Msg = &H112 And m.WParam.ToInt32() = &HF060 Then
+        ' Closing from the title bar goes through HandleQueryUnload, and returning without calling
+        ' the base swallows the close.
+        If m.Msg = WM_SYSCOMMAND And m.WParam.ToInt32() = SC_CLOSE Then
             If HandleQueryUnload(Me) = False Then
                 Exit Sub
             End If

@@ -313,11 +313,11 @@ Public Class MeasureSavingsCalc
             ' measure. For gas end-use types the measure's own rate applies to therms and the
             ' electric rate comes from measure type 34. For all others the measure's rate applies
             ' to kWh and the therm rate comes from measure type 4.
-            dElecIncRate = IncentiveFuncs.getMeasureTypeIncentiveRate(34) 'use the measure type incentive rate not the measure incentive
+            dElecIncRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_OTHER_OTHER) 'use the measure type incentive rate not the measure incentive
             dTherIncentiveRate = IncentiveFuncs.getMeasureIncentiveRate(Me.iCurMeasureID)
         Else
             dElecIncRate = IncentiveFuncs.getMeasureIncentiveRate(Me.iCurMeasureID)
-            dTherIncentiveRate = IncentiveFuncs.getMeasureTypeIncentiveRate(4) 'use the measure type incentive rate not the measure
+            dTherIncentiveRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_BOILER) 'use the measure type incentive rate not the measure
         End If
 
 
@@ -341,11 +341,11 @@ Public Class MeasureSavingsCalc
 
         'Decide if gas or electric based on the end use type of the measure type
         If Utils.MeasureTypeToEndUseType(MeasType) = GlobalVars.EndUseType.GAS Then
-            dElecIncRate = IncentiveFuncs.getMeasureTypeIncentiveRate(34) 'use the measure type incentive rate not the measure incentive
+            dElecIncRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_OTHER_OTHER) 'use the measure type incentive rate not the measure incentive
             dTherIncentiveRate = IncentiveFuncs.getMeasureIncentiveRate(Me.iCurMeasureID)
         Else
             dElecIncRate = IncentiveFuncs.getMeasureIncentiveRate(Me.iCurMeasureID)
-            dTherIncentiveRate = IncentiveFuncs.getMeasureTypeIncentiveRate(4) 'use the measure type incentive rate not the measure
+            dTherIncentiveRate = IncentiveFuncs.getMeasureTypeIncentiveRate(MeasureType.TYPE_BOILER) 'use the measure type incentive rate not the measure
         End If
 
 

@@ -44,7 +44,7 @@ Friend Class PumpSystem1
         'Load the combo-box.
         Utils.LoadComboBoxItems(cmbCity, "Name", "WeatherZone", "ORDER BY ID")
 
-        Utils.SetFormHeader(Me, MeasureTypeIDToStr(37), "Sheet 1")
+        Utils.SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 1")
 
         lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)
         lblMeasureName.Text = LookupStringField("Name", "Measure", "ID=" & iCurMeasureID, "", Nothing)

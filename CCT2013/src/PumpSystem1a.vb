@@ -55,7 +55,7 @@ Public Class PumpSystem1a
     iCurMeasureID = iMeasID
     iInstType = DatabaseFuncs.LookupMeasureInstallType(iCurMeasureID)
 
-    Utils.SetFormHeader(Me, DatabaseFuncs.MeasureTypeIDToStr(CShort(37)), "Sheet 1A")
+    Utils.SetFormHeader(Me, DatabaseFuncs.MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 1A")
     lblSiteName.Text = DatabaseFuncs.LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)
     lblMeasureName.Text = DatabaseFuncs.LookupStringField("Name", "Measure", "ID=" & iCurMeasureID, "", Nothing)
 
@@ -106,7 +106,7 @@ Public Class PumpSystem1a
     Me.BeginInvoke(New EventHandler(AddressOf ChkSuctionLiftVaries_CheckedChanged))
 
     If GlobalVars.iEntryMode = GlobalVars.DataEntryMode.MODE_STEP Then
-      If InputBoxFuncs.ProcessStepByStep(Me) = 1 Then
+      If InputBoxFuncs.ProcessStepByStep(Me) = MsgBoxResult.Ok Then
         Me.cmdNextPage_Click(Me, New System.EventArgs())
       End If
     End If

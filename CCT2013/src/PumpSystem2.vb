@@ -153,7 +153,7 @@ Public Class PumpSystem2
             SheetNo = 7
         End If
         ' Set header text
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "Sheet " & SheetNo)
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet " & SheetNo)
 
         ' Look up Site & Measure Names and IDs and enter in header
         lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)

@@ -226,7 +226,7 @@ Friend Class PumpSystem4
         iCurSiteID = iSiteID
         iCurMeasureID = iMeasID
         iInstType = LookupMeasureInstallType(iCurMeasureID)
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "Sheet 4")
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 4")
 		lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)
         lblMeasureName.Text = LookupStringField("Name", "Measure", "ID=" & iCurMeasureID, "", Nothing)
 
@@ -290,7 +290,7 @@ Friend Class PumpSystem4
 
         ' In step mode the sheet advances on its own when ProcessStepByStep returns 1.
         If iEntryMode = DataEntryMode.MODE_STEP Then
-            If ProcessStepByStep(Me) = 1 Then
+            If ProcessStepByStep(Me) = MsgBoxResult.Ok Then
                 cmdNextPage_Click(Me, New System.EventArgs())
             End If
         End If

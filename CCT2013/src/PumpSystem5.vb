@@ -83,7 +83,7 @@ Friend Class PumpSystem5
 		iCurSiteID = iSiteID
         iCurMeasureID = iMeasID
 
-        Utils.SetFormHeader(Me, DatabaseFuncs.MeasureTypeIDToStr(37), "Sheet 5")
+        Utils.SetFormHeader(Me, DatabaseFuncs.MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 5")
 
         lblSiteName.Text = DatabaseFuncs.LookupStringField("Name", "Site", "ID=" & CStr(iCurSiteID), "", Nothing)
         lblMeasureName.Text = DatabaseFuncs.LookupStringField("Name", "Measure", "ID=" & CStr(iCurMeasureID), "", Nothing)
@@ -181,10 +181,9 @@ Friend Class PumpSystem5
 
 	Protected Overrides Sub WndProc(ByRef m As Message)
 
-		' &H112 is WM_SYSCOMMAND and &HF060 is SC_CLOSE, so this catches a close from the title
-		' bar or system menu. When HandleQueryUnload returns False the message is dropped before
-		' MyBase.WndProc, and the form stays open.
-		If m.Msg = &H112 And m.WParam.ToInt32() = &HF060 Then
+		' This catches a close from the title bar or system menu. When HandleQueryUnload returns
+		' False the message is dropped before MyBase.WndProc, and the form stays open.
+		If m.Msg = WM_SYSCOMMAND And m.WParam.ToInt32() = SC_CLOSE Then
 			If Not Utils.HandleQueryUnload(Me) Then Exit Sub
 		End If
 

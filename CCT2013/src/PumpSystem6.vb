@@ -76,7 +76,7 @@ Friend Class PumpSystem6
         iInstType = LookupMeasureInstallType(iCurMeasureID)
 
         ' Setup default format
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "Sheet 6")
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 6")
 
         ' Display sites and measure
         lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)
@@ -515,7 +515,7 @@ Friend Class PumpSystem6
             ' Each entry starts with a comma and has no comma inside. ",A,B" becomes "A,B" and
             ' then a newline and tab before each of A and B.
             strMsg = Mid(strMsg, 2)
-            strMsg = vbCrLf & Chr(9) & Replace(strMsg, ",", vbCrLf & Chr(9), 1, -1)
+            strMsg = vbCrLf & vbTab & Replace(strMsg, ",", vbCrLf & vbTab, 1, -1)
 
             ans = MsgBox(msgTitle & strMsg & msgResp, MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "CCT2013")
 

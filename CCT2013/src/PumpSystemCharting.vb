@@ -24,7 +24,7 @@ Public Class PumpSystemCharting
         iCurSponID = iSponID
         iCurSiteID = iSiteID
         iCurMeasureID = iMeasID
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "Sheet 1B")
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Sheet 1B")
 
         lblSiteName.Text = LookupStringField("Name", "Site", "ID=" & iCurSiteID, "", Nothing)
         lblMeasureName.Text = LookupStringField("Name", "Measure", "ID=" & iCurMeasureID, "", Nothing)
@@ -46,7 +46,7 @@ Public Class PumpSystemCharting
         DoFormDisplay(iProjID, iSponID, iSiteID, iMeasID)
 
         ' Set after DoFormDisplay so this title replaces "Sheet 1B".
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "Pump Curve Chart")
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "Pump Curve Chart")
         Me.lblHeader.Text = "Pump Curve Chart"
 
         Call LoadDataUDPumpCurve(PumpInfo)
@@ -57,7 +57,7 @@ Public Class PumpSystemCharting
                                            ByRef iMeasID As Short, ByRef SiteInfo As PumpSystemSite)
         DoFormDisplay(iProjID, iSponID, iSiteID, iMeasID)
 
-        SetFormHeader(Me, MeasureTypeIDToStr(37), "System Curve")
+        SetFormHeader(Me, MeasureTypeIDToStr(MeasureType.TYPE_PUMPING_SYSTEM), "System Curve")
         Me.lblHeader.Text = "System Curve"
 
         Call LoadDataVarSuctionLift(SiteInfo)

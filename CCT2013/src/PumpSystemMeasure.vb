@@ -386,7 +386,7 @@ Public Class PumpSystemMeasure
 
       ' Proposed user-defined curves are checked only when there is a replacement whose
       ' Replacement value is below 3.
-      If Me.HasReplacement = True AndAlso CInt(Me.ReplacementInfo(pump).Replacement) < 3 Then
+      If Me.HasReplacement = True AndAlso Me.ReplacementInfo(pump).Replacement < PumpSystemReplacement.ReplacementTypes.LEAVE_ALONE Then
         If Me.ProposedPumps(pump).PumpCurveType = PumpSystem.PumpCurveTypes.USERDEFINED Then
 
           nDataPoints = 0

@@ -141,8 +141,8 @@ Friend Class frmGeneral1
         Dim nNumSheets As Short
         Dim nMeasureType As Integer
 
-        nMeasureType = 0
-        ' The sheet count is always taken for measure type 0 under the measured-savings method.
+        nMeasureType = MeasureType.TYPE_GENERAL
+        ' The sheet count is always taken for the General measure type under the measured-savings method.
         nNumSheets = SheetsPerMeasure(nMeasureType, CalcMethod.METHOD_MEASURED_SAVINGS)
 
 
@@ -163,7 +163,7 @@ Friend Class frmGeneral1
         Me.Refresh()
         If iEntryMode = DataEntryMode.MODE_STEP Then
             ' In step-by-step mode a result of 1 advances straight to the next sheet.
-            If ProcessStepByStep(Me) = 1 Then
+            If ProcessStepByStep(Me) = MsgBoxResult.Ok Then
                 cmdNextPage_Click(Me, New System.EventArgs())
             End If
         End If
@@ -184,9 +184,8 @@ Friend Class frmGeneral1
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        ' Message 274 is WM_SYSCOMMAND and &HF060 is SC_CLOSE. Returning before MyBase.WndProc
-        ' swallows the close when HandleQueryUnload refuses it.
-        If m.Msg = 274 And m.WParam.ToInt32 = &HF060 Then
+        ' Returning before MyBase.WndProc swallows the close when HandleQueryUnload refuses it.
+        If m.Msg = WM_SYSCOMMAND And m.WParam.ToInt32 = SC_CLOSE Then
             If Not HandleQueryUnload(Me) Then Exit Sub
         End If
         MyBase.WndProc(m)

@@ -120,11 +120,11 @@ Friend Class frmGeneral2
         'Show the form.
         Visible = True
         Refresh()
-        ' In step-by-step mode, a result of 1 from ProcessStepByStep advances to the next sheet at
+        ' In step-by-step mode, a result of OK from ProcessStepByStep advances to the next sheet at
         ' once, with the same required-field check.
         If iEntryMode = DataEntryMode.MODE_STEP Then
             Select Case ProcessStepByStep(Me)
-                Case 1
+                Case MsgBoxResult.Ok
                     Call cmdNextPage_Click(Me, New System.EventArgs())
             End Select
         End If
@@ -151,7 +151,7 @@ Friend Class frmGeneral2
 		' Catches WM_SYSCOMMAND with SC_CLOSE, which the title-bar close button and the system
 		' menu send. Returning without calling the base WndProc keeps the form open when
 		' HandleQueryUnload refuses.
-		If m.Msg = &H112I And m.WParam.ToInt32 = &HF060I Then ' If this is a system message and the user is closing the form
+		If m.Msg = WM_SYSCOMMAND And m.WParam.ToInt32 = SC_CLOSE Then ' If this is a system message and the user is closing the form
 			If Not CCT2013.HandleQueryUnload(Me) Then ' Don't close form, it's not allowed yet.
 				Return
 			End If
