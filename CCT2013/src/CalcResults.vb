@@ -119,7 +119,6 @@ Public Module CalcResults
             m_BaseResults.dStandardKWH = 0.0
             m_BaseResults.dStandardTherms = 0.0
 
-            'Added in FR Phase VI 7.5.0 
             m_ProjectName = ""
 
             m_BaseResults.dInteractiveKw = 0.0
@@ -165,7 +164,6 @@ Public Module CalcResults
             m_BaseResults.dStandardKWH = src.m_BaseResults.dStandardKWH
             m_BaseResults.dStandardTherms = src.m_BaseResults.dStandardTherms
 
-            'Added in FR Phase VI 7.5.0 
             m_ProjectName = src.m_ProjectName
 
             m_BaseResults.dInteractiveKw = src.m_BaseResults.dInteractiveKw

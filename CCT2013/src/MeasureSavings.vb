@@ -199,7 +199,7 @@ Public Class MeasureSavings
         ' Therms are zeroed in SavingsRes2 before the reads below. InteractiveEffectsTherms is not
         ' zeroed, so therm savings and the with-IE row can still be nonzero.
         If GlobalVars.iDefaultUtility = GlobalVars.Utility.SCE Then
-            'Zero out therms for BELRAVEL
+            'Zero out therms for SCE
             SavingsRes2.BaselineTherms = 0
             SavingsRes2.ProposedTherms = 0
         End If

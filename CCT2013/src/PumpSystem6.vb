@@ -462,7 +462,6 @@ Friend Class PumpSystem6
                 cmbControlParameter.Focus()
                 Return False
 
-                'fix bugzilla process #391
             ElseIf txtSetpoint.Enabled AndAlso txtSetpoint.Visible AndAlso txtSetpoint.Text = String.Empty Then
 
                 strText = "You must enter a Setpoint value before continuing."
