@@ -85,11 +85,11 @@ Public Class LightingControlsMeasure
         Dim tKWh() As Double
 
         Dim tKWb As Double = 0
-        Dim FixWatts As Double
+        Dim FixKW As Double
 
-        Dim tKWb_dbl As Double
-        Dim tkwp_dbl As Double
-        Dim tKWh_dbl As Double
+        Dim tIETherms As Double
+        Dim tIEKWh As Double
+        Dim tIEKW As Double
 
         Dim tKWSum(2) As Double
         Dim tKWhSum(2) As Double
@@ -122,9 +122,9 @@ Public Class LightingControlsMeasure
         tKWLine(2) = 0
         tKWh(2) = 0
 
-        tKWh_dbl = 0
-        tkwp_dbl = 0
-        tKWb_dbl = 0
+        tIEKW = 0
+        tIEKWh = 0
+        tIETherms = 0
 
         '------------------------------------------
         'PROCESS EACH LINE ITEM
@@ -186,9 +186,9 @@ Public Class LightingControlsMeasure
 
                 ' The zero-hours guard avoids dividing by zero. Example: (1800 - 1260) / 3000
                 ' gives 0.18 kW before the factor is applied.
-                tKWh_dbl = tKWh_dbl + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (tKWh(1) - tKWh(2)) / CurInfo(iLineNum).OpHours(1) * InteractiveSavings(0))
-                tkwp_dbl = tkwp_dbl + (tKWh(1) - tKWh(2)) * InteractiveSavings(1)
-                tKWb_dbl = tKWb_dbl + (tKWh(1) - tKWh(2)) * InteractiveSavings(2)
+                tIEKW = tIEKW + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (tKWh(1) - tKWh(2)) / CurInfo(iLineNum).OpHours(1) * InteractiveSavings(0))
+                tIEKWh = tIEKWh + (tKWh(1) - tKWh(2)) * InteractiveSavings(1)
+                tIETherms = tIETherms + (tKWh(1) - tKWh(2)) * InteractiveSavings(2)
 
 
                 For iCol = 1 To 2
@@ -198,19 +198,19 @@ Public Class LightingControlsMeasure
                     If iCol = 2 Then
                         ' This value is already in kW, so the products below need no further
                         ' division by 1000.
-                        FixWatts = (CurInfo(iLineNum).NumFixtures(1) * CurInfo(iLineNum).WattsPerFix(1)) / 1000
+                        FixKW = (CurInfo(iLineNum).NumFixtures(1) * CurInfo(iLineNum).WattsPerFix(1)) / 1000
                         If LineItem2ControlType(iLineNum, iCurMeasureID) = OCCUPANCY_SENSOR Then  'Occupancy Sensor
                             OPHSum(iCol) = OPHSum(iCol) + (CurInfo(iLineNum).OpHours(1) * UsagePerc)
                             ' CInt rounds the running total after every line and throws
                             ' OverflowException past the Int32 range.
-                            tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixWatts * CurInfo(iLineNum).OpHours(1) * UsagePerc)
-                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixWatts * UsagePerc * CurInfo(iLineNum).OpHours(1)) / CurInfo(iLineNum).OpHours(1))
+                            tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixKW * CurInfo(iLineNum).OpHours(1) * UsagePerc)
+                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixKW * UsagePerc * CurInfo(iLineNum).OpHours(1)) / CurInfo(iLineNum).OpHours(1))
                         Else
                             OPHSum(iCol) = OPHSum(iCol) + CurInfo(iLineNum).NewOpHours
-                            tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixWatts * CurInfo(iLineNum).NewOpHours)
+                            tKWhSum(iCol) = CInt(tKWhSum(iCol) + FixKW * CurInfo(iLineNum).NewOpHours)
                             ' Scales the connected load by the ratio of new hours to existing
                             ' hours. Example: 0.6 kW with 2000 of 3000 hours gives 0.4 kW.
-                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixWatts * CurInfo(iLineNum).NewOpHours) / CurInfo(iLineNum).OpHours(1))
+                            tKWp = tKWp + IIf(CurInfo(iLineNum).OpHours(1) = 0, 0, (FixKW * CurInfo(iLineNum).NewOpHours) / CurInfo(iLineNum).OpHours(1))
                         End If
                     Else
                         OPHSum(iCol) = OPHSum(iCol) + CurInfo(iLineNum).OpHours(iCol)
@@ -241,16 +241,15 @@ Public Class LightingControlsMeasure
         Results.dProposedKWH = tKWhSum(2)
         Results.dProposedTherms = 0
 
-        ' The accumulator names don't match these fields. The factor-0 sum goes to kW, the
-        ' factor-1 sum to kWh and the factor-2 sum to therms.
-        Results.dInteractiveKw = tKWh_dbl
-        Results.dInteractiveKwh = tkwp_dbl
-        Results.dInteractiveTherms = tKWb_dbl
+        ' The factor-0 sum goes to kW, the factor-1 sum to kWh and the factor-2 sum to therms.
+        Results.dInteractiveKw = tIEKW
+        Results.dInteractiveKwh = tIEKWh
+        Results.dInteractiveTherms = tIETherms
 
         ' The interactive credit is capped at the proposed figure. Example: 0.6 minus 0.42, plus
         ' an interactive 0.05, gives 0.23 kW.
-        Results.dSavedKW = (tKWe - tKWp) + System.Math.Min(tKWh_dbl, tKWp)
-        Results.dSavedKWh = (tKWhSum(1) - tKWhSum(2)) + System.Math.Min(tkwp_dbl, tKWhSum(2))
+        Results.dSavedKW = (tKWe - tKWp) + System.Math.Min(tIEKW, tKWp)
+        Results.dSavedKWh = (tKWhSum(1) - tKWhSum(2)) + System.Math.Min(tIEKWh, tKWhSum(2))
         Results.dSavedTherms = 0
 
         'Add the final record to the database for reporting.

@@ -81,9 +81,9 @@ Public Class LightingMeasure
 
         Dim InteractiveEffects() As Double
 
-        Dim tKWb_dbl As Double
-        Dim tkwp_dbl As Double
-        Dim tKWh_dbl As Double
+        Dim tIETherms As Double
+        Dim tIEKWh As Double
+        Dim tIEKW As Double
         Dim dLineKWh As Double
 
 
@@ -99,9 +99,9 @@ Public Class LightingMeasure
         tKWh(2) = 0
         OPHb(2) = 0
 
-        tKWh_dbl = 0
-        tkwp_dbl = 0
-        tKWb_dbl = 0
+        tIEKW = 0
+        tIEKWh = 0
+        tIETherms = 0
 
 
         For iLineNum = 1 To CurInfo.GetUpperBound(0)
@@ -132,12 +132,12 @@ Public Class LightingMeasure
                         CurInfo(iLineNum).NumFixtures(2) * CurInfo(iLineNum).WattsPerFix(2) * CurInfo(iLineNum).OpHours(2)) / 1000
 
             ' A line with zero existing hours adds no kW effect instead of dividing by zero.
-            tKWh_dbl = tKWh_dbl +
+            tIEKW = tIEKW +
                        IIf(CurInfo(iLineNum).OpHours(1) = 0, 0,
                            (dLineKWh / CurInfo(iLineNum).OpHours(1)) * InteractiveEffects(0))
 
-            tkwp_dbl = tkwp_dbl + (dLineKWh * InteractiveEffects(1))
-            tKWb_dbl = tKWb_dbl + (dLineKWh * InteractiveEffects(2))
+            tIEKWh = tIEKWh + (dLineKWh * InteractiveEffects(1))
+            tIETherms = tIETherms + (dLineKWh * InteractiveEffects(2))
 
         Next
         Results.dBaselineHourFL = 0
@@ -157,15 +157,15 @@ Public Class LightingMeasure
         Results.dProposedTherms = 0
 
 
-        Results.dInteractiveKw = tKWh_dbl
-        Results.dInteractiveKwh = tkwp_dbl
-        Results.dInteractiveTherms = tKWb_dbl
+        Results.dInteractiveKw = tIEKW
+        Results.dInteractiveKwh = tIEKWh
+        Results.dInteractiveTherms = tIETherms
 
 
         ' The interactive credit is capped at the proposed load. Example: 1.2 kW existing, 0.8 kW
         ' proposed and 0.1 interactive save 0.5 kW.
-        Results.dSavedKW = (tKWb(1) - tKWb(2)) + System.Math.Min(tKWh_dbl, tKWb(2))
-        Results.dSavedKWh = (tKWh(1) - tKWh(2)) + System.Math.Min(tkwp_dbl, tKWh(2))
+        Results.dSavedKW = (tKWb(1) - tKWb(2)) + System.Math.Min(tIEKW, tKWb(2))
+        Results.dSavedKWh = (tKWh(1) - tKWh(2)) + System.Math.Min(tIEKWh, tKWh(2))
         Results.dSavedTherms = 0
 
         ' The incentive is saved kWh times the rate read at load time.
