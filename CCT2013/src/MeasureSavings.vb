@@ -215,7 +215,7 @@ Public Class MeasureSavings
         Dim fKWSavings2 As Double
         Dim fKWHSavings As Double
         Dim fKWHSavings2 As Double
-        Dim fThermSavings2 As Double
+        Dim fThermSavings As Double
         Dim fPostKW As Double
         Dim fPostKWH As Double
         Dim fPostTherm As Double
@@ -223,13 +223,13 @@ Public Class MeasureSavings
         Dim fPeakIncentive As Double
         Dim fKWHIncentive As Double
         Dim fKWHIncentive2 As Double
-        Dim fThermIncentive As Double
+        Dim fThermIncentive2 As Double
         Dim fTotalIncentive As Double
 
-        Dim fThermIncentive2 As Double
+        Dim fThermIncentive As Double
         Dim fTotalIncentive2 As Double
 
-        Dim fThermSavings2b As Double
+        Dim fThermSavings2 As Double
         Dim fPostKW2 As Double
         Dim fPostKWH2 As Double
         Dim fPostTherm2 As Double
@@ -273,38 +273,38 @@ Public Class MeasureSavings
         ' below the IE value itself. Example: baseline 1,000, proposed 900, IE -300 gives -200,
         ' and Max(-200, -300) shows -200.
         If (SavingsRes2.InteractiveEffectsTherms < 0) Then
-            fThermSavings2 = Math.Max((fBLTherm - fPostTherm + SavingsRes2.InteractiveEffectsTherms), SavingsRes2.InteractiveEffectsTherms)
+            fThermSavings = Math.Max((fBLTherm - fPostTherm + SavingsRes2.InteractiveEffectsTherms), SavingsRes2.InteractiveEffectsTherms)
         Else
-            fThermSavings2 = Math.Max(0, (fBLTherm - fPostTherm + SavingsRes2.InteractiveEffectsTherms))
+            fThermSavings = Math.Max(0, (fBLTherm - fPostTherm + SavingsRes2.InteractiveEffectsTherms))
         End If
 
-        fThermSavings2b = Math.Max((0), (fStBLTherms - fPostTherm + SavingsRes2.InteractiveEffectsTherms))
+        fThermSavings2 = Math.Max((0), (fStBLTherms - fPostTherm + SavingsRes2.InteractiveEffectsTherms))
 
-        Dim ePeakIncentive As Double
+        Dim fPeakIncentRate As Double
 
         'Calculate incentives for electric and gas separately
         'This is because many gas measures get no incentive
 
         Dim iEndUseID As Short = Utils.GetEndUseID(iCurMeasureID)
-        ePeakIncentive = IncentiveFuncs.getDemandIncentive(iEndUseID)
+        fPeakIncentRate = IncentiveFuncs.getDemandIncentive(iEndUseID)
 
-        fPeakIncentive = fKWSavings * ePeakIncentive
+        fPeakIncentive = fKWSavings * fPeakIncentRate
 
         fKWHIncentive = fKWHSavings * fKWhIncentRate
 
         ' The gas incentive is floored at zero, so the negative therm savings allowed above are
         ' shown but never reduce the total. With -200 therms the incentive is 0.
-        fThermIncentive2 = Math.Max(fThermSavings2, 0) * fThermIncentRate
+        fThermIncentive = Math.Max(fThermSavings, 0) * fThermIncentRate
 
-        fTotalIncentive = fPeakIncentive + fKWHIncentive + fThermIncentive2
+        fTotalIncentive = fPeakIncentive + fKWHIncentive + fThermIncentive
 
         fKWHIncentive2 = fKWHSavings2 * fKWhIncentRate
 
-        fThermIncentive = fThermSavings2b * fThermIncentRate
+        fThermIncentive2 = fThermSavings2 * fThermIncentRate
 
         ' The second-baseline total adds kWh and therm incentives only; no peak-demand term is
         ' included.
-        fTotalIncentive2 = fKWHIncentive2 + fThermIncentive
+        fTotalIncentive2 = fKWHIncentive2 + fThermIncentive2
 
 
         'Display on form all units on single number formats no currency
@@ -328,18 +328,18 @@ Public Class MeasureSavings
         lblBaseTherm.Text = VB6.Format(fBLTherm, "#,##0")
         lblPropTherm.Text = VB6.Format(fPostTherm, "#,##0")
 
-        lblSaveTherm.Text = VB6.Format(fThermSavings2, "#,##0")
+        lblSaveTherm.Text = VB6.Format(fThermSavings, "#,##0")
 
         lblBaseTherm2.Text = VB6.Format(fStBLTherms, "#,##0")
         lblPropTherm2.Text = VB6.Format(fPostTherm2, "#,##0")
-        lblSaveTherm2.Text = VB6.Format(fThermSavings2b, "#,##0")
+        lblSaveTherm2.Text = VB6.Format(fThermSavings2, "#,##0")
 
         lblIncentiveKW.Text = String.Format("{0:C2}", fPeakIncentive)
         ' When a dual baseline is possible but this measure has none, the labels show the
         ' standard-baseline figures. Otherwise they show the first-baseline figures. The same test
         ' drives which rows HideUnneededResults hides.
         lblIncentiveKWh.Text = String.Format("{0:C2}", IIf(isPossibleDualBaseline AndAlso Not SavingsRes2.BaseResults.hasDualBaseline, fKWHIncentive2, fKWHIncentive))
-        lblIncentiveTherm.Text = String.Format("{0:C2}", IIf(isPossibleDualBaseline AndAlso Not SavingsRes2.BaseResults.hasDualBaseline, fThermIncentive, fThermIncentive2))
+        lblIncentiveTherm.Text = String.Format("{0:C2}", IIf(isPossibleDualBaseline AndAlso Not SavingsRes2.BaseResults.hasDualBaseline, fThermIncentive2, fThermIncentive))
 
         lblIncentive.Text = String.Format("{0:C2}", IIf(isPossibleDualBaseline AndAlso Not SavingsRes2.BaseResults.hasDualBaseline, fTotalIncentive2, fTotalIncentive))
 
@@ -347,7 +347,7 @@ Public Class MeasureSavings
         ' format.
         lblIncentiveDesc.Text = "Incentive (@ $" & fKWhIncentRate & "/kWh, $" & fThermIncentRate & "/Therm)"
 
-        lblPeakDesc.Text = "Peak Demand Incentive (@ $" & ePeakIncentive & "/kW)"
+        lblPeakDesc.Text = "Peak Demand Incentive (@ $" & fPeakIncentRate & "/kW)"
 
         'Hours
         Select Case iInstType

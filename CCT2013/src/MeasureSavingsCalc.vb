@@ -13,12 +13,12 @@ Public Class MeasureSavingsCalc
         ' The measure ID and, below, its type are kept in fields because every save method reads
         ' them instead of taking arguments; they must be set before any calculation branch runs.
         iCurMeasureID = iMeasID
-        Dim CalcMethod02 As GlobalVars.CalcMethod
-        CalcMethod02 = DatabaseFuncs.LookupMeasureCalcMethod(iMeasID)
+        Dim eCalcMethod As GlobalVars.CalcMethod
+        eCalcMethod = DatabaseFuncs.LookupMeasureCalcMethod(iMeasID)
         MeasType = DatabaseFuncs.MeasureTypeStrToID(DatabaseFuncs.LookupMeasureTypeStr(iMeasID))
         ' General-formula measures skip the measure-type calculators entirely. A measure type with
         ' no Case below falls out of the Select and nothing is saved.
-        If CalcMethod02 = GlobalVars.CalcMethod.METHOD_GENERAL Then
+        If eCalcMethod = GlobalVars.CalcMethod.METHOD_GENERAL Then
             Me.UpdateGenSavings()
         Else
             'Lookup method for calculating measure
@@ -377,14 +377,14 @@ Public Class MeasureSavingsCalc
         Dim dElecUsageForPayment As Double = IIf(PreviouslyCalculatedBaselineIsStd = True AndAlso HasDualBaseline = False, SavingsRes.dStandardKWH, SavingsRes.dBaselineKWH)
         Dim dGasUsageForPayment As Double = IIf(PreviouslyCalculatedBaselineIsStd = True AndAlso HasDualBaseline = False, SavingsRes.dStandardTherms, SavingsRes.dBaselineTherms)
         'Formula to account for baseline payment for interactive.
-        Dim dProposedKWH As Double = dElecIncRate * (dElecUsageForPayment - SavingsRes.dProposedKWH + Math.Min(SavingsRes.dProposedKWH, SavingsRes.dInteractiveKwh)) + _
+        Dim dPaymentBasis As Double = dElecIncRate * (dElecUsageForPayment - SavingsRes.dProposedKWH + Math.Min(SavingsRes.dProposedKWH, SavingsRes.dInteractiveKwh)) + _
                     (dTherIncentiveRate * (dGasUsageForPayment - SavingsRes.dProposedTherms))
 
         ' The payment basis adds back min(proposed kWh, interactive kWh) before applying the
         ' electric rate, so interactive savings are paid on at most the proposed usage. Example:
         ' baseline 10000, proposed 6000, interactive 500 and rate 0.1 give 0.1 * (10000 - 6000 +
         ' 500) = 450. The therm term here has no Math.Max, so a therm increase lowers the total.
-        DatabaseFuncs.SaveMeasureResults(Me.iCurMeasureID, SavingsRes, dProposedKWH)
+        DatabaseFuncs.SaveMeasureResults(Me.iCurMeasureID, SavingsRes, dPaymentBasis)
 
     End Sub
     ''' <summary>
@@ -400,11 +400,11 @@ Public Class MeasureSavingsCalc
         GenMsr.PropUsage = GenMsr.PropHourValue * GenMsr.PropLoadValue
 
 
-        Dim dSavingsKWH As Double = GenMsr.IncentiveRate
+        Dim dIncentRate As Double = GenMsr.IncentiveRate
         ' The payment basis is GenMsr.IncentiveRate times the usage difference, e.g. 0.05 * (20000
         ' - 12000) = 400. It is computed before the unit and load type checks, so kW and therm
         ' measures, and non-constant loads, are paid the same way.
-        Dim dSavingsDollars As Double = dSavingsKWH * (GenMsr.BaseUsage - GenMsr.PropUsage)
+        Dim dSavingsDollars As Double = dIncentRate * (GenMsr.BaseUsage - GenMsr.PropUsage)
         ' SavingsRes is a field reused across calls; clearing it first keeps values from an
         ' earlier measure out of fields not set below.
         Utils.ClearCalcResults(SavingsRes)
