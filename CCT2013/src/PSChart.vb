@@ -151,21 +151,21 @@ Public Class PSChart
         End Set
     End Property
 
-    Public Property AxisXType(ByVal areaidx As Short) As AxisType
+    Public Property AxisXType(ByVal idx As Short) As AxisType
         Get
-            AxisXType = Me.m_Chrt.Series.Item(areaidx).XAxisType
+            AxisXType = Me.m_Chrt.Series.Item(idx).XAxisType
         End Get
         Set(ByVal Value As AxisType)
-            Me.m_Chrt.Series.Item(areaidx).XAxisType = Value
+            Me.m_Chrt.Series.Item(idx).XAxisType = Value
         End Set
     End Property
 
-    Public Property AxisYType(ByVal areaidx As Short) As AxisType
+    Public Property AxisYType(ByVal idx As Short) As AxisType
         Get
-            AxisYType = Me.m_Chrt.Series.Item(areaidx).YAxisType
+            AxisYType = Me.m_Chrt.Series.Item(idx).YAxisType
         End Get
         Set(ByVal Value As AxisType)
-            Me.m_Chrt.Series.Item(areaidx).YAxisType = Value
+            Me.m_Chrt.Series.Item(idx).YAxisType = Value
         End Set
     End Property
 

@@ -123,8 +123,8 @@ Public Class PSDailyTable
             OpRow(0) = modeCount
             OpRow(1) = m_MeasureInfo.BaselineOperModes(modeCount).ModeName & _
                       "     (" & Format(m_MeasureInfo.BaselineOperModes(modeCount).AvgFlowRate, "#,##0") & ")"
-            For hour As Integer = 0 To 11
-                OpRow(2 + hour) = m_MeasureInfo.BaselineOperModes(modeCount).Profile(hour)
+            For month As Integer = 0 To 11
+                OpRow(2 + month) = m_MeasureInfo.BaselineOperModes(modeCount).Profile(month)
             Next
             Rows.Add(OpRow)
         Next
@@ -136,15 +136,15 @@ Public Class PSDailyTable
         monthRow(0) = m_MeasureInfo.NumOperModes + 1
         monthRow(1) = "Total Hours per Month: "
         Dim HoursPerDay As Integer
-        For hour As Integer = 0 To 11
+        For month As Integer = 0 To 11
             HoursPerDay = 0
             For modeCount As Integer = 0 To m_MeasureInfo.NumOperModes - 1
-                HoursPerDay += m_MeasureInfo.BaselineOperModes(modeCount).Profile(hour)
+                HoursPerDay += m_MeasureInfo.BaselineOperModes(modeCount).Profile(month)
             Next
-            OpRow(2 + hour) = HoursPerDay
+            OpRow(2 + month) = HoursPerDay
             ' Monthly total is daily total times operating days, e.g. modes at 8 and 6 hours in
             ' January with 22 days give 14 and 308.
-            monthRow(2 + hour) = HoursPerDay * m_MeasureInfo.OperDaysPerMonth(hour)
+            monthRow(2 + month) = HoursPerDay * m_MeasureInfo.OperDaysPerMonth(month)
         Next
         Rows.Add(OpRow)
         Rows.Add(monthRow)
@@ -175,16 +175,16 @@ Public Class PSDailyTable
 #End Region
 
     Protected Overrides Sub OnColumnChanged(ByVal e As System.Data.DataColumnChangeEventArgs)
-        ' hour is the month column here, 0 for January to 11 for December.
-        Dim hour As Integer = e.Column.Ordinal - 2
-        If hour < 0 Then Exit Sub   'Ord < 2 means index or name changed
+        ' The month column, 0 for January to 11 for December.
+        Dim month As Integer = e.Column.Ordinal - 2
+        If month < 0 Then Exit Sub   'Ord < 2 means index or name changed
 
         Dim modeNum As Integer = CInt(e.Row(0))
         ' The two totals rows carry indexes past the last mode and are skipped. This also stops
         ' the totals written below from re-entering this handler as profile edits.
         If modeNum < 0 OrElse modeNum >= m_MeasureInfo.NumOperModes Then Exit Sub
         ' The profile is updated before summing, so the new total includes this edit.
-        m_MeasureInfo.BaselineOperModes(modeNum).Profile(hour) = Utils.SafeCInt(e.ProposedValue)
+        m_MeasureInfo.BaselineOperModes(modeNum).Profile(month) = Utils.SafeCInt(e.ProposedValue)
         MyBase.OnColumnChanged(e)
 
         ' The last two rows are the totals rows only when the table holds one row per mode plus
@@ -192,12 +192,12 @@ Public Class PSDailyTable
         If Not Rows.Count = m_MeasureInfo.NumOperModes + 2 Then Exit Sub
         Dim HoursPerDay As Integer = 0
         For modeCount As Integer = 0 To m_MeasureInfo.NumOperModes - 1
-            HoursPerDay += m_MeasureInfo.BaselineOperModes(modeCount).Profile(hour)
+            HoursPerDay += m_MeasureInfo.BaselineOperModes(modeCount).Profile(month)
         Next
         Dim totalsRow As DataRow = Rows(Rows.Count - 2)
         Dim monthRow As DataRow = Rows(Rows.Count - 1)
-        totalsRow(2 + hour) = HoursPerDay
-        monthRow(2 + hour) = HoursPerDay * m_MeasureInfo.OperDaysPerMonth(hour)
+        totalsRow(2 + month) = HoursPerDay
+        monthRow(2 + month) = HoursPerDay * m_MeasureInfo.OperDaysPerMonth(month)
 
     End Sub
 

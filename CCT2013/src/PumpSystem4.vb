@@ -818,9 +818,9 @@ Friend Class PumpSystem4
     ''' </summary>
     Private Sub UpdateCombinedCurves()
         Dim XYData(5) As GoalSeek.POINT
-        Dim XDat() As Double
-        Dim XA As Double = Double.MinValue
-        Dim XB As Double = Double.MaxValue
+        Dim ZeroHeadFlow() As Double
+        Dim MaxShutoffHead As Double = Double.MinValue
+        Dim MinShutoffHead As Double = Double.MaxValue
         Dim Opers(8) As PumpSystemOperMode
         If m_MeasureInfo.Site.PumpConfiguration = PumpSystemSite.PumpConfigurations.PARALLEL Then
 
@@ -829,8 +829,8 @@ Friend Class PumpSystem4
 
                 Dim j As Integer
                 XYData = New GoalSeek.POINT(5) {}
-                XA = Double.MinValue
-                XB = Double.MaxValue
+                MaxShutoffHead = Double.MinValue
+                MinShutoffHead = Double.MaxValue
                 If IsExisting Then
                     Opers(i) = CType(m_MeasureInfo.BaselineOperModes(i).Clone(), PumpSystemOperMode)
                 Else
@@ -840,11 +840,11 @@ Friend Class PumpSystem4
                 For j = 0 To m_MeasureInfo.Site.NumPumps - 1
                     If Opers(i).IsActive(j) Then
                         If IsExisting Then
-                            XB = Math.Min(XB, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
-                            XA = Math.Max(XA, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
+                            MinShutoffHead = Math.Min(MinShutoffHead, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
+                            MaxShutoffHead = Math.Max(MaxShutoffHead, m_MeasureInfo.BaselinePumps(j).HeadShutoff)
                         Else
-                            XB = Math.Min(XB, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
-                            XA = Math.Max(XA, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
+                            MinShutoffHead = Math.Min(MinShutoffHead, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
+                            MaxShutoffHead = Math.Max(MaxShutoffHead, m_MeasureInfo.ProposedPumps(j).HeadShutoff)
 
                         End If
                     End If
@@ -853,9 +853,9 @@ Friend Class PumpSystem4
 
                 ' Head values for the parallel curve. Example: shutoff heads 120 and 100 with TDH
                 ' 80 give heads 120, 100, 90, 80, 40 and 0.
-                XYData(0).y = XA
-                XYData(1).y = XB
-                XYData(2).y = (XB + m_MeasureInfo.Site.TotalDevelopedHead) / 2
+                XYData(0).y = MaxShutoffHead
+                XYData(1).y = MinShutoffHead
+                XYData(2).y = (MinShutoffHead + m_MeasureInfo.Site.TotalDevelopedHead) / 2
                 XYData(3).y = m_MeasureInfo.Site.TotalDevelopedHead
                 XYData(4).y = m_MeasureInfo.Site.TotalDevelopedHead / 2
                 XYData(5).y = 0.0#
@@ -914,39 +914,39 @@ Friend Class PumpSystem4
                     Opers(i) = CType(m_MeasureInfo.ProposedOperModes(i).Clone(), PumpSystemOperMode)
                 End If
                 Dim j As Integer
-                Dim XMax() As Double
+                Dim DesignFlow() As Double
                 For j = 0 To m_MeasureInfo.Site.NumPumps - 1
-                    ReDim Preserve XMax(j)
-                    ReDim Preserve XDat(j)
+                    ReDim Preserve DesignFlow(j)
+                    ReDim Preserve ZeroHeadFlow(j)
                     If Opers(i).IsActive(j) Then
                         If IsExisting Then
-                            XMax(j) = m_MeasureInfo.BaselinePumps(j).Flow
-                            XDat(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(j), 0.0#)
+                            DesignFlow(j) = m_MeasureInfo.BaselinePumps(j).Flow
+                            ZeroHeadFlow(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(j), 0.0#)
                         Else
-                            XMax(j) = m_MeasureInfo.ProposedPumps(j).Flow
-                            XDat(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(j), 0.0#)
+                            DesignFlow(j) = m_MeasureInfo.ProposedPumps(j).Flow
+                            ZeroHeadFlow(j) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(j), 0.0#)
                         End If
                     End If
                 Next j
-                ' Only pumps 0 and 1 are mirrored, so the series branch indexes XMax(1) and
-                ' XDat(1) and needs at least two pumps. An inactive pump's entry stays 0 until it
-                ' is copied from the other pump here.
+                ' Only pumps 0 and 1 are mirrored, so the series branch indexes DesignFlow(1) and
+                ' ZeroHeadFlow(1) and needs at least two pumps. An inactive pump's entry stays 0
+                ' until it is copied from the other pump here.
                 If Not Opers(i).IsActive(0) Then
-                    XMax(0) = XMax(1)
-                    XDat(0) = XDat(1)
+                    DesignFlow(0) = DesignFlow(1)
+                    ZeroHeadFlow(0) = ZeroHeadFlow(1)
                 ElseIf Not Opers(i).IsActive(1) Then
-                    XMax(1) = XMax(0)
-                    XDat(1) = XDat(0)
+                    DesignFlow(1) = DesignFlow(0)
+                    ZeroHeadFlow(1) = ZeroHeadFlow(0)
                 End If
                 Dim XCorrect, XT As Double
                 ' Flow values for the series curve. Example: rated flows 400 and 600 and zero-head
                 ' flows 800 and 900 give XCorrect 500 and flows 0, 250, 400, 600, 700 and 900.
-                XCorrect = (XMax(0) + XMax(1)) / 2
-                XT = Math.Max(XDat(0), XDat(1))
+                XCorrect = (DesignFlow(0) + DesignFlow(1)) / 2
+                XT = Math.Max(ZeroHeadFlow(0), ZeroHeadFlow(1))
                 XYData(0).x = 0.0#
                 XYData(1).x = XCorrect / 2
-                XYData(2).x = XMax(0)
-                XYData(3).x = XMax(1)
+                XYData(2).x = DesignFlow(0)
+                XYData(3).x = DesignFlow(1)
                 XYData(4).x = (XCorrect + XT) / 2
                 XYData(5).x = XT
 

@@ -745,8 +745,8 @@ Friend Class PumpSystem5
 		Dim OperMode(8) As PumpSystemOperMode
 		Dim iOM As Integer, iPump As Integer
 		Dim i As Integer, j As Integer, TotalFlow As Double
-		Dim dblFlow() As Double, dblCombinedFlow() As Double
-		Dim dblHead As Double, dblCombinedHead As Double, dblBestHead As Double
+		Dim dblFlow() As Double, dblZeroHeadFlow() As Double
+		Dim dblMaxFlow As Double, dblCombinedHead As Double, dblBestFlow As Double
 
 		If m_MeasureInfo.Site.PumpConfiguration = PumpSystemSite.PumpConfigurations.PARALLEL Then
 
@@ -846,7 +846,7 @@ Friend Class PumpSystem5
 
 			For iOM = 0 To m_MeasureInfo.NumOperModes - 1
 				ReDim dblFlow(1)
-				ReDim dblCombinedFlow(1)
+				ReDim dblZeroHeadFlow(1)
 				If m_IsExisting Then
 					OperMode(iOM) = CType(m_MeasureInfo.BaselineOperModes(iOM).Clone, PumpSystemOperMode)
 				Else
@@ -857,32 +857,32 @@ Friend Class PumpSystem5
 					' The arrays are cleared for each mode and grow to the highest selected pump
 					' index, at least 1. Unselected pumps stay at 0.
 					ReDim Preserve dblFlow(Math.Max(iPump, 1))
-					ReDim Preserve dblCombinedFlow(Math.Max(iPump, 1))
+					ReDim Preserve dblZeroHeadFlow(Math.Max(iPump, 1))
 					If m_IsExisting Then
 						dblFlow(iPump) = m_MeasureInfo.BaselinePumps(iPump).Flow
-						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), 0)
+						dblZeroHeadFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.BaselinePumps(iPump), 0)
 					Else
 						dblFlow(iPump) = m_MeasureInfo.ProposedPumps(iPump).Flow
-						dblCombinedFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(iPump), 0)
+						dblZeroHeadFlow(iPump) = m_MeasureInfo.FlowForCombined(m_MeasureInfo.ProposedPumps(iPump), 0)
 					End If
 				Next iPump
 
 				' Reads indexes 0 and 1, which always exist; an unselected pump there reads as 0.
-				dblBestHead = (dblFlow(0) + dblFlow(1)) / 2.0#
+				dblBestFlow = (dblFlow(0) + dblFlow(1)) / 2.0#
 
 				' Holds the larger of the first two pumps' flows at zero head, and is used as the
 				' last x value.
-				dblHead = Math.Max(dblCombinedFlow(0), dblCombinedFlow(1))
+				dblMaxFlow = Math.Max(dblZeroHeadFlow(0), dblZeroHeadFlow(1))
 
 				'total developed head
 				udtCurvePoint(0).x = 0
 				'half of best efficiency total developed head
-				udtCurvePoint(1).x = dblBestHead / 2.0#
+				udtCurvePoint(1).x = dblBestFlow / 2.0#
 				'individual pump operating points
 				udtCurvePoint(2).x = dblFlow(0)         'Pump 1
 				udtCurvePoint(3).x = dblFlow(1)         'Pump 2
-				udtCurvePoint(4).x = (dblBestHead + dblHead) / 2.0#
-				udtCurvePoint(5).x = dblHead
+				udtCurvePoint(4).x = (dblBestFlow + dblMaxFlow) / 2.0#
+				udtCurvePoint(5).x = dblMaxFlow
 
 				' Pumps in series share a flow, so their heads are added at each of the six flow
 				' values.

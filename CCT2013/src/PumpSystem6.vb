@@ -591,7 +591,7 @@ Friend Class PumpSystem6
 
         Dim bShowReport As Boolean
         Dim i As Integer
-        Dim compr As Short
+        Dim pmp As Short
 
         bShowReport = ((Control.ModifierKeys And Keys.Control) = Keys.Control)
 
@@ -711,12 +711,12 @@ Friend Class PumpSystem6
                             m_MeasureInfo.ProposedOperModes(i) = m_MeasureInfo.BaselineOperModes(i).Clone
                         End If
 
-                        ' Make sure that proposed compressors being removed have in use
+                        ' Make sure that proposed pumps being removed have in use
                         ' flags set to false in all day modes to avoid PO's
-                        For compr = 0 To m_MeasureInfo.Site.NumPumps - 1
+                        For pmp = 0 To m_MeasureInfo.Site.NumPumps - 1
                             ' Removed pumps are marked not in use in every proposed mode.
-                            If m_MeasureInfo.ReplacementInfo(compr).Replacement = PumpSystemReplacement.ReplacementTypes.REMOVE Then
-                                m_MeasureInfo.ProposedOperModes(i)(compr) = False
+                            If m_MeasureInfo.ReplacementInfo(pmp).Replacement = PumpSystemReplacement.ReplacementTypes.REMOVE Then
+                                m_MeasureInfo.ProposedOperModes(i)(pmp) = False
                             End If
                         Next
 

@@ -1019,7 +1019,7 @@ Public Class PumpSystemMeasure
 
   ''' <summary>
   ''' Checks every mode's average flow against the baseline and then the proposed pumps' flow at
-  ''' that mode's head. A failure sets ABORT_GOALSEEK and adds a report message. baselineFlow is
+  ''' that mode's head. A failure sets ABORT_GOALSEEK and adds a report message. totalFlow is
   ''' reset and reused for the proposed total.
   ''' </summary>
   Sub RecirculatingFlowValidation()
@@ -1043,8 +1043,8 @@ Public Class PumpSystemMeasure
     'Calculate the total flow for the baseline system
     '------------------------------------------------
     DebugMessages = "Recirculating Flow Validation - Begin"
-    Dim baselineFlow As Double
-    baselineFlow = 0
+    Dim totalFlow As Double
+    totalFlow = 0
 
     For pmp = 0 To Me.Site.NumPumps - 1
       tempPump = CType(Me.BaselinePumps(pmp).Clone, PumpSystem)
@@ -1071,13 +1071,13 @@ Public Class PumpSystemMeasure
 
         pumpFlow = FlowForCombined(tempPump, HeadSys)
         modeFlow(mode) = modeFlow(mode) + pumpFlow
-        baselineFlow = baselineFlow + pumpFlow
+        totalFlow = totalFlow + pumpFlow
 
       Next
 
     Next
 
-    DebugMessages = "Recirculating Flow Validation - Total Baseline Flow=" & SafeCStr(baselineFlow)
+    DebugMessages = "Recirculating Flow Validation - Total Baseline Flow=" & SafeCStr(totalFlow)
 
     For mode = 0 To Me.NumOperModes - 1
       If Me.BaselineOperModes(mode).AvgFlowRate > modeFlow(mode) Then
@@ -1089,7 +1089,7 @@ Public Class PumpSystemMeasure
 
     'Determine whether the proposed design flow limits are valid
     '---------------------------------------------------------------
-    baselineFlow = 0
+    totalFlow = 0
     ReDim modeFlow(8)
 
     For pmp = 0 To Me.Site.NumPumps - 1
@@ -1116,13 +1116,13 @@ Public Class PumpSystemMeasure
 
         pumpFlow = FlowForCombined(tempPump, HeadSys)
         modeFlow(mode) = modeFlow(mode) + pumpFlow
-        baselineFlow = baselineFlow + pumpFlow
+        totalFlow = totalFlow + pumpFlow
 
       Next
 
     Next
 
-    DebugMessages = "Recirculating Flow Validation - Total Proposed Flow=" & SafeCStr(baselineFlow)
+    DebugMessages = "Recirculating Flow Validation - Total Proposed Flow=" & SafeCStr(totalFlow)
 
     For mode = 0 To Me.NumOperModes - 1
       If Me.ProposedOperModes(mode).AvgFlowRate > modeFlow(mode) Then
@@ -1200,7 +1200,7 @@ Public Class PumpSystemMeasure
 
     Dim hrSum As Integer
     Dim kwBin As Double
-    Dim kwTot As Double
+    Dim kwhTotal As Double
 
     Dim i As Integer
 
@@ -1266,7 +1266,7 @@ Public Class PumpSystemMeasure
       kWh = kwBin * operModes(idx).HoursPerYear
 
       hrSum = hrSum + operModes(idx).HoursPerYear
-      kwTot = kwTot + kWh
+      kwhTotal = kwhTotal + kWh
 
       If operModes(idx).IsOnPeak = True Then
         If m_Units = OperatingUnits.DAILY Then
@@ -1297,8 +1297,8 @@ Public Class PumpSystemMeasure
         Results.dStandardKW = Results.dStandardKW + 0
       End If
 
-      Results.dBaselineKWH = Results.dBaselineKWH + kwTot
-      Results.dStandardKWH = Results.dStandardKWH + kwTot
+      Results.dBaselineKWH = Results.dBaselineKWH + kwhTotal
+      Results.dStandardKWH = Results.dStandardKWH + kwhTotal
 
     Else
 
@@ -1307,13 +1307,13 @@ Public Class PumpSystemMeasure
       Else
         Results.dProposedKW = Results.dProposedKW + 0
       End If
-      Results.dProposedKWH = Results.dProposedKWH + kwTot
+      Results.dProposedKWH = Results.dProposedKWH + kwhTotal
 
     End If
 
     DebugMessages = "*****************"
 
-    DebugMessages = "ThrottlingControlKW - Total kWh=" & kwTot
+    DebugMessages = "ThrottlingControlKW - Total kWh=" & kwhTotal
 
   End Function
 
@@ -1374,16 +1374,16 @@ Public Class PumpSystemMeasure
 
     DebugMessages = "ThrottlingKW - HeadBin=" & headBin
 
-    Dim psi As Short
+    Dim pmp As Short
     Dim shutOffHead As Double
 
     ' Every baseline pump's shutoff head is compared with headBin. Any pump below it, or a
     ' negative head, sets ABORT_GOALSEEK and repeats the report message once per pump.
     If curPumpSystem.Site.PumpConfiguration = PumpSystemSite.PumpConfigurations.PARALLEL Then
 
-      For psi = 0 To Me.Site.NumPumps - 1
+      For pmp = 0 To Me.Site.NumPumps - 1
 
-        shutOffHead = Me(psi).HeadShutoff
+        shutOffHead = Me(pmp).HeadShutoff
 
         If headBin > shutOffHead Then
           DebugMessages = " ThrottlingControlKW - Operating Head exceeds smallest Shutoff Head, OpHead=" & headBin & ", Min Shutoff Head=" & shutOffHead
@@ -1395,7 +1395,7 @@ Public Class PumpSystemMeasure
           ReportMessages = "ThrottlingControlKW - Pump specifications are incompatible with system requirements."
         End If
 
-      Next psi
+      Next pmp
 
     End If
 
@@ -1593,8 +1593,8 @@ Public Class PumpSystemMeasure
 
   ''' <summary>
   ''' Per-pump driver that returns 0. Energy uses hours derived from gallons and on-cycle flow, not
-  ''' HoursPerYear, while on-peak demand still weights by HoursPerYear or the profile. Here KWOnPeak
-  ''' accumulates hours and KWHourly accumulates kWh, so their ratio is kW.
+  ''' HoursPerYear, while on-peak demand still weights by HoursPerYear or the profile: on-peak kWh
+  ''' over on-peak hours gives kW.
   ''' </summary>
   Function OnOffControlKW(ByVal pump As PumpSystem, ByVal isBaseline As Boolean, ByVal pumpIdx As Integer) As Double
     ' Calculate the kilowatt demand and energy consumption for a
@@ -1603,9 +1603,9 @@ Public Class PumpSystemMeasure
     '  motor size, motor efficiency curve, service factor,
     '  variable speed drive specifications.
 
-    Dim KWOnPeak As Double
-    Dim KWHourly As Double
-    Dim kwTot As Double
+    Dim OnPeakHours As Double
+    Dim OnPeakKWh As Double
+    Dim kwhTotal As Double
     Dim HourTotal As Double
     Dim HoursBin As Double
     Dim KWBin As Double
@@ -1646,8 +1646,8 @@ Public Class PumpSystemMeasure
     ' - - - - - - - - - - - - - --- - - - - - - - - - - - - - - - - - - - - - - - - - -
     ' Initialize totalizers and return value used to add up annual totals
     ' - - - - - - - - - - - - --- - - - - - - - - - - - - - - - - - - - - - - - - - - -
-    KWHourly = 0
-    KWOnPeak = 0
+    OnPeakKWh = 0
+    OnPeakHours = 0
     OnOffControlKW = 0
 
     For i = 0 To NumOperModes - 1
@@ -1673,7 +1673,7 @@ Public Class PumpSystemMeasure
 
       HoursBin = HoursBin + HourTotal
 
-      kwTot = kwTot + KWHBin
+      kwhTotal = kwhTotal + KWHBin
 
       If operModes(i).IsOnPeak = True Then
         If m_Units = OperatingUnits.DAILY Then
@@ -1682,12 +1682,12 @@ Public Class PumpSystemMeasure
             Month1Hrs1 = operModes(i).Profile(sMonth1)
             Month1KWh = KWBin * operModes(i).Profile(sMonth)
             Month1KWh1 = KWBin * operModes(i).Profile(sMonth1)
-            KWOnPeak = KWOnPeak + (Month1Hrs + Month1Hrs1) / 2
-            KWHourly = KWHourly + (Month1KWh + Month1KWh1) / 2
+            OnPeakHours = OnPeakHours + (Month1Hrs + Month1Hrs1) / 2
+            OnPeakKWh = OnPeakKWh + (Month1KWh + Month1KWh1) / 2
           End If
         Else
-          KWOnPeak = KWOnPeak + operModes(i).HoursPerYear
-          KWHourly = KWHourly + KWBin * operModes(i).HoursPerYear
+          OnPeakHours = OnPeakHours + operModes(i).HoursPerYear
+          OnPeakKWh = OnPeakKWh + KWBin * operModes(i).HoursPerYear
         End If
       End If
 
@@ -1697,28 +1697,28 @@ Public Class PumpSystemMeasure
     Next
 
     If isBaseline = True Then
-      If KWOnPeak > 0 Then
-        Results.dBaselineKW = Results.dBaselineKW + (KWHourly / KWOnPeak)
-        Results.dStandardKW = Results.dStandardKW + (KWHourly / KWOnPeak)
+      If OnPeakHours > 0 Then
+        Results.dBaselineKW = Results.dBaselineKW + (OnPeakKWh / OnPeakHours)
+        Results.dStandardKW = Results.dStandardKW + (OnPeakKWh / OnPeakHours)
       Else
         Results.dBaselineKW = Results.dBaselineKW + 0
         Results.dStandardKW = Results.dStandardKW + 0
       End If
-      Results.dBaselineKWH = Results.dBaselineKWH + kwTot
-      Results.dStandardKWH = Results.dStandardKWH + kwTot
+      Results.dBaselineKWH = Results.dBaselineKWH + kwhTotal
+      Results.dStandardKWH = Results.dStandardKWH + kwhTotal
 
     Else
 
-      If KWOnPeak > 0 Then
-        Results.dProposedKW = Results.dProposedKW + KWHourly / KWOnPeak
+      If OnPeakHours > 0 Then
+        Results.dProposedKW = Results.dProposedKW + OnPeakKWh / OnPeakHours
       Else
         Results.dProposedKW = Results.dProposedKW + 0
       End If
-      Results.dProposedKWH = Results.dProposedKWH + kwTot
+      Results.dProposedKWH = Results.dProposedKWH + kwhTotal
 
     End If
 
-    DebugMessages = "OnOffControlKW - Total kWh=" & kwTot
+    DebugMessages = "OnOffControlKW - Total kWh=" & kwhTotal
     'The above gives the total kWh for the year because the calculations
     'are weighted according to the hours that each OperMode is active.
 
@@ -1852,9 +1852,9 @@ Public Class PumpSystemMeasure
       ' Starts at Double.MaxValue so Math.Min picks the lowest shutoff head across the baseline
       ' pumps. With no pumps, the check never fires.
       shutOffHead = Double.MaxValue
-      Dim psi As Short
-      For psi = 0 To Me.Site.NumPumps - 1
-        shutOffHead = Math.Min(shutOffHead, Me(psi).HeadShutoff)
+      Dim pmp As Short
+      For pmp = 0 To Me.Site.NumPumps - 1
+        shutOffHead = Math.Min(shutOffHead, Me(pmp).HeadShutoff)
       Next
       If headOnOff > shutOffHead Then
         DebugMessages = " OnOffControlKW - PumpHead exceeds minimum shutoff, PumpHead=" & headOnOff & ", MinShutOff=" & shutOffHead
@@ -1872,11 +1872,11 @@ Public Class PumpSystemMeasure
       ' Each pump has to allow flowOnOff or higher in order for Series configuration to be allowable.
       '---------------------------------------------------------------------------------------------------------------
       Dim maxFlow As Double
-      Dim psi As Short
-      For psi = 0 To Me.Site.NumPumps - 1
+      Dim pmp As Short
+      For pmp = 0 To Me.Site.NumPumps - 1
         ' A pump's flow at zero head is taken as its maximum flow. Every pump in series must pass
         ' flowOnOff.
-        maxFlow = FlowForCombined(Me(psi), 0)
+        maxFlow = FlowForCombined(Me(pmp), 0)
         If flowOnOff > maxFlow Then
           DebugMessages = " OnOffControlKW - Flow exceeds smallest maximum flow, Flow=" & flowOnOff & ", Min Max Flow=" & maxFlow
           ABORT_GOALSEEK = True
@@ -2159,8 +2159,8 @@ Public Class PumpSystemMeasure
   ''' </summary>
   Function VariableSpeedDriveKW(ByVal curPumpSystem As PumpSystem, ByVal isBaseline As Boolean, ByVal pumpIdx As Integer) As Double
 
-    Dim KWOnPeak As Double
-    Dim KWHourly As Double
+    Dim OnPeakHours As Double
+    Dim OnPeakKWh As Double
     Dim kwhTotal As Double
     Dim KWBin As Double
     Dim KWHBin As Double
@@ -2201,8 +2201,8 @@ Public Class PumpSystemMeasure
     ' - - - - - - - - - - - - - --- - - - - - - - - - - - - - - - - - - - - - - - - - -
     ' Initialize totalizers and return value used to add up annual totals
     ' - - - - - - - - - - - - --- - - - - - - - - - - - - - - - - - - - - - - - - - - -
-    KWHourly = 0
-    KWOnPeak = 0
+    OnPeakKWh = 0
+    OnPeakHours = 0
     VariableSpeedDriveKW = 0
 
     For i = 0 To NumOperModes - 1
@@ -2229,12 +2229,12 @@ Public Class PumpSystemMeasure
             Month1Hrs1 = operModes(i).Profile(sMonth1)
             Month1KWh = KWBin * operModes(i).Profile(sMonth)
             Month1KWh1 = KWBin * operModes(i).Profile(sMonth1)
-            KWOnPeak = KWOnPeak + (Month1Hrs + Month1Hrs1) / 2
-            KWHourly = KWHourly + (Month1KWh + Month1KWh1) / 2
+            OnPeakHours = OnPeakHours + (Month1Hrs + Month1Hrs1) / 2
+            OnPeakKWh = OnPeakKWh + (Month1KWh + Month1KWh1) / 2
           End If
         Else
-          KWOnPeak = KWOnPeak + operModes(i).HoursPerYear
-          KWHourly = KWHourly + KWBin * operModes(i).HoursPerYear
+          OnPeakHours = OnPeakHours + operModes(i).HoursPerYear
+          OnPeakKWh = OnPeakKWh + KWBin * operModes(i).HoursPerYear
         End If
       End If
 
@@ -2243,9 +2243,9 @@ Public Class PumpSystemMeasure
     Next
 
     If isBaseline = True Then
-      If KWOnPeak > 0 Then
-        Results.dBaselineKW = Results.dBaselineKW + KWHourly / KWOnPeak
-        Results.dStandardKW = Results.dStandardKW + KWHourly / KWOnPeak
+      If OnPeakHours > 0 Then
+        Results.dBaselineKW = Results.dBaselineKW + OnPeakKWh / OnPeakHours
+        Results.dStandardKW = Results.dStandardKW + OnPeakKWh / OnPeakHours
       Else
         Results.dBaselineKW = Results.dBaselineKW + 0
         Results.dStandardKW = Results.dStandardKW + 0
@@ -2255,8 +2255,8 @@ Public Class PumpSystemMeasure
 
     Else
 
-      If KWOnPeak > 0 Then
-        Results.dProposedKW = Results.dProposedKW + KWHourly / KWOnPeak
+      If OnPeakHours > 0 Then
+        Results.dProposedKW = Results.dProposedKW + OnPeakKWh / OnPeakHours
       Else
         Results.dProposedKW = Results.dProposedKW + 0
       End If
