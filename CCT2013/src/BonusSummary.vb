@@ -451,8 +451,8 @@ Partial Friend Class BonusSummary
 	End Sub
 
 	Private Function GetBonusCategoryPercentages() As Double()
-		Dim percentages(20) As Double
-		Dim defaultIncentives(20) As Double
+		Dim categoryIncentives(20) As Double
+		Dim categoryShares(20) As Double
 		Dim bonusIncentive As Double
 		Dim j As Short
 		Dim i As Integer
@@ -462,12 +462,12 @@ Partial Friend Class BonusSummary
 
 		bonusIncentive = 0
 		totalIncentive = 0
-		For	Each defaultIncentive As Double in percentages
-			defaultIncentive = 0
+		For	Each categoryIncentive As Double in categoryIncentives
+			categoryIncentive = 0
 		Next 
 
 		' Element 0 is never filled, so category indexes run from 1 to 20.
-		For i = 1 To percentages.GetUpperBound(0)
+		For i = 1 To categoryIncentives.GetUpperBound(0)
 			bonusIncentive = 0
 			' Element 0 of iMeasIDs is not read. If there are no measures past index 0, every
 			' category stays 0.
@@ -487,20 +487,18 @@ Partial Friend Class BonusSummary
 				sCriteria = "ID = " & iMeasIDs(j) & "And MeasureBonusCategoryID = " & i
 				bonusIncentive = bonusIncentive + LookupFloatField(sField, sTable, sCriteria, 0, Working2013)
 			Next j
-			' At this point the array holds dollars, not percentages. The shares that are returned
-			' are built in defaultIncentives.
-			percentages(i) = bonusIncentive
+			categoryIncentives(i) = bonusIncentive
 			totalIncentive = totalIncentive + bonusIncentive
 		Next i
 
-		For i = 1 To defaultIncentives.GetUpperBound(0)
+		For i = 1 To categoryShares.GetUpperBound(0)
 			' Turns the dollar totals into shares of the project total. Example: 6,000, 3,000 and
 			' 1,000 out of 10,000 give 0.6, 0.3 and 0.1. The > 0 test keeps a project whose totals
 			' are all zero from dividing by zero.
-			defaultIncentives(i) = IIf(percentages(i) > 0, percentages(i) / totalIncentive, 0)
+			categoryShares(i) = IIf(categoryIncentives(i) > 0, categoryIncentives(i) / totalIncentive, 0)
 		Next i
 
-		GetBonusCategoryPercentages = defaultIncentives
+		GetBonusCategoryPercentages = categoryShares
 	End Function
 
 	Private Function GetBonusCategoryIncentives() As Double()

@@ -27,39 +27,39 @@ Module GenMeasureFuncs
     End Function
     '===================================================================
     Public Function getGenMeasureIncentiveRate(ByRef iMeasureID As Short, ByRef EndUseId As Short, Optional ByVal bIncludeAdder As Boolean = False) As Double
-        Dim prty As Short
-        Dim StrCriteria As String
+        Dim iProgramType As Short
+        Dim StrField As String
         Dim StrTable As String
-        Dim Temp As String
+        Dim StrCriteria As String
         Dim sFields As String
 
         ' The caller's EndUseId variable is replaced here, so it holds the looked-up end use after
         ' the call.
         EndUseId = Utils.GetEndUseID(iMeasureID)
 
-        StrCriteria = "ProgramTypeID"
+        StrField = "ProgramTypeID"
         StrTable = "Measure"
-        Temp = "ID=" & iMeasureID
-        prty = DatabaseFuncs.LookupIntegerField(StrCriteria, StrTable, Temp, 0, Nothing)
+        StrCriteria = "ID=" & iMeasureID
+        iProgramType = DatabaseFuncs.LookupIntegerField(StrField, StrTable, StrCriteria, 0, Nothing)
 
         ' Both branches join the same tables and filter by program type, end use and the default
         ' incentive program. The only difference is whether IncentiveAdder is added to the rate.
         If bIncludeAdder Then
             sFields = "(Incentive + IncentiveAdder) as Incentive"
             StrTable = " IncentiveRates, IncentiveProgram"
-            StrCriteria = "IncentiveRates.IncentiveProgramID = IncentiveProgram.ID and " & _
-                "ProgramTypeID = " & prty & _
+            StrField = "IncentiveRates.IncentiveProgramID = IncentiveProgram.ID and " & _
+                "ProgramTypeID = " & iProgramType & _
                 " and EndUseTypeID =" & EndUseId & _
                 " and IncentiveProgram.ID=" & GlobalVars.iDefaultIncentiveProgram
-            getGenMeasureIncentiveRate = DatabaseFuncs.LookupFloatField(sFields, StrTable, StrCriteria, 0, Nothing)
+            getGenMeasureIncentiveRate = DatabaseFuncs.LookupFloatField(sFields, StrTable, StrField, 0, Nothing)
         Else
             sFields = "Incentive"
             StrTable = " IncentiveRates, IncentiveProgram"
-            StrCriteria = "IncentiveRates.IncentiveProgramID = IncentiveProgram.ID and " & _
-                "ProgramTypeID = " & prty & _
+            StrField = "IncentiveRates.IncentiveProgramID = IncentiveProgram.ID and " & _
+                "ProgramTypeID = " & iProgramType & _
                 " and EndUseTypeID =" & EndUseId & _
                 " and IncentiveProgram.ID=" & GlobalVars.iDefaultIncentiveProgram
-            getGenMeasureIncentiveRate = DatabaseFuncs.LookupFloatField(sFields, StrTable, StrCriteria, 0, Nothing)
+            getGenMeasureIncentiveRate = DatabaseFuncs.LookupFloatField(sFields, StrTable, StrField, 0, Nothing)
         End If
     End Function
     '========================================================================
@@ -111,7 +111,7 @@ Module GenMeasureFuncs
         Dim dMeasIncentive As Double
         Dim dDEERIncentive As Double
         Dim iSiteNum As Short
-        Dim bIsRetro As Boolean
+        Dim bIncludePayback As Boolean
         Dim iSponsorID As Short
 
         Dim NewArgs() As Object
@@ -123,7 +123,7 @@ Module GenMeasureFuncs
         iSponsorID = Rs.Fields("SponsorID").Value
         ' A nonzero IncludePaybackCalc turns on payback recalculation for measures that no form
         ' recalculates.
-        bIsRetro = IIf(Rs.Fields("IncludePaybackCalc").Value = 0, False, True)
+        bIncludePayback = IIf(Rs.Fields("IncludePaybackCalc").Value = 0, False, True)
         Rs.Close()
         Rs = Nothing
         sSql = "SELECT m.* FROM Measure m, ProjectMeasure pm WHERE m.ID=pm.MeasureID AND pm.ProjectID=" & iProjID
@@ -263,7 +263,7 @@ Module GenMeasureFuncs
                     Reflection.BindingFlags.InvokeMethod, _
                     Nothing, frmSavings, _
                     NewArgs)
-            ElseIf bIsRetro Then
+            ElseIf bIncludePayback Then
                 ReCalcIrr(iMeasID, iProjID, dDEERIncentive)
             End If
             Rs.MoveNext()

@@ -624,7 +624,7 @@ Public Module GlobalVars
     Public sDBDir As String
     Public sTemplateDir As String
     Public sManualDir As String
-    Public sEngangeDir As String
+    Public sEngageDir As String
     Public sEngageProcDir As String
     Public sDocDir As String
     Public sUpdateDir As String
@@ -733,7 +733,7 @@ Public Module GlobalVars
         sTemplateDir = sBaseDir & "Template" & c_SPC_YEAR & "\"
         sManualDir = sBaseDir & "Manual" & c_SPC_YEAR & "\"
         ' Unlike the other folders, this one has no trailing backslash.
-        sEngangeDir = sBaseDir & "Engage_SPC"
+        sEngageDir = sBaseDir & "Engage_SPC"
         sReportDir = sBaseDir & "Reports" & c_SPC_YEAR & "\"
 
         'get the saved document or default directory.

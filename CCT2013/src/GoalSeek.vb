@@ -385,27 +385,27 @@ Public Class GoalSeek
 	'=== =====================================================================
 	Function LeastSquaresLine(ByVal X() As Double, ByVal Y() As Double) As LINEAR
 		Dim i As Integer
-		Dim dSumX, dSumY, dPrevXSq, dPrevCoProd As Double
+		Dim dSumX, dSumY, dSumXSq, dSumXY As Double
 		Dim dDenominator As Double
 		Dim EA As LINEAR
 		For i = 0 To X.Length - 1
 			dSumX = dSumX + X(i)
-			dPrevXSq = dPrevXSq + X(i) * X(i)
+			dSumXSq = dSumXSq + X(i) * X(i)
 			dSumY = dSumY + Y(i)
-			dPrevCoProd = dPrevCoProd + X(i) * Y(i)
+			dSumXY = dSumXY + X(i) * Y(i)
 		Next 
 		
 		' The denominator is zero when X is empty or all X values are equal; both outputs are then
 		' 0. Y must have at least as many elements as X.
-		dDenominator = (X.Length * dPrevXSq) - (dSumX * dSumX)
+		dDenominator = (X.Length * dSumXSq) - (dSumX * dSumX)
 		If dDenominator = 0 Then
 			EA.slope = 0
 			EA.intercept = 0
 		Else
 			' Slope and intercept are clamped to be no lower than 0. Example: (1,2),(2,4) gives
 			' denominator 10 − 9 = 1, slope (20 − 18) / 1 = 2 and intercept (30 − 30) / 1 = 0.
-			EA.slope = System.Math.Max(((X.Length * dPrevCoProd) - (dSumY * dSumX)) / dDenominator, 0)
-			EA.intercept = System.Math.Max(((dSumY * dPrevXSq) - (dSumX * dPrevCoProd)) / dDenominator, 0)
+			EA.slope = System.Math.Max(((X.Length * dSumXY) - (dSumY * dSumX)) / dDenominator, 0)
+			EA.intercept = System.Math.Max(((dSumY * dSumXSq) - (dSumX * dSumXY)) / dDenominator, 0)
 		End If
 		LeastSquaresLine = EA
 	End Function

@@ -520,15 +520,15 @@ Friend Class MeasureBaseline
         End If
 
         If ckDefineEUL.Checked Then
-            Dim stdEUL As Integer
+            Dim iDefEUL As Integer
             Dim actualRUL As Integer
 
-            stdEUL = SafeCInt(txtDefEUL.Text)
+            iDefEUL = SafeCInt(txtDefEUL.Text)
             actualRUL = SafeCInt(txtDefActualRUL.Text)
 
             ' The actual remaining life may equal the user's EUL but not exceed it.
-            If actualRUL > stdEUL Then
-                MsgBox("Actual Remaining Useful Life must be less than or equal to " & stdEUL & " years", MsgBoxStyle.Information, "CCT2013")
+            If actualRUL > iDefEUL Then
+                MsgBox("Actual Remaining Useful Life must be less than or equal to " & iDefEUL & " years", MsgBoxStyle.Information, "CCT2013")
                 ValidateInputs = False
             End If
         End If
