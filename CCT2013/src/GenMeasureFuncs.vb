@@ -148,7 +148,7 @@ Module GenMeasureFuncs
 
             ' A measure with no bonus category gets one assigned before its savings are
             ' recalculated.
-            If Utils.SafeCInt(iCategory) = 0 Then
+            If iCategory = 0 Then
                 DatabaseFuncs.SetMeasureBonusCategory(iMeasID)
             End If
 
@@ -270,7 +270,6 @@ Module GenMeasureFuncs
         Loop
         Rs.Close()
         Rs = Nothing
-        NewArgs = New Object() {iProjID, iSponsorID, iSiteNum, iMeasID, True}
         ' The bonus summary is recalculated once, after every measure. It receives the site and
         ' measure of the last row read, or zeros when the project has no measures.
         BonusSummary.DefInstance.RecalcSavings(iProjID, iSponsorID, iSiteNum, iMeasID, True)

@@ -333,10 +333,10 @@ Friend Class PumpSystem4
             m_IsExisting = value
             If m_IsExisting Then
 
-                lblEquipDescp.Text = String.Concat("Existing System Operating Info")
+                lblEquipDescp.Text = "Existing System Operating Info"
             Else
 
-                lblEquipDescp.Text = String.Concat("Proposed System Operating Info")
+                lblEquipDescp.Text = "Proposed System Operating Info"
 
             End If
         End Set

@@ -96,7 +96,7 @@ Public Class PumpSystemCharting
     End Sub
 
     Private Sub LoadDataUDPumpCurve(ByVal PumpInfo As PumpSystem)
-        Dim stream As New MemoryStream
+        Dim stream As MemoryStream
         stream = PumpInfo.PSChrt.SaveAsSerializedObject
         ' The stream from SaveAsSerializedObject can be left at its end, and Load reads from the
         ' current position, so rewind first.
@@ -110,7 +110,7 @@ Public Class PumpSystemCharting
 
     End Sub
     Private Sub LoadDataVarSuctionLift(ByVal SiteInfo As PumpSystemSite)
-        Dim stream As New MemoryStream
+        Dim stream As MemoryStream
         stream = SiteInfo.PSChrt.SaveAsSerializedObject
         stream.Seek(0, SeekOrigin.Begin)
 

@@ -801,7 +801,7 @@ Public Class PumpSystemMeasure
 
       ' Positive displacement flow is proportional to speed: 60 of 100 gpm on an 1800 rpm motor
       ' needs 1080 rpm. That is compared with MinOperatingSpeed percent of full speed.
-      If vsdpeed < pump.DriveMotor.Speed * (CType(Me.VSDInfo.MinOperatingSpeed, Double) / 100) Then
+      If vsdpeed < pump.DriveMotor.Speed * (Me.VSDInfo.MinOperatingSpeed / 100) Then
         ABORT_VSD = True
         ReportMessages = "Operating Mode '" & curOperMode.ModeName & "' requires VSD operation below its minimum allowable range."
       End If
@@ -2411,7 +2411,7 @@ Public Class PumpSystemMeasure
     ' The valid range runs from MinOperatingSpeed percent of motor speed up to, but not including,
     ' full speed. With 1800 rpm and a minimum of 30, anything below 540 rpm, or at 1800 rpm and
     ' above, sets ABORT_VSD.
-    If vsd_speed < curPumpSystem.DriveMotor.Speed * (CType(Me.VSDInfo.MinOperatingSpeed, Double) / 100) Then
+    If vsd_speed < curPumpSystem.DriveMotor.Speed * (Me.VSDInfo.MinOperatingSpeed / 100) Then
       ABORT_VSD = True
       ReportMessages = "Operating Mode '" & curOperMode.ModeName & "' requires VSD speed operation below its minimum allowable range."
     ElseIf vsd_speed / curPumpSystem.DriveMotor.Speed >= 1 Then   ' VSD speed reaches the full motor speed
