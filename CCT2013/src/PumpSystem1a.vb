@@ -585,9 +585,9 @@ Public Class PumpSystem1a
       iIndex = CInt(e.Row(0))
 
       If e.Column.Ordinal = 1 Then
-        m_SiteInfo(iIndex - 1) = If(IsDBNull(e.ProposedValue), 0, CDbl(e.ProposedValue))
+        m_SiteInfo(iIndex - 1) = Utils.SafeCDbl(e.ProposedValue)
       ElseIf e.Column.Ordinal = 2 Then
-        m_SiteInfo.VariableSuctionLift(iIndex - 1) = If(IsDBNull(e.ProposedValue), 0, CDbl(e.ProposedValue))
+        m_SiteInfo.VariableSuctionLift(iIndex - 1) = Utils.SafeCDbl(e.ProposedValue)
       End If
 
       MyBase.OnColumnChanged(e)
@@ -603,18 +603,16 @@ Public Class PumpSystem1a
     ''' grid's own brushes. Finally ensures the cell is still drawn if creating the brushes fails.
     ''' </summary>
     Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
-      Dim newBack As Drawing.Brush = Nothing, newFore As Drawing.Brush = Nothing
+      Dim origBack As Drawing.Brush = backBrush, origFore As Drawing.Brush = foreBrush
       Try
         If Not Me.ReadOnly Then
-          newBack = New Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
-          backBrush = newBack
-          newFore = New SolidBrush(Color.White)
-          foreBrush = newFore
+          backBrush = New Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
+          foreBrush = New SolidBrush(Color.White)
         End If
       Finally
         MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
-        If newBack IsNot Nothing Then newBack.Dispose()
-        If newFore IsNot Nothing Then newFore.Dispose()
+        If backBrush IsNot origBack Then backBrush.Dispose()
+        If foreBrush IsNot origFore Then foreBrush.Dispose()
       End Try
     End Sub
   End Class

@@ -69,19 +69,17 @@ Partial Public Class PumpSystem2a
         Inherits DataGridTextBoxColumn
 
         Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
-            Dim ownBrushes As Boolean = False
+            Dim origBack As System.Drawing.Brush = backBrush
+            Dim origFore As System.Drawing.Brush = foreBrush
             Try
                 If Not Me.ReadOnly Then
                     backBrush = New System.Drawing.Drawing2D.LinearGradientBrush(bounds, Color.FromArgb(255, 200, 200), Color.FromArgb(128, 20, 20), System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
                     foreBrush = New System.Drawing.SolidBrush(System.Drawing.Color.White)
-                    ownBrushes = True
                 End If
             Finally
                 MyBase.Paint(g, bounds, source, rowNum, backBrush, foreBrush, alignToRight)
-                If ownBrushes Then
-                    backBrush.Dispose()
-                    foreBrush.Dispose()
-                End If
+                If backBrush IsNot origBack Then backBrush.Dispose()
+                If foreBrush IsNot origFore Then foreBrush.Dispose()
             End Try
         End Sub
 
