@@ -64,7 +64,7 @@ Module PumpOffControllerFuncs
                 ' loops that start at 1.
                 If iIndex <= MeasureData.WellsPerField Then
                     MeasureData.LineItems(iIndex).ProdWellID = SafeCStr(rs.Fields("ProdWellID"))
-                    MeasureData.LineItems(iIndex).AvgDailyProd = SafeCInt(rs.Fields("AvgDailyProd"))
+                    MeasureData.LineItems(iIndex).AvgDailyProd = SafeCDbl(rs.Fields("AvgDailyProd"))
                     ' AnnualHours is kept in the HoursPerDay column, both here and when saving.
                     MeasureData.LineItems(iIndex).AnnualHours = SafeCDbl(rs.Fields("HoursPerDay"))
                     MeasureData.LineItems(iIndex).Diameter = SafeCDbl(rs.Fields("Diameter"))

@@ -161,7 +161,7 @@ Public Class CalculatorTests
 
     ''' <summary>
     ''' Well 1: 10 hp, 8760 h, 2 in bore, 12 in stroke, 10 strokes/min, 28 bbl/day. Well 2: 20 hp,
-    ''' 6000 h, 2.5 in, 24 in, 8/min, 40 bbl/day. Equations 1-8 of the calculator, worked here;
+    ''' 6000 h, 2.5 in, 24 in, 8/min, 40.5 bbl/day. Equations 1-8 of the calculator, worked here;
     ''' a third well with no motor is not counted.
     ''' </summary>
     <Fact>
@@ -169,9 +169,9 @@ Public Class CalculatorTests
         Dim iMeasID As Short = AddMeasure(MeasureType.TYPE_PUMP_OFF_CONTROL)
         DatabaseFuncs.RunSQL("INSERT INTO PumpOffControllerMeasure (ID, WellsPerField, MeasureTypeID) VALUES (?, 3, 22)", iMeasID)
         DatabaseFuncs.RunSQL("INSERT INTO PumpOffControllerDetail (ID, LineItem, AvgDailyProd, HoursPerDay, Diameter, StrokeLength, StrokesPerMinute, MotorHP) VALUES " & _
-            "(?, 1, 28, 8760, 2, 12, 10, 10), (?, 2, 40, 6000, 2.5, 24, 8, 20), (?, 3, 40, 6000, 2.5, 24, 8, 0)", iMeasID, iMeasID, iMeasID)
+            "(?, 1, 28, 8760, 2, 12, 10, 10), (?, 2, 40.5, 6000, 2.5, 24, 8, 20), (?, 3, 40, 6000, 2.5, 24, 8, 0)", iMeasID, iMeasID, iMeasID)
         Dim dBase As Double = 0, dProp As Double = 0
-        For Each w As Double() In {New Double() {28, 8760, 2, 12, 10, 10}, New Double() {40, 6000, 2.5, 24, 8, 20}}
+        For Each w As Double() In {New Double() {28, 8760, 2, 12, 10, 10}, New Double() {40.5, 6000, 2.5, 24, 8, 20}}
             Dim dKW As Double = 0.746 * w(5) * 0.2 / 0.75
             Dim dVolEff As Double = w(0) / ((w(2) ^ 2) / 576 * 3.14 * (w(3) / 12) * w(4) * 0.1780952380952381 * 1440) * 100
             dBase += dKW * w(1)
